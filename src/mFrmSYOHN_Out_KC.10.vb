@@ -708,12 +708,12 @@ Partial Public Class mFrmSYOHN_Out_KC
                 If txt01日付From.Text > txt01日付To.Text Then
                     With gobjCommDB
                         If .FncGET_MSG(16, 16) = True Then
-                            mcntFPstrMsg = .mstrMsg_1
+                            CntFP.mcntFPstrMsg = .mstrMsg_1
 
                         End If
                         ' The panel is refreshed even when message 16 could not be fetched. In
                         ' that case it shows whatever mcntFPstrMsg already held.
-                        cntsubFP_Disp(5)
+                        CntFP.cntsubFP_Disp(5)
 
                         txt01日付To.Focus()
                         'ｴﾗｰﾌﾗｸﾞON
@@ -721,8 +721,8 @@ Partial Public Class mFrmSYOHN_Out_KC
                     End With
                 Else
                     ' A valid range clears any earlier range message from the panel.
-                    mcntFPstrMsg = ""
-                    cntsubFP_Disp(5)
+                    CntFP.mcntFPstrMsg = ""
+                    CntFP.cntsubFP_Disp(5)
                 End If
 
             End With

@@ -116,9 +116,9 @@ Partial Public Class mFrmSYOHN_Out_KC
                 ' When FncGET_MSG returns False, mcntFPstrMsg keeps whatever it held before,
                 ' and cntsubFP_Disp(5) still runs with that value.
                 If .FncGET_MSG(16, 16) Then
-                    mcntFPstrMsg = .mstrMsg_1
+                    CntFP.mcntFPstrMsg = .mstrMsg_1
                 End If
-                Call cntsubFP_Disp(5)
+                Call CntFP.cntsubFP_Disp(5)
                 ' Focus returns to the To field and mblnERR_On is raised, so the out-of-order
                 ' range is met again before the user moves on.
                 txt15レジ番号To.Focus()
@@ -128,8 +128,8 @@ Partial Public Class mFrmSYOHN_Out_KC
         Else
             ' Clearing the message removes an earlier range warning once the two values are
             ' back in order.
-            mcntFPstrMsg = ""
-            Call cntsubFP_Disp(5)
+            CntFP.mcntFPstrMsg = ""
+            Call CntFP.cntsubFP_Disp(5)
         End If
 
         ' mblnChk_Cancel is reset on every path, so one cancel suppresses the checks of a
@@ -216,16 +216,16 @@ Partial Public Class mFrmSYOHN_Out_KC
             If txt16棚番号From.Text > txt16棚番号To.Text Then
                 With gobjCommDB
                     If .FncGET_MSG(16, 16) Then
-                        mcntFPstrMsg = .mstrMsg_1
+                        CntFP.mcntFPstrMsg = .mstrMsg_1
                     End If
-                    Call cntsubFP_Disp(5)
+                    Call CntFP.cntsubFP_Disp(5)
                     txt16棚番号To.Focus()
                     mblnERR_On = True
                 End With
 
             Else
-                mcntFPstrMsg = ""
-                Call cntsubFP_Disp(5)
+                CntFP.mcntFPstrMsg = ""
+                Call CntFP.cntsubFP_Disp(5)
             End If
         End If
 
@@ -304,16 +304,16 @@ Partial Public Class mFrmSYOHN_Out_KC
             If txt17端末番号From.Text > txt17端末番号To.Text Then
                 With gobjCommDB
                     If .FncGET_MSG(16, 16) Then
-                        mcntFPstrMsg = .mstrMsg_1
+                        CntFP.mcntFPstrMsg = .mstrMsg_1
                     End If
-                    Call cntsubFP_Disp(5)
+                    Call CntFP.cntsubFP_Disp(5)
                     txt17端末番号To.Focus()
                     mblnERR_On = True
                 End With
 
             Else
-                mcntFPstrMsg = ""
-                Call cntsubFP_Disp(5)
+                CntFP.mcntFPstrMsg = ""
+                Call CntFP.cntsubFP_Disp(5)
             End If
         End If
 
@@ -391,16 +391,16 @@ Partial Public Class mFrmSYOHN_Out_KC
             If txt18区分From.Text > txt18区分To.Text Then
                 With gobjCommDB
                     If .FncGET_MSG(16, 16) Then
-                        mcntFPstrMsg = .mstrMsg_1
+                        CntFP.mcntFPstrMsg = .mstrMsg_1
                     End If
-                    Call cntsubFP_Disp(5)
+                    Call CntFP.cntsubFP_Disp(5)
                     txt18区分To.Focus()
                     mblnERR_On = True
                 End With
 
             Else
-                mcntFPstrMsg = ""
-                Call cntsubFP_Disp(5)
+                CntFP.mcntFPstrMsg = ""
+                Call CntFP.cntsubFP_Disp(5)
             End If
         End If
 
@@ -479,16 +479,16 @@ Partial Public Class mFrmSYOHN_Out_KC
             If txt19振替区分From.Text > txt19振替区分To.Text Then
                 With gobjCommDB
                     If .FncGET_MSG(16, 16) Then
-                        mcntFPstrMsg = .mstrMsg_1
+                        CntFP.mcntFPstrMsg = .mstrMsg_1
                     End If
-                    Call cntsubFP_Disp(5)
+                    Call CntFP.cntsubFP_Disp(5)
                     txt19振替区分To.Focus()
                     mblnERR_On = True
                 End With
 
             Else
-                mcntFPstrMsg = ""
-                Call cntsubFP_Disp(5)
+                CntFP.mcntFPstrMsg = ""
+                Call CntFP.cntsubFP_Disp(5)
             End If
         End If
 
@@ -566,16 +566,16 @@ Partial Public Class mFrmSYOHN_Out_KC
             If txt20伝票番号From.Text > txt20伝票番号To.Text Then
                 With gobjCommDB
                     If .FncGET_MSG(16, 16) Then
-                        mcntFPstrMsg = .mstrMsg_1
+                        CntFP.mcntFPstrMsg = .mstrMsg_1
                     End If
-                    Call cntsubFP_Disp(5)
+                    Call CntFP.cntsubFP_Disp(5)
                     txt20伝票番号To.Focus()
                     mblnERR_On = True
                 End With
 
             Else
-                mcntFPstrMsg = ""
-                Call cntsubFP_Disp(5)
+                CntFP.mcntFPstrMsg = ""
+                Call CntFP.cntsubFP_Disp(5)
             End If
         End If
 
@@ -652,16 +652,16 @@ Partial Public Class mFrmSYOHN_Out_KC
             If txt21特売From.Text > txt21特売To.Text Then
                 With gobjCommDB
                     If .FncGET_MSG(16, 16) Then
-                        mcntFPstrMsg = .mstrMsg_1
+                        CntFP.mcntFPstrMsg = .mstrMsg_1
                     End If
-                    Call cntsubFP_Disp(5)
+                    Call CntFP.cntsubFP_Disp(5)
                     txt21特売To.Focus()
                     mblnERR_On = True
                 End With
 
             Else
-                mcntFPstrMsg = ""
-                Call cntsubFP_Disp(5)
+                CntFP.mcntFPstrMsg = ""
+                Call CntFP.cntsubFP_Disp(5)
             End If
         End If
 
@@ -738,16 +738,16 @@ Partial Public Class mFrmSYOHN_Out_KC
             If txt22委託From.Text > txt22委託To.Text Then
                 With gobjCommDB
                     If .FncGET_MSG(16, 16) Then
-                        mcntFPstrMsg = .mstrMsg_1
+                        CntFP.mcntFPstrMsg = .mstrMsg_1
                     End If
-                    Call cntsubFP_Disp(5)
+                    Call CntFP.cntsubFP_Disp(5)
                     txt22委託To.Focus()
                     mblnERR_On = True
                 End With
 
             Else
-                mcntFPstrMsg = ""
-                Call cntsubFP_Disp(5)
+                CntFP.mcntFPstrMsg = ""
+                Call CntFP.cntsubFP_Disp(5)
             End If
         End If
 
@@ -899,16 +899,16 @@ Partial Public Class mFrmSYOHN_Out_KC
         If txt23移動先店舗From.Text > txt23移動先店舗To.Text Then
             With gobjCommDB
                 If .FncGET_MSG(16, 16) Then
-                    mcntFPstrMsg = .mstrMsg_1
+                    CntFP.mcntFPstrMsg = .mstrMsg_1
                 End If
-                Call cntsubFP_Disp(5)
+                Call CntFP.cntsubFP_Disp(5)
                 txt23移動先店舗To.Focus()
                 mblnERR_On = True
             End With
 
         Else
-            mcntFPstrMsg = ""
-            Call cntsubFP_Disp(5)
+            CntFP.mcntFPstrMsg = ""
+            Call CntFP.cntsubFP_Disp(5)
         End If
 
         mblnChk_Cancel = False
@@ -992,16 +992,16 @@ Partial Public Class mFrmSYOHN_Out_KC
             If txt24年月From.Text > txt24年月To.Text Then
                 With gobjCommDB
                     If .FncGET_MSG(16, 16) Then
-                        mcntFPstrMsg = .mstrMsg_1
+                        CntFP.mcntFPstrMsg = .mstrMsg_1
                     End If
-                    Call cntsubFP_Disp(5)
+                    Call CntFP.cntsubFP_Disp(5)
                     txt24年月To.Focus()
                     mblnERR_On = True
                 End With
 
             Else
-                mcntFPstrMsg = ""
-                Call cntsubFP_Disp(5)
+                CntFP.mcntFPstrMsg = ""
+                Call CntFP.cntsubFP_Disp(5)
             End If
         End If
 
@@ -1085,16 +1085,16 @@ Partial Public Class mFrmSYOHN_Out_KC
             If txt25伝票日付From.Text > txt25伝票日付To.Text Then
                 With gobjCommDB
                     If .FncGET_MSG(16, 16) Then
-                        mcntFPstrMsg = .mstrMsg_1
+                        CntFP.mcntFPstrMsg = .mstrMsg_1
                     End If
-                    Call cntsubFP_Disp(5)
+                    Call CntFP.cntsubFP_Disp(5)
                     txt25伝票日付To.Focus()
                     mblnERR_On = True
                 End With
 
             Else
-                mcntFPstrMsg = ""
-                Call cntsubFP_Disp(5)
+                CntFP.mcntFPstrMsg = ""
+                Call CntFP.cntsubFP_Disp(5)
             End If
         End If
 

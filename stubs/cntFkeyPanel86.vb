@@ -1,0 +1,90 @@
+' Stand-in for the maker's cntFkeyPanel86 function-key panel (not served by any registry):
+' 24 keys in pages of 12, a message line and a progress bar.
+Namespace cntFkeyPanel86
+
+    Public Class cntFkeyPanel86
+        Inherits UserControl
+
+        Public Event cntFkey_Down(ByVal e As Integer)
+
+        Public mcntFPintF_FUNC(24) As Boolean
+        Public mcntFPstrL_NAME(24) As String
+        Public mcntFPstrB_NAME(24) As String
+        Public mcntFPcolBColor(24) As Color
+        Public mcntFPcolFColor(24) As Color
+        Public mcntFPintPbar(1) As Integer
+        Public mcntFPstrMsg As String = ""
+
+        Private ReadOnly mbtnKey(12) As Button
+        Private ReadOnly mlblMsg As New Label
+        Private ReadOnly mPbar As New ProgressBar
+        Private mintPage As Integer = 0
+
+        Public Sub New()
+            Size = New Size(796, 99)
+            mlblMsg.SetBounds(4, 4, 560, 22)
+            mlblMsg.ForeColor = Color.Blue
+            mPbar.SetBounds(570, 4, 220, 20)
+            Controls.Add(mlblMsg)
+            Controls.Add(mPbar)
+            For i As Integer = 1 To 12
+                Dim btn As New Button
+                btn.SetBounds(4 + (i - 1) * 66, 32, 62, 60)
+                btn.TabStop = False
+                btn.Tag = i
+                AddHandler btn.Click, AddressOf subKey_Click
+                mbtnKey(i) = btn
+                Controls.Add(btn)
+            Next
+            mcntFP_Init()
+        End Sub
+
+        ''' <summary>Clears every key and the message line.</summary>
+        Public Sub mcntFP_Init()
+            For i As Integer = 0 To 24
+                mcntFPintF_FUNC(i) = False
+                mcntFPstrL_NAME(i) = ""
+                mcntFPstrB_NAME(i) = ""
+                mcntFPcolBColor(i) = SystemColors.Control
+                mcntFPcolFColor(i) = SystemColors.ControlText
+            Next
+            mcntFPstrMsg = ""
+            mintPage = 0
+        End Sub
+
+        ''' <summary>1 redraws the keys, 5 shows the message, 6 the progress bar.</summary>
+        Public Sub cntsubFP_Disp(ByVal intMode As Integer)
+            Select Case intMode
+                Case 1
+                    ' Shift shows the second page (F13 to F24).
+                    mintPage = If((Control.ModifierKeys And Keys.Shift) = Keys.Shift, 12, 0)
+                    For i As Integer = 1 To 12
+                        Dim n As Integer = mintPage + i
+                        mbtnKey(i).Text = mcntFPstrL_NAME(n) & vbCrLf & mcntFPstrB_NAME(n)
+                        mbtnKey(i).BackColor = mcntFPcolBColor(n)
+                        mbtnKey(i).ForeColor = mcntFPcolFColor(n)
+                        mbtnKey(i).Enabled = mcntFPintF_FUNC(n)
+                    Next
+                Case 5
+                    mlblMsg.Text = mcntFPstrMsg
+                Case 6
+                    mPbar.Maximum = Math.Max(mcntFPintPbar(0), 0)
+                    mPbar.Value = Math.Min(Math.Max(mcntFPintPbar(1), 0), mPbar.Maximum)
+            End Select
+            Refresh()
+        End Sub
+
+        ''' <summary>Raises cntFkey_Down for key n when that key is usable.</summary>
+        Public Sub cntFkey_Down_Chk(ByVal n As Integer)
+            If n >= 1 AndAlso n <= 24 AndAlso mcntFPintF_FUNC(0) AndAlso mcntFPintF_FUNC(n) Then
+                RaiseEvent cntFkey_Down(n)
+            End If
+        End Sub
+
+        Private Sub subKey_Click(sender As Object, e As EventArgs)
+            cntFkey_Down_Chk(mintPage + CInt(CType(sender, Button).Tag))
+        End Sub
+
+    End Class
+
+End Namespace
