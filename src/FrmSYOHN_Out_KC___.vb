@@ -107,6 +107,9 @@ Public Class FrmSYOHN_Out_KC_設定
             MsgBox("パスワードが違います。処理を終了します。")
             ' Called from within Shown, so the form has already appeared once before it closes.
             Me.Close()
+        Else
+            ' The designer starts the form disabled; the right password opens it for use.
+            Me.Enabled = True
         End If
 
         Exit Sub

@@ -436,6 +436,9 @@ Partial Public Class mFrmSYOHN_Out_KC
             ' The F12 key sets the output data and raises this flag for the code that opened the
             ' form.
             mblnOutFlag = True
+        ElseIf e = F設定 Then
+            Dim frm設定 As New FrmSYOHN_Out_KC_設定
+            frm設定.ShowDialog()
         End If
 
         e = 0
