@@ -46,8 +46,9 @@ Namespace clsCommDB
         Public mstrPATH As String = AppDomain.CurrentDomain.BaseDirectory
         Public mstrLOG_Path As String = ""
         Public mstrMs_Log As String = "CommDB.log"
-        Public gintSYS_TYPE As Integer = 0
-        Public mstrSYSTEM_DIR As String = ""
+        ''' <summary>1: 設定と画面定義はまずシステムフォルダ（このライブラリのフォルダ）から読む。</summary>
+        Public gintSYS_TYPE As Integer = 1
+        Public mstrSYSTEM_DIR As String = Path.GetDirectoryName(New Uri(GetType(mclsCommDB).Assembly.CodeBase).LocalPath)
 
         Public mintSYSDATE As Integer
         Public mintSYSDATE_Time As Integer
@@ -67,11 +68,13 @@ Namespace clsCommDB
         ''' <summary>設定ファイルを読み、ログに開始を書く。</summary>
         Public Function pfc共通開始(ByVal pobjForm As Object) As Boolean
             Try
-                Dim strFile As String = Path.Combine(mstrPATH, "INI", C_設定ファイル)
+                Dim strDir As String = mstrPATH
+                If gintSYS_TYPE = 1 AndAlso File.Exists(Path.Combine(mstrSYSTEM_DIR, "INI", C_設定ファイル)) Then strDir = mstrSYSTEM_DIR
+                Dim strFile As String = Path.Combine(strDir, "INI", C_設定ファイル)
                 Using objRead As New StreamReader(strFile, Encoding.GetEncoding("Shift_JIS"))
                     Xml初期設定 = New XmlSerializer(GetType(XmlIniData)).Deserialize(objRead)
                 End Using
-                mstrLOG_Path = If(String.IsNullOrEmpty(Xml初期設定.XmlLOG_PATH), Path.Combine(mstrPATH, "LOG"), Xml初期設定.XmlLOG_PATH)
+                mstrLOG_Path = If(String.IsNullOrEmpty(Xml初期設定.XmlLOG_PATH), Path.Combine(strDir, "LOG"), Xml初期設定.XmlLOG_PATH)
                 psbログ出力("プログラム開始")
                 Return True
             Catch ex As Exception
@@ -132,7 +135,7 @@ Namespace clsCommDB
         ''' <summary>日時付きの1行をログファイルに追記する。</summary>
         Public Sub psbログ出力(ByVal strMsg As String)
             Try
-                If mstrLOG_Path = "" Then mstrLOG_Path = Path.Combine(mstrPATH, "LOG")
+                If mstrLOG_Path = "" Then mstrLOG_Path = Path.Combine(mstrSYSTEM_DIR, "LOG")
                 Directory.CreateDirectory(mstrLOG_Path)
                 File.AppendAllText(Path.Combine(mstrLOG_Path, mstrMs_Log),
                                    Format(Now, "yyyy/MM/dd HH:mm:ss") & "," & strMsg & vbCrLf, Encoding.GetEncoding("Shift_JIS"))
