@@ -15,7 +15,7 @@ Public Class StartTests
             Assert.Equal(12, Ctl(Of DataGridView)(frm, "dgvBody").Rows.Count)
             Assert.Equal("検索", Ctl(Of cntFkeyPanel86.cntFkeyPanel86)(frm, "CntFP").mcntFPstrB_NAME(11))
         Finally
-            frm.Close()
+            PressKey(frm, 1, 300)
         End Try
     End Sub
 

@@ -9,6 +9,9 @@ Public Module TestHelper
     ''' <summary>The answer given to the next Yes/No question.</summary>
     Public Answer As DialogResult = DialogResult.OK
 
+    ''' <summary>The file name typed into the next save dialog; Nothing cancels it.</summary>
+    Public SaveAs As String
+
     Private WithEvents mTimer As Timer
 
     ''' <summary>Lets the form handle its events for a while; message boxes are read and closed.</summary>
@@ -22,6 +25,18 @@ Public Module TestHelper
 
     Private Sub mTimer_Tick(sender As Object, e As EventArgs) Handles mTimer.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            Dim owner = f.GetType().GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic)
+            If TypeOf owner?.GetValue(f) Is FileDialog Then
+                Dim dlg = owner.GetValue(f)
+                Dim field = Function(name As String) GetType(FileDialog).GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(dlg)
+                If SaveAs Is Nothing Then
+                    CType(field("cancelButton"), Button).PerformClick()
+                Else
+                    CType(field("fileNameComboBox"), ComboBox).Text = SaveAs
+                    CType(field("openSaveButton"), Button).PerformClick()
+                End If
+                SaveAs = Nothing
+            End If
             If f.GetType().Name.Contains("MessageBox") Then
                 Dim texts = f.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).
                     Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(f)))
@@ -51,5 +66,11 @@ Public Module TestHelper
         Dim p = frm.GetType().GetProperty(name, flags)
         Return CType(If(p IsNot Nothing, p.GetValue(frm), frm.GetType().GetField(name, flags).GetValue(frm)), T)
     End Function
+
+    ''' <summary>Presses function key n as the form's KeyDown does, and lets the form work.</summary>
+    Public Sub PressKey(frm As Form, n As Integer, Optional ms As Integer = 1500)
+        Ctl(Of cntFkeyPanel86.cntFkeyPanel86)(frm, "CntFP").cntFkey_Down_Chk(n)
+        Pump(ms)
+    End Sub
 
 End Module
