@@ -3,7 +3,8 @@
 INSERT INTO TENPO (KAISYA, CD, NM) VALUES
     (1, 1, '本店'),
     (1, 2, '駅前店'),
-    (1, 3, '郊外店');
+    (1, 3, '郊外店'),
+    (1, 4, '物流センター');
 
 INSERT INTO DBNRI (KAISYA, CD, NM) VALUES
     (1, 1, '食品'),
@@ -132,3 +133,8 @@ INSERT INTO EOSCD (KAISYA, TENPO, SIIRE, JAN, EOSCD) VALUES
     (1, 2, 200, 4901000000068, 20020006),
     (1, 2, 200, 4901000000099, 20020009),
     (1, 2, 200, 4901000000112, 20020011);
+
+-- 物流センター (store 4): 1200 products, more than the 1000 rows after which the search asks first.
+INSERT INTO SYOHN (KAISYA, TENPO, CD, SCD, NM, KANA, KIKAKU, CLASS, BUMON, MAKER, TEIKA, UKIN, DKIN, SIIRE, SETDATE, DELDATE)
+SELECT 1, 4, 2000000000000 + i, 200000 + i, '物流品 ' || i, 'ﾌﾞﾂﾘｭｳﾋﾝ ' || i, '1個', 1, 110, 10, 100, 100, 60, 100, 20240401, 0
+  FROM generate_series(1, 1200) AS i;
