@@ -102,14 +102,13 @@ Public Class FrmSYOHN_Out_KC_設定
         'パスワード入力-----------------------------------------
         'パスワードフォームの表示
         gobjPassWord.ShowDialog()
+        ' The designer starts the form disabled; once the password is in it is enabled, to be used or closed.
+        Me.Enabled = True
         'パスワードエラーの場合終了の旨のメッセージを出し、処理を終了
         If gobjPassWord.mintPassWord <> gintIniSuperPassWord Then
             MsgBox("パスワードが違います。処理を終了します。")
             ' Called from within Shown, so the form has already appeared once before it closes.
             Me.Close()
-        Else
-            ' The designer starts the form disabled; the right password opens it for use.
-            Me.Enabled = True
         End If
 
         Exit Sub

@@ -438,7 +438,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             mblnOutFlag = True
         ElseIf e = F設定 Then
             Dim frm設定 As New FrmSYOHN_Out_KC_設定
-            frm設定.ShowDialog()
+            frm設定.Show()
         End If
 
         e = 0

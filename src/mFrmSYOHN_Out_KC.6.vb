@@ -296,7 +296,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             Select Case mintInMaster
                 Case C_商品
                     .mblnOutFlag = True                             'OutPutデータを設定するとTrue
-                    .mlngOutCD = CInt(Me.dgvBody.CurrentRow.Cells(0).Value)               'ＣＤ
+                    .mlngOutCD = CLng(Me.dgvBody.CurrentRow.Cells(0).Value)               'ＣＤ
                     .mstrOutNM = Me.dgvBody.CurrentRow.Cells(1).Value.ToString            '名前
                     If .mintInMode = 0 Then
                         .Close()

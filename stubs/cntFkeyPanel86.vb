@@ -74,15 +74,28 @@ Namespace cntFkeyPanel86
             Refresh()
         End Sub
 
-        ''' <summary>Raises cntFkey_Down for key n when that key is usable.</summary>
+        ''' <summary>Raises cntFkey_Down for key n (n + 12 while Shift is held) when that key is usable.</summary>
         Public Sub cntFkey_Down_Chk(ByVal n As Integer)
+            If n <= 12 AndAlso (Control.ModifierKeys And Keys.Shift) = Keys.Shift Then n += 12
+            subKey_Raise(n)
+        End Sub
+
+        Private Sub subKey_Raise(ByVal n As Integer)
             If n >= 1 AndAlso n <= 24 AndAlso mcntFPintF_FUNC(0) AndAlso mcntFPintF_FUNC(n) Then
                 RaiseEvent cntFkey_Down(n)
             End If
         End Sub
 
         Private Sub subKey_Click(sender As Object, e As EventArgs)
-            cntFkey_Down_Chk(mintPage + CInt(CType(sender, Button).Tag))
+            subKey_Raise(mintPage + CInt(CType(sender, Button).Tag))
+        End Sub
+
+        ''' <summary>Shift on the form shows the second page of keys; the form redraws page 1 when Shift is let go.</summary>
+        Protected Overrides Sub OnParentChanged(e As EventArgs)
+            MyBase.OnParentChanged(e)
+            If TypeOf Parent Is Form Then
+                AddHandler Parent.KeyDown, Sub(s, k) If k.KeyCode = Keys.ShiftKey Then cntsubFP_Disp(1)
+            End If
         End Sub
 
     End Class
