@@ -123,11 +123,9 @@ Public Class mFrmRptPrint
 #Region "レイアウト（列・頁割り）"
     Private Sub subレイアウト()
         '列はメイン画面の dgvBody から、表示中の列を表示順に取る（見出し・幅・書式・配置もそのまま）
-        Dim frmMain As mFrmSYOHN_Out_KC = Application.OpenForms.OfType(Of mFrmSYOHN_Out_KC)().FirstOrDefault()
-        If frmMain IsNot Nothing Then
-            mCols.AddRange(frmMain.dgvBody.Columns.Cast(Of DataGridViewColumn)() _
-                .Where(Function(c) c.Visible).OrderBy(Function(c) c.DisplayIndex))
-        End If
+        Dim frmMain As mFrmSYOHN_Out_KC = Application.OpenForms.OfType(Of mFrmSYOHN_Out_KC)().First()
+        mCols.AddRange(frmMain.dgvBody.Columns.Cast(Of DataGridViewColumn)() _
+            .Where(Function(c) c.Visible).OrderBy(Function(c) c.DisplayIndex))
         '行は gDBTable の DefaultView（グリッドで並べ替えた順）
         mView = gDBTable.DefaultView
 

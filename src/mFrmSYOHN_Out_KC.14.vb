@@ -332,8 +332,8 @@ Partial Public Class mFrmSYOHN_Out_KC
             Dim strFullPath As String = .mstrCSV_Write_File_Name
             Dim intFlg As Integer = .mintCSV_Write_Status
 
-            ' Status 0 saved, 1 error while writing, 2 cancelled by the user, anything else means
-            ' no data. The caller only goes on to print on 0.
+            ' Status 0 chosen, 1 cancelled by the user, 2 the name does not end in .PDF, 9 an
+            ' error, as subＣＳＶ書出処理 reads them. The caller only goes on to print on 0.
             If intFlg = 0 Then
                 '正常終了
                 With gobjCommDB
@@ -342,14 +342,14 @@ Partial Public Class mFrmSYOHN_Out_KC
                 End With
                 Me.CntFP.cntsubFP_Disp(5)
 
-            ElseIf intFlg = 1 Then
+            ElseIf intFlg = 9 Then
                 '印刷中にエラーが発生
                 With gobjCommDB
                     If (.FncGET_MSG(C_特売, C_特売)) Then Me.CntFP.mcntFPstrMsg = .mstrMsg_1
                     Me.CntFP.cntsubFP_Disp(5)
                 End With
 
-            ElseIf intFlg = 2 Then
+            ElseIf intFlg = 1 Then
                 'ユーザーキャンセル
                 With gobjCommDB
                     If (.FncGET_MSG(22, 22)) Then Me.CntFP.mcntFPstrMsg = .mstrMsg_1
@@ -357,11 +357,9 @@ Partial Public Class mFrmSYOHN_Out_KC
                 End With
 
             Else
-                '印刷出来るデータがない
-                With gobjCommDB
-                    If (.FncGET_MSG(C_伝票番号, C_伝票番号)) Then Me.CntFP.mcntFPstrMsg = .mstrMsg_1
-                    Me.CntFP.cntsubFP_Disp(5)
-                End With
+                'ＰＤＦではないファイル名
+                Me.CntFP.mcntFPstrMsg = "ＰＤＦではありません。"
+                Me.CntFP.cntsubFP_Disp(5)
 
             End If
 

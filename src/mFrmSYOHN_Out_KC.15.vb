@@ -1803,7 +1803,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         txt.Width = 100
                         txt.DefaultCellStyle.Format = "\\#,##0.00"
                         '表示項目名
-                        txt.HeaderText = Format(gstr帳票ヘッダ項目Data(87), "")
+                        txt.HeaderText = Format(gstr帳票ヘッダ項目Data(88), "")
                         'ヘッダー位置
                         txt.HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
                         'データ位置

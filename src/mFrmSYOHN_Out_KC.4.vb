@@ -415,7 +415,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         If (gobjCommDB.FncGET_MSG(47, 0) = True) Then
                             strMsg_7 = gobjCommDB.mstrMsg_1
                             ' Format pads the count to seven digits, so 1234 becomes "0001234".
-                            strMsg = strMsg_1 & vbCrLf & strMsg_4 & Format(gDBTable.Rows.Count, "0000000") & strMsg_5 & vbCrLf & strMsg_5 & vbCrLf & strMsg_7
+                            strMsg = strMsg_1 & vbCrLf & strMsg_4 & Format(gDBTable.Rows.Count, "0000000") & strMsg_5 & vbCrLf & strMsg_2 & vbCrLf & strMsg_7
 
                             ' Any answer other than Yes clears the conditions and shows nothing.
                             If MsgBoxResult.Yes <> MsgBox(strMsg, MsgBoxStyle.YesNo, "警告") Then

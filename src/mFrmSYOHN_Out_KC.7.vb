@@ -528,7 +528,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             '消費税率マスタ番号（伝票）
             Case "TAXNO_D"
                 '有効？
-                If (gbln有効(141) AndAlso gblnMultiTax = True) Then fnc有効Flag判定2 = True
+                If (gbln有効(138) AndAlso gblnMultiTax = True) Then fnc有効Flag判定2 = True
 
             '消費税率マスタ番号（取引先別）
             Case "TAXNO"

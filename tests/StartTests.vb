@@ -19,4 +19,18 @@ Public Class StartTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Store_lock_hides_the_store_inputs()
+        ' Load reads the lock from name lookup 999/40, which the sample database holds off.
+        Dim frm = StartForm(Sub(f) f.mintSyohnTenpoLock = 1)
+        Try
+            Assert.False(Ctl(Of TextBox)(frm, "txt03店舗From").Visible)
+            Assert.False(Ctl(Of Label)(frm, "lbl03店舗").Visible)
+            Assert.Equal("0", Ctl(Of TextBox)(frm, "txt03店舗From").Text)
+            Assert.DoesNotContain("店舗を指定してください。", Messages)
+        Finally
+            PressKey(frm, 1, 300)
+        End Try
+    End Sub
+
 End Class

@@ -47,14 +47,18 @@ Public Module TestHelper
         Next
     End Sub
 
-    ''' <summary>The main form, shown as Sub Main shows it, after its Load and Shown ran.</summary>
-    Public Function StartForm() As mFrmSYOHN_Out_KC
+    ''' <summary>
+    ''' The main form, shown as Sub Main shows it, after its Load and Shown ran. onLoad runs right after the form's own
+    ''' Load has read the settings and the name lookups, to switch a branch that the sample database holds off.
+    ''' </summary>
+    Public Function StartForm(Optional onLoad As Action(Of mFrmSYOHN_Out_KC) = Nothing) As mFrmSYOHN_Out_KC
         Messages.Clear()
         If mTimer Is Nothing Then
             mTimer = New Timer With {.Interval = 50}
             mTimer.Start()
         End If
         Dim frm As New mFrmSYOHN_Out_KC
+        If onLoad IsNot Nothing Then AddHandler frm.Load, Sub() onLoad(frm)
         frm.Show()
         Pump(1500)
         Return frm
