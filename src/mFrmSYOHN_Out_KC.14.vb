@@ -332,8 +332,8 @@ Partial Public Class mFrmSYOHN_Out_KC
             Dim strFullPath As String = .mstrCSV_Write_File_Name
             Dim intFlg As Integer = .mintCSV_Write_Status
 
-            ' Status 0 chosen, 1 cancelled by the user, 2 the name does not end in .PDF, 9 an
-            ' error, as subＣＳＶ書出処理 reads them. The caller only goes on to print on 0.
+            ' Status 0 saved, 1 cancelled by the user, 9 an error, as subＣＳＶ書出処理 reads them;
+            ' anything else shows message 20. The caller only goes on to print on 0.
             If intFlg = 0 Then
                 '正常終了
                 With gobjCommDB
@@ -357,9 +357,11 @@ Partial Public Class mFrmSYOHN_Out_KC
                 End With
 
             Else
-                'ＰＤＦではないファイル名
-                Me.CntFP.mcntFPstrMsg = "ＰＤＦではありません。"
-                Me.CntFP.cntsubFP_Disp(5)
+                '印刷出来るデータがない
+                With gobjCommDB
+                    If (.FncGET_MSG(C_伝票番号, C_伝票番号)) Then Me.CntFP.mcntFPstrMsg = .mstrMsg_1
+                    Me.CntFP.cntsubFP_Disp(5)
+                End With
 
             End If
 

@@ -61,19 +61,13 @@ Public Class PrintTests
     End Sub
 
     <Fact>
-    Public Sub F7_cancelled_or_not_a_pdf_name_writes_nothing()
+    Public Sub F7_cancelled_writes_nothing()
         Dim frm = StartForm()
         Try
             SaveAs = Nothing
             PressKey(frm, 7)
             Assert.Equal("", gobjCommDB.mstrCSV_Write_File_Name)
             Assert.Equal("キャンセルされました。", Panel(frm).mcntFPstrMsg)
-            Dim file = Path.Combine(Path.GetTempPath(), "syohn_test.txt")
-            IO.File.Delete(file)
-            SaveAs = file
-            PressKey(frm, 7)
-            Assert.Equal("ＰＤＦではありません。", Panel(frm).mcntFPstrMsg)
-            Assert.False(IO.File.Exists(file))
             Assert.Equal(0, Panel(frm).mcntFPintPbar(0))   '印刷フォームは開かれていない
         Finally
             PressKey(frm, 1, 300)
