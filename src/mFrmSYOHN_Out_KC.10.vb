@@ -76,6 +76,8 @@ Partial Public Class mFrmSYOHN_Out_KC
 
     Private Sub lbl03店舗_Click(sender As Object, e As EventArgs) Handles lbl03店舗.Click
 
+        '店舗固定（入力不可）のときは検索しない
+        If txt03店舗From.Enabled = False Then Exit Sub
         '単項目用ファンクションキー表示処理（フォーカスのあるテキストボックス表示）
         intTag = 3
         ' Assigning ActiveControl moves focus into the box, which first raises LostFocus on the
@@ -87,6 +89,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     End Sub
     Private Sub lbl03店舗から_Click(sender As Object, e As EventArgs) Handles lbl03店舗から.Click
 
+        If txt03店舗To.Enabled = False Then Exit Sub
         '単項目用ファンクションキー表示処理（フォーカスのあるテキストボックス表示）
         intTag = 3
         ' The From and To labels of one item share the same intTag, and only the target box

@@ -603,7 +603,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         End If
 
         '関連チェック
-        If Me.txt06部門From.Text > Me.txt06部門To.Text Then
+        If Val(Me.txt06部門From.Text) > Val(Me.txt06部門To.Text) Then
             With gobjCommDB
                 If .FncGET_MSG(16, 16) = True Then
                     Me.CntFP.mcntFPstrMsg = .mstrMsg_1
@@ -865,7 +865,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         End If
 
         '関連チェック
-        If Me.txt08メーカーFrom.Text > Me.txt08メーカーTo.Text Then
+        If Val(Me.txt08メーカーFrom.Text) > Val(Me.txt08メーカーTo.Text) Then
             With gobjCommDB
                 If .FncGET_MSG(16, 16) = True Then
                     Me.CntFP.mcntFPstrMsg = .mstrMsg_1

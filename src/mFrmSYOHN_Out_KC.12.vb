@@ -55,11 +55,10 @@ Partial Public Class mFrmSYOHN_Out_KC
             End If
         End If
 ' The order check sits after LposEnd, so it still runs when the cancel flag or NnsErrValue skipped
-' the lookup. It compares the two texts as strings. That matches numeric order only when both
-' codes have the same number of characters.
+' the lookup. The codes are compared as numbers, so "9" and "10" are in order.
 LposEnd:
         'Fromより小さい値は入力さないようにする
-        If Me.txt09クラスFrom.Text > Me.txt09クラスTo.Text Then
+        If Val(Me.txt09クラスFrom.Text) > Val(Me.txt09クラスTo.Text) Then
             '入力誤り。コードは**=**以下を入力して下さい
             If gobjCommDB.FncGET_MSG(16, 16) Then
                 ' If the message cannot be fetched, the panel shows whatever mcntFPstrMsg already

@@ -211,9 +211,8 @@ Partial Public Class mFrmSYOHN_Out_KC
             End With
 
             ' Here the range check sits inside the If, so it is skipped when mblnChk_Cancel or
-            ' NnsErrValue is set. It also compares text, so values must have equal width to
-            ' order as numbers.
-            If txt16棚番号From.Text > txt16棚番号To.Text Then
+            ' NnsErrValue is set. The shelf numbers are compared as numbers.
+            If Val(txt16棚番号From.Text) > Val(txt16棚番号To.Text) Then
                 With gobjCommDB
                     If .FncGET_MSG(16, 16) Then
                         CntFP.mcntFPstrMsg = .mstrMsg_1

@@ -151,6 +151,8 @@ Partial Public Class mFrmSYOHN_Out_KC
             End If
 
             .ShowDialog()
+            '閉じた後は検索元の項目へフォーカスを戻す（次項目へ移るときの LostFocus で選択値をセットするため）
+            Me.ActiveControl.Focus()
             '検索後の各処理
             If .mblnOutFlag Then
                 mintHomeFlag = 1
