@@ -17,6 +17,19 @@ Namespace NnsTextBox
             End Get
         End Property
 
+        ''' <summary>Tab reaches KeyDown like Enter; both then move to the next box (Shift: the one before).</summary>
+        Protected Overrides Function IsInputKey(keyData As Keys) As Boolean
+            Return (keyData And Keys.KeyCode) = Keys.Tab OrElse MyBase.IsInputKey(keyData)
+        End Function
+
+        Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
+            MyBase.OnKeyDown(e)
+            If e.KeyCode = Keys.Tab OrElse e.KeyCode = Keys.Enter Then
+                e.SuppressKeyPress = True
+                FindForm()?.SelectNextControl(Me, Not e.Shift, True, True, True)
+            End If
+        End Sub
+
         Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
             If NnsMaxByte > 0 AndAlso Not Char.IsControl(e.KeyChar) Then
                 Dim rest As String = Text.Remove(SelectionStart, SelectionLength)

@@ -22,6 +22,7 @@ Namespace cntFkeyPanel86
 
         Public Sub New()
             Size = New Size(796, 99)
+            TabStop = False
             mlblMsg.SetBounds(4, 4, 560, 22)
             mlblMsg.ForeColor = Color.Blue
             mPbar.SetBounds(570, 4, 220, 20)

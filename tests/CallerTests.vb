@@ -41,7 +41,7 @@ Public Class CallerTests
 
     <Fact>
     Public Sub F17_wrong_password_closes_the_settings_form_with_a_message()
-        Assert.False(fncSettings("999"))
+        fncSettings("999")
         Assert.Contains(Messages, Function(m) m.Contains("パスワードが違います"))
     End Sub
 

@@ -166,11 +166,11 @@ Public Class EntryTests
     End Sub
 
     <Fact>
-    Public Sub Enter_copies_From_to_To_only_where_the_copy_flag_is_1()
+    Public Sub Enter_or_Tab_copies_From_to_To_only_where_the_copy_flag_is_1()
         Dim frm = StartForm()
         Try
             Ctl(Of TextBox)(frm, "txt16棚番号From").Text = "5"
-            Raise(Ctl(Of TextBox)(frm, "txt16棚番号From"), "OnKeyDown", New KeyEventArgs(Keys.Enter))
+            Raise(Ctl(Of TextBox)(frm, "txt16棚番号From"), "OnKeyDown", New KeyEventArgs(Keys.Tab))
             Assert.Equal("5", Ctl(Of TextBox)(frm, "txt16棚番号To").Text)
             Ctl(Of TextBox)(frm, "txt01日付From").Text = "2026/01/01"
             Raise(Ctl(Of TextBox)(frm, "txt01日付From"), "OnKeyDown", New KeyEventArgs(Keys.Enter))
