@@ -10,7 +10,7 @@ Namespace clsCommDB
         Public mobjcommDB As New mclsCommDB
         Public mintKAISYA As Integer
 
-        Protected MustOverride ReadOnly Property mstrSQL_Index As String
+        Protected Overridable ReadOnly Property mstrSQL_Index As String
 
         Public Function fncSQL_DataTable_Index_Get(ByVal dtb As DataTable) As Boolean
             Return mobjcommDB.fncSQL_Fill(mstrSQL_Index, dtb, New NpgsqlParameter("kaisya", mintKAISYA))
@@ -126,8 +126,6 @@ Namespace clsCommDB
     Namespace clsSYSTM
         Public Class mclsSYSTM
             Inherits clsMaster
-            Protected Overrides ReadOnly Property mstrSQL_Index As String = "SELECT KAISYA, MULTI_TAX FROM SYSTM WHERE KAISYA = @kaisya"
-
             Public Structure Data
                 Public mintKAISYA As Integer
                 Public mintMULTI_TAX As Integer
@@ -152,8 +150,6 @@ Namespace clsCommDB
     Namespace clsKMF
         Public Class mclsKMF
             Inherits clsMaster
-            Protected Overrides ReadOnly Property mstrSQL_Index As String = "SELECT CCD AS CD, NM FROM KMF WHERE KAISYA = @kaisya ORDER BY CCD"
-
             Public Structure Data
                 Public mintKAISYA As Integer
                 Public mlngCCD As Long
@@ -176,8 +172,6 @@ Namespace clsCommDB
     Namespace clsSYOHN_KC
         Public Class mclsSYOHN_KC
             Inherits clsMaster
-            Protected Overrides ReadOnly Property mstrSQL_Index As String = "SELECT CD, NM FROM SYOHN WHERE KAISYA = @kaisya AND DELDATE = 0 ORDER BY CD"
-
             Public Structure Data
                 Public mintKAISYA As Integer
                 Public mintTENPO As Integer
@@ -187,15 +181,14 @@ Namespace clsCommDB
 
             Public mudtSYOHN(0) As Data
             Public mDBTable As New DataTable
-            ''' <summary>0 以外なら商品は店舗を問わず読む。</summary>
+            ''' <summary>店舗ロック（0 以外なら商品は店舗 0 に置かれ、画面が店舗 0 で読む）。</summary>
             Public mintSyohnTenpoLock As Integer
 
             ''' <summary>商品（会社・店舗・コード）の名称を mudtSYOHN(0).mstrNM に読む。</summary>
             Public Function fnc商品_get() As Boolean
                 With mudtSYOHN(0)
-                    Dim drw As DataRow = fncRow_Get("SELECT NM FROM SYOHN WHERE KAISYA = @k AND (TENPO = @t OR @lock <> 0) AND CD = @c ORDER BY TENPO",
-                        New NpgsqlParameter("k", .mintKAISYA), New NpgsqlParameter("t", .mintTENPO),
-                        New NpgsqlParameter("lock", mintSyohnTenpoLock), New NpgsqlParameter("c", .mlngCD))
+                    Dim drw As DataRow = fncRow_Get("SELECT NM FROM SYOHN WHERE KAISYA = @k AND TENPO = @t AND CD = @c",
+                        New NpgsqlParameter("k", .mintKAISYA), New NpgsqlParameter("t", .mintTENPO), New NpgsqlParameter("c", .mlngCD))
                     If drw Is Nothing Then Return False
                     .mstrNM = drw("NM").ToString()
                 End With
