@@ -57,6 +57,7 @@ Public Class mFrmRptPrint
 
         If gintPrintType = 1 Then
             '画面表示：プレビューと頁送り・閉じるボタン
+            Me.KeyPreview = True     'Mono ではコントロールを加える前に立てないとキーがフォームへ来ない
             Dim pnl As New Panel With {.Dock = DockStyle.Top, .Height = 36}
             btn前頁.SetBounds(4, 4, 100, 28) : btn前頁.Text = "前頁(PgUp)"
             btn次頁.SetBounds(108, 4, 100, 28) : btn次頁.Text = "次頁(PgDn)"
@@ -66,7 +67,6 @@ Public Class mFrmRptPrint
             mPpc.Dock = DockStyle.Fill
             Me.Controls.Add(mPpc)
             Me.Controls.Add(pnl)
-            Me.KeyPreview = True
             Me.StartPosition = FormStartPosition.Manual
             Me.Bounds = Screen.PrimaryScreen.WorkingArea
             mPpc.Document = mDoc

@@ -299,7 +299,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                 Case C_商品
                     .mblnOutFlag = True                             'OutPutデータを設定するとTrue
                     .mlngOutCD = CLng(Me.dgvBody.CurrentRow.Cells(0).Value)               'ＣＤ
-                    .mstrOutNM = Me.dgvBody.CurrentRow.Cells(1).Value.ToString            '名前
+                    .mstrOutNM = CType(Me.dgvBody.CurrentRow.DataBoundItem, DataRowView)("NM").ToString '名前
                     If .mintInMode = 0 Then
                         .Close()
 

@@ -57,15 +57,7 @@ Namespace cntFkeyPanel86
         Public Sub cntsubFP_Disp(ByVal intMode As Integer)
             Select Case intMode
                 Case 1
-                    ' Shift shows the second page (F13 to F24).
-                    mintPage = If((Control.ModifierKeys And Keys.Shift) = Keys.Shift, 12, 0)
-                    For i As Integer = 1 To 12
-                        Dim n As Integer = mintPage + i
-                        mbtnKey(i).Text = mcntFPstrL_NAME(n) & vbCrLf & mcntFPstrB_NAME(n)
-                        mbtnKey(i).BackColor = mcntFPcolBColor(n)
-                        mbtnKey(i).ForeColor = mcntFPcolFColor(n)
-                        mbtnKey(i).Enabled = mcntFPintF_FUNC(n)
-                    Next
+                    subPage_Disp(0)
                 Case 5
                     mlblMsg.Text = mcntFPstrMsg
                 Case 6
@@ -73,6 +65,18 @@ Namespace cntFkeyPanel86
                     mPbar.Value = Math.Min(Math.Max(mcntFPintPbar(1), 0), mPbar.Maximum)
             End Select
             Refresh()
+        End Sub
+
+        ''' <summary>Draws the keys of a page: 0 is F1 to F12, 12 is F13 to F24.</summary>
+        Private Sub subPage_Disp(ByVal intPage As Integer)
+            mintPage = intPage
+            For i As Integer = 1 To 12
+                Dim n As Integer = mintPage + i
+                mbtnKey(i).Text = mcntFPstrL_NAME(n) & vbCrLf & mcntFPstrB_NAME(n)
+                mbtnKey(i).BackColor = mcntFPcolBColor(n)
+                mbtnKey(i).ForeColor = mcntFPcolFColor(n)
+                mbtnKey(i).Enabled = mcntFPintF_FUNC(n)
+            Next
         End Sub
 
         ''' <summary>Raises cntFkey_Down for key n (n + 12 while Shift is held) when that key is usable.</summary>
@@ -91,11 +95,12 @@ Namespace cntFkeyPanel86
             subKey_Raise(mintPage + CInt(CType(sender, Button).Tag))
         End Sub
 
-        ''' <summary>Shift on the form shows the second page of keys; the form redraws page 1 when Shift is let go.</summary>
+        ''' <summary>While Shift is held down on the form the second page of keys shows, and page 1 again when it is let go.</summary>
         Protected Overrides Sub OnParentChanged(e As EventArgs)
             MyBase.OnParentChanged(e)
             If TypeOf Parent Is Form Then
-                AddHandler Parent.KeyDown, Sub(s, k) If k.KeyCode = Keys.ShiftKey Then cntsubFP_Disp(1)
+                AddHandler Parent.KeyDown, Sub(s, k) If k.KeyCode = Keys.ShiftKey Then subPage_Disp(12)
+                AddHandler Parent.KeyUp, Sub(s, k) If k.KeyCode = Keys.ShiftKey Then subPage_Disp(0)
             End If
         End Sub
 

@@ -24,6 +24,7 @@ Public Class PrintTests
         Dim frm = StartForm()
         Try
             Dim dir = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+            Directory.CreateDirectory(dir)   'cups-pdf は最初の印刷で作る
             Dim before = Directory.GetFiles(dir, "*.pdf")
             PressKey(frm, 6)
             Dim pages = 0
