@@ -104,6 +104,8 @@ Public Class FrmSYOHN_Out_KC_設定
         gobjPassWord.ShowDialog()
         ' The designer starts the form disabled; once the password is in it is enabled, to be used or closed.
         Me.Enabled = True
+        ' Mono marks a window made while disabled as taking no keyboard input and keeps that mark: make it anew.
+        Me.RecreateHandle()
         'パスワードエラーの場合終了の旨のメッセージを出し、処理を終了
         If gobjPassWord.mintPassWord <> gintIniSuperPassWord Then
             MsgBox("パスワードが違います。処理を終了します。")

@@ -95,12 +95,16 @@ Namespace cntFkeyPanel86
             subKey_Raise(mintPage + CInt(CType(sender, Button).Tag))
         End Sub
 
-        ''' <summary>While Shift is held down on the form the second page of keys shows, and page 1 again when it is let go.</summary>
+        ''' <summary>
+        ''' While Shift is held down on the form the second page of keys shows, and page 1 again when it is let go
+        ''' or the form hands the keyboard to another window (Shift is then let go there).
+        ''' </summary>
         Protected Overrides Sub OnParentChanged(e As EventArgs)
             MyBase.OnParentChanged(e)
             If TypeOf Parent Is Form Then
                 AddHandler Parent.KeyDown, Sub(s, k) If k.KeyCode = Keys.ShiftKey Then subPage_Disp(12)
                 AddHandler Parent.KeyUp, Sub(s, k) If k.KeyCode = Keys.ShiftKey Then subPage_Disp(0)
+                AddHandler CType(Parent, Form).Deactivate, Sub() subPage_Disp(0)
             End If
         End Sub
 
