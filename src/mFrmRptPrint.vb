@@ -174,6 +174,11 @@ Public Class mFrmRptPrint
         e.HasMorePages = mint印刷頁 < mint頁数
     End Sub
 
+    ' Mono は画面表示の頁を作る間の印刷中ダイアログを閉じるとフォーカスをその中に残すため、キーが来るよう戻す
+    Private Sub mDoc_EndPrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles mDoc.EndPrint
+        If gintPrintType = 1 Then btn次頁.Focus()
+    End Sub
+
     ' 1 頁を A4 横 150dpi の画像に描く
     Private Function fnc頁画像(ByVal intPage As Integer) As Bitmap
         Dim bmp As New Bitmap(1754, 1241)

@@ -88,6 +88,8 @@ Namespace cntFkeyPanel86
         Private Sub subKey_Raise(ByVal n As Integer)
             If n >= 1 AndAlso n <= 24 AndAlso mcntFPintF_FUNC(0) AndAlso mcntFPintF_FUNC(n) Then
                 RaiseEvent cntFkey_Down(n)
+                ' Under Mono a form that showed a modal window gets no Deactivate, so the Shift page ends here
+                If Not IsDisposed AndAlso (Control.ModifierKeys And Keys.Shift) <> Keys.Shift Then subPage_Disp(0)
             End If
         End Sub
 
@@ -96,15 +98,13 @@ Namespace cntFkeyPanel86
         End Sub
 
         ''' <summary>
-        ''' While Shift is held down on the form the second page of keys shows, and page 1 again when it is let go
-        ''' or the form hands the keyboard to another window (Shift is then let go there).
+        ''' While Shift is held down on the form the second page of keys shows, and page 1 again when it is let go.
         ''' </summary>
         Protected Overrides Sub OnParentChanged(e As EventArgs)
             MyBase.OnParentChanged(e)
             If TypeOf Parent Is Form Then
                 AddHandler Parent.KeyDown, Sub(s, k) If k.KeyCode = Keys.ShiftKey Then subPage_Disp(12)
                 AddHandler Parent.KeyUp, Sub(s, k) If k.KeyCode = Keys.ShiftKey Then subPage_Disp(0)
-                AddHandler CType(Parent, Form).Deactivate, Sub() subPage_Disp(0)
             End If
         End Sub
 
