@@ -519,8 +519,8 @@ Partial Public Class mFrmSYOHN_Out_KC
             ReDim Preserve gstr帳票ヘッダ項目Data(i)
             gstr帳票ヘッダ項目Data(i) = strData(i)
 
-            ' The default for slot 110 is set inside the loop, so it applies only when the XML
-            ' supplies at least 111 columns. With fewer, slot 110 stays empty after the resize.
+            ' The default for slot 110 is set here when the XML supplies slot 110, and again
+            ' after the resize below when it supplies fewer columns.
             Select Case i
                 Case 110
                     If Trim(gstr帳票ヘッダ項目Data(110)) = "" Then
@@ -530,11 +530,14 @@ Partial Public Class mFrmSYOHN_Out_KC
 
         Next
 
-        ' The array is resized to exactly 122 slots (0 to 121). Slots 111 to 121 therefore exist
+        ' The array is resized to exactly 122 slots (0 to 121). Slots 110 to 121 therefore exist
         ' even when the XML lists fewer columns, and any columns past 121 are dropped. Trim of an
         ' unfilled slot yields "", so those slots receive the defaults below.
         ReDim Preserve gstr帳票ヘッダ項目Data(121)
 
+        If Trim(gstr帳票ヘッダ項目Data(110)) = "" Then
+            gstr帳票ヘッダ項目Data(110) = "免税区分"
+        End If
         If Trim(gstr帳票ヘッダ項目Data(111)) = "" Then
             gstr帳票ヘッダ項目Data(111) = "税１"
         End If
@@ -757,9 +760,9 @@ Partial Public Class mFrmSYOHN_Out_KC
             '時間Fromが未入力の場合、値を設定
             If txt02時間From.Text = "" Then
 
-                ' The first four characters of the start time are read as hhmm. For example,
-                ' 153000 gives 1530, which is shown below as "15:30".
-                lngI = CInt(Mid(gintSTART_Time, 1, 4))
+                ' The start time is padded to six digits and its first four are read as hhmm. For
+                ' example, 93000 gives 0930, which is shown below as "09:30".
+                lngI = CInt(Mid(Format(gintSTART_Time, "000000"), 1, 4))
 
                 txt02時間From.Text = Format(lngI, "00:00")
 

@@ -46,9 +46,9 @@ Partial Public Class mFrmSYOHN_Out_KC
             'フォーカスの移動
             If Me.txt02時間To.Text = "" Then
                 ' An empty To time is filled from the start time, and focus stays here. The first
-                ' four characters of gintSTART_Time are read as a number and laid out as hh:mm.
+                ' four characters of gintSTART_Time, padded to six digits, are laid out as hh:mm.
                 ' For example, "0830" becomes 830 and then "08:30".
-                Me.txt02時間To.Text = Format(CInt(Mid(gintSTART_Time, 1, 4)), "00:00")
+                Me.txt02時間To.Text = Format(CInt(Mid(Format(gintSTART_Time, "000000"), 1, 4)), "00:00")
                 Me.txt02時間To.Focus()
                 mblnERR_On = True
             End If
@@ -210,7 +210,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         End If
 
         '関連チェック
-        If Me.txt03店舗From.Text > Me.txt03店舗To.Text Then
+        If Val(Me.txt03店舗From.Text) > Val(Me.txt03店舗To.Text) Then
             ' If FncGET_MSG returns False, the earlier mcntFPstrMsg text is shown again. Focus
             ' then goes back to the To field.
             With gobjCommDB
@@ -343,7 +343,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         End If
 
         '関連チェック
-        If Me.txt04大分類From.Text > Me.txt04大分類To.Text Then
+        If Val(Me.txt04大分類From.Text) > Val(Me.txt04大分類To.Text) Then
             With gobjCommDB
                 If .FncGET_MSG(16, 16) = True Then
                     Me.CntFP.mcntFPstrMsg = .mstrMsg_1
@@ -474,7 +474,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         End If
 
         '関連チェック
-        If Me.txt05分類From.Text > Me.txt05分類To.Text Then
+        If Val(Me.txt05分類From.Text) > Val(Me.txt05分類To.Text) Then
             With gobjCommDB
                 If .FncGET_MSG(16, 16) = True Then
                     Me.CntFP.mcntFPstrMsg = .mstrMsg_1
@@ -734,7 +734,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         End If
 
         '関連チェック
-        If Me.txt07仕入From.Text > Me.txt07仕入To.Text Then
+        If Val(Me.txt07仕入From.Text) > Val(Me.txt07仕入To.Text) Then
             With gobjCommDB
                 If .FncGET_MSG(16, 16) = True Then
                     Me.CntFP.mcntFPstrMsg = .mstrMsg_1

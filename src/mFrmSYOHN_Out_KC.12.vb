@@ -256,7 +256,7 @@ LposEnd:
 LposEnd:
 
         'Fromより小さい値は入力さないようにする
-        If Me.txt10商品From.Text > Me.txt10商品To.Text Then
+        If Val(Me.txt10商品From.Text) > Val(Me.txt10商品To.Text) Then
             '入力誤り。コードは**=**以下を入力して下さい
             If gobjCommDB.FncGET_MSG(16, 16) Then
                 CntFP.mcntFPstrMsg = gobjCommDB.mstrMsg_1
@@ -356,7 +356,7 @@ LposEnd:
         End If
 LposEnd:
         'Fromより小さい値は入力さないようにする
-        If Me.txt11担当From.Text > Me.txt11担当To.Text Then
+        If Val(Me.txt11担当From.Text) > Val(Me.txt11担当To.Text) Then
             '入力誤り。コードは**=**以下を入力して下さい
             If gobjCommDB.FncGET_MSG(16, 16) Then
                 CntFP.mcntFPstrMsg = gobjCommDB.mstrMsg_1
@@ -471,7 +471,7 @@ LposEnd:
         End If
 LposEnd:
         'Fromより小さい値は入力さないようにする
-        If Me.txt12顧客From.Text > Me.txt12顧客To.Text Then
+        If Val(Me.txt12顧客From.Text) > Val(Me.txt12顧客To.Text) Then
             '入力誤り。コードは**=**以下を入力して下さい
             If gobjCommDB.FncGET_MSG(16, 16) Then
                 CntFP.mcntFPstrMsg = gobjCommDB.mstrMsg_1
@@ -531,7 +531,7 @@ LposEnd:
             mblnERR_On = True
         End If
         'Fromより小さい値は入力さないようにする
-        If Me.txt13客層From.Text > Me.txt13客層To.Text Then
+        If Val(Me.txt13客層From.Text) > Val(Me.txt13客層To.Text) Then
             '入力誤り。コードは**=**以下を入力して下さい
             If gobjCommDB.FncGET_MSG(16, 16) Then
                 CntFP.mcntFPstrMsg = gobjCommDB.mstrMsg_1
@@ -591,7 +591,7 @@ LposEnd:
             mblnERR_On = True
         End If
         'Fromより小さい値は入力さないようにする
-        If Me.txt14酒級From.Text > Me.txt14酒級To.Text Then
+        If Val(Me.txt14酒級From.Text) > Val(Me.txt14酒級To.Text) Then
             '入力誤り。コードは**=**以下を入力して下さい
             If gobjCommDB.FncGET_MSG(16, 16) Then
                 CntFP.mcntFPstrMsg = gobjCommDB.mstrMsg_1

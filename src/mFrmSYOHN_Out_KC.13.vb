@@ -108,10 +108,8 @@ Partial Public Class mFrmSYOHN_Out_KC
 
         ' This range check sits outside the If/ElseIf above. It therefore also runs after the
         ' mintHomeFlag branch, and when mblnChk_Cancel or NnsErrValue is set. The other To
-        ' handlers check only inside their If. The comparison is on text, not numbers. It
-        ' orders correctly only when both fields hold the same number of digits: "0005" <
-        ' "0010", but "5" > "10".
-        If txt15レジ番号From.Text > txt15レジ番号To.Text Then
+        ' handlers check only inside their If. The codes are compared as numbers, so "5" < "10".
+        If Val(txt15レジ番号From.Text) > Val(txt15レジ番号To.Text) Then
             With gobjCommDB
                 ' When FncGET_MSG returns False, mcntFPstrMsg keeps whatever it held before,
                 ' and cntsubFP_Disp(5) still runs with that value.
@@ -299,8 +297,8 @@ Partial Public Class mFrmSYOHN_Out_KC
 
             End With
 
-            ' Same textual order as the other checks; "001" < "010", but "1" > "010".
-            If txt17端末番号From.Text > txt17端末番号To.Text Then
+            ' Compared as numbers like the other checks, so "1" < "010".
+            If Val(txt17端末番号From.Text) > Val(txt17端末番号To.Text) Then
                 With gobjCommDB
                     If .FncGET_MSG(16, 16) Then
                         CntFP.mcntFPstrMsg = .mstrMsg_1
@@ -386,8 +384,8 @@ Partial Public Class mFrmSYOHN_Out_KC
 
             End With
 
-            ' Text comparison again; codes of equal width order as numbers, while "9" > "10".
-            If txt18区分From.Text > txt18区分To.Text Then
+            ' Compared as numbers, so "9" < "10".
+            If Val(txt18区分From.Text) > Val(txt18区分To.Text) Then
                 With gobjCommDB
                     If .FncGET_MSG(16, 16) Then
                         CntFP.mcntFPstrMsg = .mstrMsg_1
@@ -473,9 +471,8 @@ Partial Public Class mFrmSYOHN_Out_KC
 
             End With
 
-            ' Same rule: the From and To codes must have equal width for text order to match
-            ' numeric order.
-            If txt19振替区分From.Text > txt19振替区分To.Text Then
+            ' Same rule: compared as numbers, whatever the width of the codes.
+            If Val(txt19振替区分From.Text) > Val(txt19振替区分To.Text) Then
                 With gobjCommDB
                     If .FncGET_MSG(16, 16) Then
                         CntFP.mcntFPstrMsg = .mstrMsg_1
@@ -561,8 +558,8 @@ Partial Public Class mFrmSYOHN_Out_KC
 
             End With
 
-            ' Slip numbers compare as text, so "00099" < "00100" holds, but "99" > "100".
-            If txt20伝票番号From.Text > txt20伝票番号To.Text Then
+            ' Slip numbers compare as numbers, so "99" < "100".
+            If Val(txt20伝票番号From.Text) > Val(txt20伝票番号To.Text) Then
                 With gobjCommDB
                     If .FncGET_MSG(16, 16) Then
                         CntFP.mcntFPstrMsg = .mstrMsg_1
@@ -648,7 +645,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
             End With
 
-            If txt21特売From.Text > txt21特売To.Text Then
+            If Val(txt21特売From.Text) > Val(txt21特売To.Text) Then
                 With gobjCommDB
                     If .FncGET_MSG(16, 16) Then
                         CntFP.mcntFPstrMsg = .mstrMsg_1
@@ -734,7 +731,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
             End With
 
-            If txt22委託From.Text > txt22委託To.Text Then
+            If Val(txt22委託From.Text) > Val(txt22委託To.Text) Then
                 With gobjCommDB
                     If .FncGET_MSG(16, 16) Then
                         CntFP.mcntFPstrMsg = .mstrMsg_1
@@ -892,10 +889,9 @@ Partial Public Class mFrmSYOHN_Out_KC
         End If
 
         ' As with the register check, this runs outside the If/ElseIf. So it also follows the
-        ' mintHomeFlag branch and a set cancel or error flag. The comparison is textual, so it
-        ' relies on both store codes having the same width: "00100" < "00999", while "100" >
-        ' "0999".
-        If txt23移動先店舗From.Text > txt23移動先店舗To.Text Then
+        ' mintHomeFlag branch and a set cancel or error flag. The store codes are compared as
+        ' numbers, so "100" < "0999".
+        If Val(txt23移動先店舗From.Text) > Val(txt23移動先店舗To.Text) Then
             With gobjCommDB
                 If .FncGET_MSG(16, 16) Then
                     CntFP.mcntFPstrMsg = .mstrMsg_1

@@ -223,8 +223,8 @@ Partial Public Class mFrmSYOHN_Out_KC
 
             End If
 
-            ' Both sides are compared as text, the same as the date boxes.
-            If (txt29ダミー2From.Text > txt29ダミー2To.Text) Then
+            ' Both sides are compared as numbers, like the other code boxes.
+            If (Val(txt29ダミー2From.Text) > Val(txt29ダミー2To.Text)) Then
                 With gobjCommDB
                     If .FncGET_MSG(16, 16) Then
                         Me.CntFP.mcntFPstrMsg = .mstrMsg_1
@@ -286,7 +286,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
             End If
 
-            If (txt30ダミー3From.Text > txt30ダミー3To.Text) Then
+            If (Val(txt30ダミー3From.Text) > Val(txt30ダミー3To.Text)) Then
                 With gobjCommDB
                     If .FncGET_MSG(16, 16) Then
                         Me.CntFP.mcntFPstrMsg = .mstrMsg_1
@@ -404,12 +404,14 @@ Partial Public Class mFrmSYOHN_Out_KC
             ' gintPrintType tells the print form what to do: 1 screen print, 2 all pages, 3 PDF.
             gintPrintType = 1
             frmRptPrint.ShowDialog()
+            frmRptPrint.Dispose()
             frmRptPrint = Nothing
 
             '全ページ印刷〔F06〕
         ElseIf e = 6 Then
             gintPrintType = 2
             frmRptPrint.ShowDialog()
+            frmRptPrint.Dispose()
             frmRptPrint = Nothing
             'PDF出力〔F07〕
         ElseIf e = 7 Then
@@ -422,6 +424,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             If intRetCode = 0 Then
                 gintPrintType = 3
                 frmRptPrint.ShowDialog()
+                frmRptPrint.Dispose()
                 frmRptPrint = Nothing
             End If
 
@@ -449,13 +452,14 @@ Partial Public Class mFrmSYOHN_Out_KC
 #Region "抽出条件コンボボックス編集処理"
     Private Sub subCbo09クラス_FT_Set()
         With Me.cbo09クラス_F
-            ' Both combos are bound to the same DataTable in the same BindingContext, so they
-            ' share one current row.
+            ' Both combos are bound to the same DataTable; the To combo has its own
+            ' BindingContext, so each keeps its own current row.
             .DataSource = gdtbClass
             .DisplayMember = "NM"
         End With
 
         With Me.cbo09クラス_T
+            .BindingContext = New BindingContext
             .DataSource = gdtbClass
             .DisplayMember = "NM"
         End With
@@ -580,10 +584,11 @@ Partial Public Class mFrmSYOHN_Out_KC
 
         '店舗コンボボックスにデータを設定
         If gudt項目Data(3).mintFlag = 1 Then
-            ' From and To share one table, so they also share one current position, as with the
-            ' class combos.
+            ' From and To share one table; the To combo's own BindingContext gives it its own
+            ' current position, as with the class combos.
             Me.cbo03店舗_F.DataSource = gdtbTenpo
             Me.cbo03店舗_F.DisplayMember = "NM"
+            Me.cbo03店舗_T.BindingContext = New BindingContext
             Me.cbo03店舗_T.DataSource = gdtbTenpo
             Me.cbo03店舗_T.DisplayMember = "NM"
         End If
@@ -592,6 +597,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         If gudt項目Data(4).mintFlag = 1 Then
             Me.cbo04大分類_F.DataSource = gdtbDbnri
             Me.cbo04大分類_F.DisplayMember = "NM"
+            Me.cbo04大分類_T.BindingContext = New BindingContext
             Me.cbo04大分類_T.DataSource = gdtbDbnri
             Me.cbo04大分類_T.DisplayMember = "NM"
         End If
@@ -600,6 +606,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         If gudt項目Data(5).mintFlag = 1 Then
             Me.cbo05分類_F.DataSource = gdtbBunri
             Me.cbo05分類_F.DisplayMember = "NM"
+            Me.cbo05分類_T.BindingContext = New BindingContext
             Me.cbo05分類_T.DataSource = gdtbBunri
             Me.cbo05分類_T.DisplayMember = "NM"
         End If
@@ -608,6 +615,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         If gudt項目Data(6).mintFlag = 1 Then
             Me.cbo06部門_F.DataSource = gdtbBumon
             Me.cbo06部門_F.DisplayMember = "NM"
+            Me.cbo06部門_T.BindingContext = New BindingContext
             Me.cbo06部門_T.DataSource = gdtbBumon
             Me.cbo06部門_T.DisplayMember = "NM"
         End If
@@ -616,6 +624,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         If gudt項目Data(7).mintFlag = 1 Then
             Me.cbo07仕入_F.DataSource = gdtbSiire
             Me.cbo07仕入_F.DisplayMember = "NM"
+            Me.cbo07仕入_T.BindingContext = New BindingContext
             Me.cbo07仕入_T.DataSource = gdtbSiire
             Me.cbo07仕入_T.DisplayMember = "NM"
         End If
@@ -624,6 +633,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         If gudt項目Data(8).mintFlag = 1 Then
             Me.cbo08メーカー_F.DataSource = gdtbMaker
             Me.cbo08メーカー_F.DisplayMember = "NM"
+            Me.cbo08メーカー_T.BindingContext = New BindingContext
             Me.cbo08メーカー_T.DataSource = gdtbMaker
             Me.cbo08メーカー_T.DisplayMember = "NM"
         End If
@@ -632,6 +642,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         If gudt項目Data(9).mintFlag = 1 Then
             Me.cbo09クラス_F.DataSource = gdtbClass
             Me.cbo09クラス_F.DisplayMember = "NM"
+            Me.cbo09クラス_T.BindingContext = New BindingContext
             Me.cbo09クラス_T.DataSource = gdtbClass
             Me.cbo09クラス_T.DisplayMember = "NM"
         End If

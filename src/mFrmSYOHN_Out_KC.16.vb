@@ -8,9 +8,8 @@ Partial Public Class mFrmSYOHN_Out_KC
 #Region "メーカーコンボボックス処理"
     ''' <summary>
     ''' Both maker lists show the NM column of one table, and the commit handlers read its CD
-    ''' column. Both are bound to one data source on one form, so they share one binding position.
-    ''' Picking in one list also changes the entry the other list shows, but only the picked side's
-    ''' code box and label are filled.
+    ''' column. The To list has its own BindingContext, so each list keeps its own position and
+    ''' picking in one fills only its own side's code box and label.
     ''' </summary>
     Private Sub subCbo08メーカー_FT_Set()
         With cbo08メーカー_F
@@ -18,6 +17,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             .DisplayMember = "NM"
         End With
         With cbo08メーカー_T
+            .BindingContext = New BindingContext
             .DataSource = gdtbMaker
             .DisplayMember = "NM"
         End With
@@ -114,7 +114,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 #End Region
 #Region "仕入コンボボックス処理"
     ''' <summary>
-    ''' Same pattern as the maker lists: both supplier lists share the table and its binding
+    ''' Same pattern as the maker lists: both supplier lists share the table, each with its own
     ''' position, and NM is shown while CD is read on commit.
     ''' </summary>
     Private Sub subCbo07仕入_FT_Set()
@@ -123,6 +123,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             .DisplayMember = "NM"
         End With
         With cbo07仕入_T
+            .BindingContext = New BindingContext
             .DataSource = gdtbSiire
             .DisplayMember = "NM"
         End With
@@ -211,6 +212,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             .DisplayMember = "NM"
         End With
         With cbo05分類_T
+            .BindingContext = New BindingContext
             .DataSource = gdtbBunri
             .DisplayMember = "NM"
         End With
@@ -294,6 +296,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             .DisplayMember = "NM"
         End With
         With cbo04大分類_T
+            .BindingContext = New BindingContext
             .DataSource = gdtbDbnri
             .DisplayMember = "NM"
         End With
@@ -378,6 +381,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             .DisplayMember = "NM"
         End With
         With cbo03店舗_T
+            .BindingContext = New BindingContext
             .DataSource = gdtbTenpo
             .DisplayMember = "NM"
         End With

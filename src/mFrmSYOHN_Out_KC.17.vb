@@ -10,9 +10,9 @@ Partial Public Class mFrmSYOHN_Out_KC
 
         '(検索 FROM)
         txt01日付From.Text = Format(gudt項目Data(1).mlngInitFrom, "0000/00/00") '日付
-        ' The first four digits of the start time become hours and minutes, e.g. 143015 gives
-        ' "1430", which formats as "14:30". Time From and To always start equal.
-        txt02時間From.Text = Format(CInt(Mid(gintSTART_Time, 1, 4)), "00:00") '時刻
+        ' The first four digits of the start time, padded to six, become hours and minutes, e.g.
+        ' 93015 gives "0930", which formats as "09:30". Time From and To always start equal.
+        txt02時間From.Text = Format(CInt(Mid(Format(gintSTART_Time, "000000"), 1, 4)), "00:00") '時刻
         ' A value of 0 means the caller passed no store. Any other value is taken as the store
         ' picked on the store selection screen and always overrides the start-up store.
         If mintInTenpo = 0 Then '店舗未指定時
@@ -94,7 +94,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
         '(検索 TO)
         txt01日付To.Text = Format(gudt項目Data(1).mlngInitTo, "0000/00/00") '日付
-        txt02時間To.Text = Format(CInt(Mid(gintSTART_Time, 1, 4)), "00:00") '時刻
+        txt02時間To.Text = Format(CInt(Mid(Format(gintSTART_Time, "000000"), 1, 4)), "00:00") '時刻
         ' Only 99999 falls back to the item's initial To value here. Any other start-up store
         ' value, including 0, is shown as the upper bound as it stands.
         If gintIni店舗 = 99999 Then

@@ -217,8 +217,8 @@ Partial Public Class mFrmSYOHN_Out_KC
 
                             txt02時間From.NnsMaxByte = .mintNnsMaxByte 'CertNumberについて最大バイト数を設定'2013/02/07
                             txt02時間To.NnsMaxByte = .mintNnsMaxByte 'CertNumberについて最大バイト数を設定'2013/02/07
-                            txt02時間From.NnsMaxByte = .mintNnsMaxByte
-                            txt02時間To.NnsMaxByte = .mintNnsMaxByte
+                            txt02時間From.MaxLength = .mintNnsMaxByte
+                            txt02時間To.MaxLength = .mintNnsMaxByte
                             txt02時間From.Tag = 2
                             txt02時間To.Tag = 2
 
@@ -377,6 +377,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                             txt04大分類To.Left = .mintPosX + C_Left_ToTx
                             cbo04大分類_T.Left = .mintPosX + C_Left_ToCm
                             lbl04大分類NmTo.Left = .mintPosX + C_Left_ToNm
+                            lbl04大分類Note.Left = .mintPosX + C_Left_FrTx
                             'Ｙ軸設定
                             lbl04大分類.Top = .mintPosY
                             txt04大分類From.Top = .mintPosY
@@ -557,6 +558,8 @@ Partial Public Class mFrmSYOHN_Out_KC
 
                                 txt05分類To.Visible = False
                                 txt05分類To.Enabled = False
+                                cbo05分類_T.Visible = False
+                                cbo05分類_T.Enabled = False
                                 lbl05分類NmTo.Visible = False
                                 lbl05分類NmTo.Enabled = False
                             End If
@@ -876,6 +879,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                                 lbl08メーカーNmFrom.Enabled = False
                                 lbl08メーカーから.Visible = False
                                 txt08メーカーTo.Visible = False
+                                cbo08メーカー_T.Visible = False
                                 lbl08メーカーNmTo.Visible = False
                                 lbl08メーカーNmTo.Enabled = False
 
@@ -2748,7 +2752,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                             txt30ダミー3From.MaxLength = .mintNnsMaxByte
                             txt30ダミー3To.MaxLength = .mintNnsMaxByte
                             txt30ダミー3From.Tag = C_ダミー3
-                            txt30ダミー3From.Tag = C_ダミー3
+                            txt30ダミー3To.Tag = C_ダミー3
 
                             If intStartLine > txt30ダミー3From.Top Then
                                 intStartLine = txt30ダミー3From.Top

@@ -15,6 +15,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             .DisplayMember = "NM"
         End With
         With cbo06部門_T
+            .BindingContext = New BindingContext
             .DataSource = gdtbBumon
             .DisplayMember = "NM"
         End With

@@ -392,7 +392,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
 
         '店舗変数にセット
-        gintTenpo = CInt(txt03店舗From.Text)
+        gintTenpo = CInt(Val(txt03店舗From.Text))
 
         'ダミー1
         gstrlbl11 = ""

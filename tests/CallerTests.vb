@@ -92,8 +92,10 @@ Public Class CallerTests
             txtFrom.Text = "120"
             txtName.Text = "チョコ"
             Ctl(Of RadioButton)(frm, "rbn1_2").Checked = True
+            gintSTART_Time = 93015
             PressKey(frm, 3)
             Assert.Equal("0", txtFrom.Text)
+            Assert.Equal("09:30", Ctl(Of TextBox)(frm, "txt02時間From").Text)
             Assert.Equal("", txtName.Text)
             Assert.True(Ctl(Of RadioButton)(frm, "rbn1_1").Checked)
         Finally

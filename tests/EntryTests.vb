@@ -76,6 +76,12 @@ Public Class EntryTests
             TypeAndLeave(Ctl(Of TextBox)(frm, "txt16棚番号To"), "10", Ctl(Of TextBox)(frm, "txt28ダミー1From"))
             Assert.Equal("", Ctl(Of cntFkeyPanel86.cntFkeyPanel86)(frm, "CntFP").mcntFPstrMsg)
             Assert.Equal("txt28ダミー1From", frm.ActiveControl.Name)
+            ' A store row with a To box, as an XML with its To flag on lays it out.
+            Ctl(Of TextBox)(frm, "txt03店舗To").Visible = True
+            Ctl(Of TextBox)(frm, "txt03店舗From").Text = "2"
+            TypeAndLeave(Ctl(Of TextBox)(frm, "txt03店舗To"), "10", Ctl(Of TextBox)(frm, "txt06部門From"))
+            Assert.Equal("", Ctl(Of cntFkeyPanel86.cntFkeyPanel86)(frm, "CntFP").mcntFPstrMsg)
+            Assert.Equal("txt06部門From", frm.ActiveControl.Name)
         Finally
             PressKey(frm, 1, 300)
         End Try
@@ -123,6 +129,7 @@ Public Class EntryTests
             Dim cbo = Ctl(Of ComboBox)(frm, "cbo06部門_T")
             Dim box = Ctl(Of TextBox)(frm, "txt06部門To")
             Dim intWidth = cbo.Width
+            Dim intFrom = Ctl(Of ComboBox)(frm, "cbo06部門_F").SelectedIndex
             Assert.Equal(3, cbo.Items.Count)
             cbo.DroppedDown = True : Pump(300)
             Assert.Equal(box.Left, cbo.Left)
@@ -131,6 +138,7 @@ Public Class EntryTests
             cbo.DroppedDown = False : Pump(300)
             Assert.Equal("120", box.Text)
             Assert.Equal("飲料", Ctl(Of Label)(frm, "lbl06部門NmTo").Text)
+            Assert.Equal(intFrom, Ctl(Of ComboBox)(frm, "cbo06部門_F").SelectedIndex)
             Assert.Equal(intWidth, cbo.Width)
             Assert.Equal("txt08メーカーFrom", frm.ActiveControl.Name)
         Finally
