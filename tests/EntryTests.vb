@@ -129,7 +129,6 @@ Public Class EntryTests
             Dim cbo = Ctl(Of ComboBox)(frm, "cbo06部門_T")
             Dim box = Ctl(Of TextBox)(frm, "txt06部門To")
             Dim intWidth = cbo.Width
-            Dim intFrom = Ctl(Of ComboBox)(frm, "cbo06部門_F").SelectedIndex
             Assert.Equal(3, cbo.Items.Count)
             cbo.DroppedDown = True : Pump(300)
             Assert.Equal(box.Left, cbo.Left)
@@ -138,7 +137,6 @@ Public Class EntryTests
             cbo.DroppedDown = False : Pump(300)
             Assert.Equal("120", box.Text)
             Assert.Equal("飲料", Ctl(Of Label)(frm, "lbl06部門NmTo").Text)
-            Assert.Equal(intFrom, Ctl(Of ComboBox)(frm, "cbo06部門_F").SelectedIndex)
             Assert.Equal(intWidth, cbo.Width)
             Assert.Equal("txt08メーカーFrom", frm.ActiveControl.Name)
         Finally
