@@ -1,5 +1,26 @@
+Imports GrapeCity.ActiveReports.Document.Section
+Imports GrapeCity.ActiveReports.SectionReportModel
+Imports GrapeCity.ActiveReports.Viewer.Win
+
 Partial Class mFrmSYOHN_Out_KC
     Inherits System.Windows.Forms.Form
+
+#Region " Windows フォーム デザイナで生成されたコード "
+
+    Private WithEvents txt03店舗From As NnsTextBox.NnsTextBox
+    Private WithEvents txt03店舗To As NnsTextBox.NnsTextBox
+    Private WithEvents txt06部門From As NnsTextBox.NnsTextBox
+    Private WithEvents txt06部門To As NnsTextBox.NnsTextBox
+    Private WithEvents txt08メーカーFrom As NnsTextBox.NnsTextBox
+    Private WithEvents txt08メーカーTo As NnsTextBox.NnsTextBox
+    Private WithEvents txt09クラスFrom As NnsTextBox.NnsTextBox
+    Private WithEvents txt09クラスTo As NnsTextBox.NnsTextBox
+    Private WithEvents txt04大分類From As NnsTextBox.NnsTextBox
+    Private WithEvents txt04大分類To As NnsTextBox.NnsTextBox
+    Private WithEvents txt05分類From As NnsTextBox.NnsTextBox
+    Private WithEvents txt05分類To As NnsTextBox.NnsTextBox
+
+#End Region
 
 #Region " Windows フォーム デザイナで必要です。 "
 
@@ -69,6 +90,137 @@ Partial Class mFrmSYOHN_Out_KC
     Friend WithEvents lbl06部門NmTo As System.Windows.Forms.Label
     Friend WithEvents lbl08メーカー As System.Windows.Forms.Label
     Friend WithEvents lbl08メーカーNmFrom As System.Windows.Forms.Label
+    Friend WithEvents lbl08メーカーから As Label
+    Friend WithEvents lbl08メーカーNmTo As Label
+    Friend WithEvents lbl09クラス As Label
+    Friend WithEvents lbl09クラスNmFrom As Label
+    Friend WithEvents lbl09クラスから As Label
+    Friend WithEvents lbl09クラスNmTo As Label
+    Friend WithEvents lbl01日付 As Label
+    Friend WithEvents lbl01日付から As Label
+    Friend WithEvents lbl01日付NmTo As Label
+    Friend WithEvents lbl01日付NmFrom As Label
+    Friend WithEvents lbl05分類 As Label
+    Friend WithEvents lbl05分類から As Label
+    Friend WithEvents lbl05分類NmFrom As Label
+    Friend WithEvents lbl05分類NmTo As Label
+    Friend WithEvents lbl04大分類 As Label
+    Friend WithEvents lbl04大分類から As Label
+    Friend WithEvents lbl02時間 As Label
+    Friend WithEvents lbl02時間から As Label
+    Friend WithEvents lbl02時間NmFrom As Label
+    Friend WithEvents lbl02時間NmTo As Label
+    Friend WithEvents lbl10商品 As Label
+    Private WithEvents txt10商品From As NnsTextBox.NnsTextBox
+    Private WithEvents txt10商品To As NnsTextBox.NnsTextBox
+    Friend WithEvents lbl10商品から As Label
+    Friend WithEvents lbl10商品NmFrom As Label
+    Friend WithEvents lbl10商品NmTo As Label
+    Friend WithEvents lbl07仕入 As Label
+    Private WithEvents txt07仕入From As NnsTextBox.NnsTextBox
+    Private WithEvents txt07仕入To As NnsTextBox.NnsTextBox
+    Friend WithEvents lbl07仕入から As Label
+    Friend WithEvents lbl07仕入NmFrom As Label
+    Friend WithEvents lbl07仕入NmTo As Label
+    Friend WithEvents lbl30ダミー3 As Label
+    Private WithEvents txt30ダミー3From As NnsTextBox.NnsTextBox
+    Private WithEvents txt29ダミー2From As NnsTextBox.NnsTextBox
+    Friend WithEvents lbl29ダミー2NmFrom As Label
+    Friend WithEvents lbl27発注日付 As Label
+    Friend WithEvents lbl25伝票日付 As Label
+    Friend WithEvents lbl24年月 As Label
+    Friend WithEvents lbl22委託 As Label
+    Friend WithEvents lbl28ダミー1NmFrom As Label
+    Private WithEvents txt28ダミー1From As NnsTextBox.NnsTextBox
+    Friend WithEvents lbl21特売 As Label
+    Friend WithEvents lbl16棚番号 As Label
+    Friend WithEvents lbl26入荷日付NmFrom As Label
+    Friend WithEvents lbl30ダミー3NmFrom As Label
+    Private WithEvents txt30ダミー3To As NnsTextBox.NnsTextBox
+    Private WithEvents txt29ダミー2To As NnsTextBox.NnsTextBox
+    Private WithEvents txt28ダミー1To As NnsTextBox.NnsTextBox
+    Friend WithEvents lbl13客層 As Label
+    Friend WithEvents lbl30ダミー3NmTo As Label
+    Friend WithEvents lbl29ダミー2NmTo As Label
+    Friend WithEvents lbl27発注日付から As Label
+    Friend WithEvents lbl28ダミー1NmTo As Label
+    Friend WithEvents lbl12顧客 As Label
+    Friend WithEvents lbl11担当 As Label
+    Private WithEvents txt22委託From As NnsTextBox.NnsTextBox
+    Friend WithEvents lbl22委託NmFrom As Label
+    Friend WithEvents lbl18区分NmFrom As Label
+    Friend WithEvents lbl16棚番号NmFrom As Label
+    Friend WithEvents lbl15レジ番号NmFrom As Label
+    Friend WithEvents lbl14酒級NmFrom As Label
+    Friend WithEvents lbl13客層NmFrom As Label
+    Friend WithEvents lbl12顧客NmFrom As Label
+    Friend WithEvents lbl11担当NmFrom As Label
+    Private WithEvents txt19振替区分From As NnsTextBox.NnsTextBox
+    Private WithEvents txt16棚番号From As NnsTextBox.NnsTextBox
+    Friend WithEvents lbl30ダミー3から As System.Windows.Forms.Label
+    Friend WithEvents lbl29ダミー2から As System.Windows.Forms.Label
+    Friend WithEvents lbl28ダミー1から As System.Windows.Forms.Label
+    Friend WithEvents lbl27発注日付NmTo As System.Windows.Forms.Label
+    Friend WithEvents lbl26入荷日付から As System.Windows.Forms.Label
+    Friend WithEvents lbl25伝票日付から As System.Windows.Forms.Label
+    Friend WithEvents lbl22委託から As System.Windows.Forms.Label
+    Friend WithEvents lbl24年月から As System.Windows.Forms.Label
+    Friend WithEvents lbl18区分から As System.Windows.Forms.Label
+    Friend WithEvents lbl15レジ番号から As System.Windows.Forms.Label
+    Friend WithEvents lbl17端末番号から As System.Windows.Forms.Label
+    Friend WithEvents lbl16棚番号から As System.Windows.Forms.Label
+    Friend WithEvents lbl14酒級から As System.Windows.Forms.Label
+    Friend WithEvents lbl13客層から As System.Windows.Forms.Label
+    Friend WithEvents lbl12顧客から As System.Windows.Forms.Label
+    Friend WithEvents lbl11担当から As System.Windows.Forms.Label
+    Private WithEvents txt25伝票日付To As NnsTextBox.NnsTextBox
+    Friend WithEvents lbl25伝票日付NmTo As System.Windows.Forms.Label
+    Friend WithEvents lbl20伝票番号 As System.Windows.Forms.Label
+    Private WithEvents txt24年月To As NnsTextBox.NnsTextBox
+    Friend WithEvents lbl24年月NmTo As System.Windows.Forms.Label
+    Private WithEvents txt22委託To As NnsTextBox.NnsTextBox
+    Friend WithEvents lbl22委託NmTo As System.Windows.Forms.Label
+    Friend WithEvents lbl18区分 As System.Windows.Forms.Label
+    Private WithEvents txt18区分To As NnsTextBox.NnsTextBox
+    Private WithEvents txt15レジ番号To As NnsTextBox.NnsTextBox
+    Private WithEvents txt17端末番号To As NnsTextBox.NnsTextBox
+    Friend WithEvents lbl14酒級 As System.Windows.Forms.Label
+    Private WithEvents txt16棚番号To As NnsTextBox.NnsTextBox
+    Private WithEvents txt14酒級To As NnsTextBox.NnsTextBox
+    Private WithEvents txt13客層To As NnsTextBox.NnsTextBox
+    Private WithEvents txt12顧客To As NnsTextBox.NnsTextBox
+    Private WithEvents txt11担当To As NnsTextBox.NnsTextBox
+    Friend WithEvents lbl19振替区分NmTo As System.Windows.Forms.Label
+    Friend WithEvents lbl18区分NmTo As System.Windows.Forms.Label
+    Friend WithEvents lbl19振替区分NmFrom As System.Windows.Forms.Label
+    Friend WithEvents lbl17端末番号NmTo As System.Windows.Forms.Label
+    Friend WithEvents lbl15レジ番号 As System.Windows.Forms.Label
+    Friend WithEvents lbl16棚番号NmTo As System.Windows.Forms.Label
+    Friend WithEvents lbl15レジ番号NmTo As System.Windows.Forms.Label
+    Friend WithEvents lbl14酒級NmTo As System.Windows.Forms.Label
+    Friend WithEvents lbl13客層NmTo As System.Windows.Forms.Label
+    Friend WithEvents lbl12顧客NmTo As System.Windows.Forms.Label
+    Private WithEvents txt19振替区分To As NnsTextBox.NnsTextBox
+    Friend WithEvents lbl26入荷日付 As System.Windows.Forms.Label
+    Private WithEvents txt21特売From As NnsTextBox.NnsTextBox
+    Friend WithEvents lbl20伝票番号から As System.Windows.Forms.Label
+    Friend WithEvents lbl19振替区分から As System.Windows.Forms.Label
+    Friend WithEvents lbl21特売NmFrom As System.Windows.Forms.Label
+    Friend WithEvents lbl21特売から As System.Windows.Forms.Label
+    Private WithEvents txt21特売To As NnsTextBox.NnsTextBox
+    Friend WithEvents lbl21特売NmTo As System.Windows.Forms.Label
+    Friend WithEvents lbl23移動先店舗 As System.Windows.Forms.Label
+    Private WithEvents txt23移動先店舗From As NnsTextBox.NnsTextBox
+    Friend WithEvents lbl23移動先店舗NmFrom As System.Windows.Forms.Label
+    Friend WithEvents lbl23移動先店舗から As System.Windows.Forms.Label
+    Private WithEvents txt23移動先店舗To As NnsTextBox.NnsTextBox
+    Friend WithEvents lbl23移動先店舗NmTo As System.Windows.Forms.Label
+    Friend WithEvents lbl17端末番号 As System.Windows.Forms.Label
+    Friend WithEvents lbl19振替区分 As System.Windows.Forms.Label
+    Private WithEvents txt26入荷日付To As NnsTextBox.NnsTextBox
+    Friend WithEvents lbl26入荷日付NmTo As System.Windows.Forms.Label
+    Friend WithEvents lbl11担当NmTo As System.Windows.Forms.Label
+    Private WithEvents txt01日付From As NnsTextBox.NnsTextBox
 
     'メモ: 以下のプロシージャは Windows フォーム デザイナで必要です。
     '条件行の各項目は pnlHead 内に非表示で作成し、位置・表示・Tag・TabIndex は sub画面項目セット処理 でXMLより設定する。
