@@ -583,7 +583,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Public Sub subコンボボックスデータ設定()
 
         '店舗コンボボックスにデータを設定
-        If gudt項目Data(3).mintFlag = 1 Then
+        If gudt項目Data(C_店舗).mintFlag = 1 Then
             ' From and To share one table; the To combo's own BindingContext gives it its own
             ' current position, as with the class combos.
             Me.cbo03店舗_F.DataSource = gdtbTenpo
@@ -594,7 +594,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         End If
 
         '大分類コンボボックスにデータを設定
-        If gudt項目Data(4).mintFlag = 1 Then
+        If gudt項目Data(C_大分類).mintFlag = 1 Then
             Me.cbo04大分類_F.DataSource = gdtbDbnri
             Me.cbo04大分類_F.DisplayMember = "NM"
             Me.cbo04大分類_T.BindingContext = New BindingContext
@@ -603,7 +603,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         End If
 
         '分類コンボボックスにデータを設定
-        If gudt項目Data(5).mintFlag = 1 Then
+        If gudt項目Data(C_分類).mintFlag = 1 Then
             Me.cbo05分類_F.DataSource = gdtbBunri
             Me.cbo05分類_F.DisplayMember = "NM"
             Me.cbo05分類_T.BindingContext = New BindingContext
@@ -612,7 +612,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         End If
 
         '部門コンボボックスにデータを設定
-        If gudt項目Data(6).mintFlag = 1 Then
+        If gudt項目Data(C_部門).mintFlag = 1 Then
             Me.cbo06部門_F.DataSource = gdtbBumon
             Me.cbo06部門_F.DisplayMember = "NM"
             Me.cbo06部門_T.BindingContext = New BindingContext
@@ -621,7 +621,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         End If
 
         '仕入コンボボックスにデータを設定
-        If gudt項目Data(7).mintFlag = 1 Then
+        If gudt項目Data(C_仕入).mintFlag = 1 Then
             Me.cbo07仕入_F.DataSource = gdtbSiire
             Me.cbo07仕入_F.DisplayMember = "NM"
             Me.cbo07仕入_T.BindingContext = New BindingContext
@@ -630,7 +630,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         End If
 
         'メーカーコンボボックスにデータを設定
-        If gudt項目Data(8).mintFlag = 1 Then
+        If gudt項目Data(C_メーカー).mintFlag = 1 Then
             Me.cbo08メーカー_F.DataSource = gdtbMaker
             Me.cbo08メーカー_F.DisplayMember = "NM"
             Me.cbo08メーカー_T.BindingContext = New BindingContext
@@ -639,7 +639,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         End If
 
         'クラスコンボボックスにデータを設定
-        If gudt項目Data(9).mintFlag = 1 Then
+        If gudt項目Data(C_クラス).mintFlag = 1 Then
             Me.cbo09クラス_F.DataSource = gdtbClass
             Me.cbo09クラス_F.DisplayMember = "NM"
             Me.cbo09クラス_T.BindingContext = New BindingContext

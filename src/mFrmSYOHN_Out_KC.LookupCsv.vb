@@ -83,8 +83,8 @@ Partial Public Class mFrmSYOHN_Out_KC
                     ' For store and product lookups the range is only set when item 3 has mintFlag
                     ' = 1. mblnInCond1_Flag and the label are not set here, so the dialog keeps
                     ' whatever it already held for them.
-                    If gudt項目Data(3).mintFlag = 1 Then
-                        If gudt項目Data(3).mintToTxtFlag = 1 Then '「From」項目
+                    If gudt項目Data(C_店舗).mintFlag = 1 Then
+                        If gudt項目Data(C_店舗).mintToTxtFlag = 1 Then '「From」項目
                             ' In the From item the range is set only when the two boxes hold the
                             ' same text, and otherwise the previous range stays. CLng raises an
                             ' exception on an empty or non-numeric store box.
@@ -103,8 +103,8 @@ Partial Public Class mFrmSYOHN_Out_KC
 
 
                 Case C_商品   '商品マスター
-                    If gudt項目Data(3).mintFlag = 1 Then
-                        If gudt項目Data(3).mintToTxtFlag = 1 Then '「From」項目
+                    If gudt項目Data(C_店舗).mintFlag = 1 Then
+                        If gudt項目Data(C_店舗).mintToTxtFlag = 1 Then '「From」項目
 
                             If txt10商品From.Text = txt10商品To.Text Then
                                 .mlngInCond1_From = CLng(txt03店舗From.Text)        '入力条件1(From)項目にセット

@@ -34,7 +34,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             If Me.txt09クラスTo.Text = "" Then
                 ' An empty field is refilled with the configured default and focus is sent back.
                 ' The error flag stays set, so the default has to be confirmed before moving on.
-                Me.txt09クラスTo.Text = gudt項目Data(9).mlngInitTo
+                Me.txt09クラスTo.Text = gudt項目Data(C_クラス).mlngInitTo
                 Me.txt09クラスTo.Focus()
                 mblnERR_On = True
             Else
@@ -294,7 +294,7 @@ LposEnd:
 
             'フォーカスココまで-------------------
             If Me.txt11担当From.Text = "" Then
-                Me.txt11担当From.Text = gudt項目Data(11).mlngInitFrom
+                Me.txt11担当From.Text = gudt項目Data(C_担当).mlngInitFrom
                 Me.txt11担当From.Focus()
                 mblnERR_On = True
             Else
@@ -337,7 +337,7 @@ LposEnd:
 
             'フォーカスココまで-------------------
             If Me.txt11担当To.Text = "" Then
-                Me.txt11担当To.Text = gudt項目Data(11).mlngInitTo
+                Me.txt11担当To.Text = gudt項目Data(C_担当).mlngInitTo
                 Me.txt11担当To.Focus()
                 mblnERR_On = True
             Else
@@ -394,7 +394,7 @@ LposEnd:
 
             'フォーカスココまで-------------------
             If Me.txt12顧客From.Text = "" Then
-                Me.txt12顧客From.Text = gudt項目Data(12).mlngInitFrom
+                Me.txt12顧客From.Text = gudt項目Data(C_顧客).mlngInitFrom
                 Me.txt12顧客From.Focus()
                 mblnERR_On = True
             Else
@@ -445,7 +445,7 @@ LposEnd:
 
             'フォーカスココまで-------------------
             If Me.txt12顧客To.Text = "" Then
-                Me.txt12顧客To.Text = gudt項目Data(12).mlngInitTo
+                Me.txt12顧客To.Text = gudt項目Data(C_顧客).mlngInitTo
                 Me.txt12顧客To.Focus()
                 mblnERR_On = True
             Else
@@ -505,7 +505,7 @@ LposEnd:
 
         'フォーカスココまで-------------------
         If Me.txt13客層From.Text = "" Then
-            Me.txt13客層From.Text = gudt項目Data(13).mlngInitFrom
+            Me.txt13客層From.Text = gudt項目Data(C_客層).mlngInitFrom
             Me.txt13客層From.Focus()
             mblnERR_On = True
         End If
@@ -526,7 +526,7 @@ LposEnd:
 
         'フォーカスココまで-------------------
         If Me.txt13客層To.Text = "" Then
-            Me.txt13客層To.Text = gudt項目Data(13).mlngInitTo
+            Me.txt13客層To.Text = gudt項目Data(C_客層).mlngInitTo
             Me.txt13客層To.Focus()
             mblnERR_On = True
         End If
@@ -637,8 +637,8 @@ LposEnd:
             Else
                 ' The store field's flags at index 3 decide whether the register lookup runs, not
                 ' the flags at C_レジ番号.
-                If gudt項目Data(3).mintFlag = 1 Then
-                    If gudt項目Data(3).mintToTxtFlag = 1 Then  'とテキスト有効
+                If gudt項目Data(C_店舗).mintFlag = 1 Then
+                    If gudt項目Data(C_店舗).mintToTxtFlag = 1 Then  'とテキスト有効
                         If Me.txt03店舗From.Text = Me.txt03店舗To.Text Then
                             ' Only the first 5 characters of the store text form the key. For
                             ' example, "00123" gives store 123.

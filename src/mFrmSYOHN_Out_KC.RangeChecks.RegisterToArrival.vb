@@ -52,8 +52,8 @@ Partial Public Class mFrmSYOHN_Out_KC
 
                     ' The name lookup runs only when item 3 has mintFlag = 1. Otherwise the
                     ' label keeps the text it already had.
-                    If gudt項目Data(3).mintFlag = 1 Then
-                        If gudt項目Data(3).mintToTxtFlag = 1 Then
+                    If gudt項目Data(C_店舗).mintFlag = 1 Then
+                        If gudt項目Data(C_店舗).mintToTxtFlag = 1 Then
                             'レジマスタ取得用データとList出力
                             If txt03店舗From.Text = txt03店舗To.Text Then
                                 ' Mid keeps at most the first five characters of the store
@@ -161,7 +161,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
                 '未入力時の初期表示(最小・最大値)
                 If Me.txt16棚番号From.Text = "" Then
-                    txt16棚番号From.Text = gudt項目Data(16).mlngInitFrom
+                    txt16棚番号From.Text = gudt項目Data(C_棚番号).mlngInitFrom
                     txt16棚番号From.Focus()
                     mblnERR_On = True
 
@@ -200,7 +200,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                     ' The To default comes from mlngInitTo of the same item whose mlngInitFrom
                     ' fills the From field, so two empty fields get the item's configured
                     ' pair.
-                    txt16棚番号To.Text = gudt項目Data(16).mlngInitTo
+                    txt16棚番号To.Text = gudt項目Data(C_棚番号).mlngInitTo
                     txt16棚番号To.Focus()
                     mblnERR_On = True
 
@@ -253,7 +253,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
                 '未入力時の初期表示(最小・最大値)
                 If Me.txt17端末番号From.Text = "" Then
-                    txt17端末番号From.Text = gudt項目Data(17).mlngInitFrom
+                    txt17端末番号From.Text = gudt項目Data(C_端末番号).mlngInitFrom
                     txt17端末番号From.Focus()
                     mblnERR_On = True
 
@@ -289,7 +289,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
                 '未入力時の初期表示(最小・最大値)
                 If Me.txt17端末番号To.Text = "" Then
-                    txt17端末番号To.Text = gudt項目Data(17).mlngInitTo
+                    txt17端末番号To.Text = gudt項目Data(C_端末番号).mlngInitTo
                     txt17端末番号To.Focus()
                     mblnERR_On = True
 
@@ -688,7 +688,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
                 '未入力時の初期表示(最小・最大値)
                 If Me.txt22委託From.Text = "" Then
-                    txt22委託From.Text = gudt項目Data(22).mlngInitFrom
+                    txt22委託From.Text = gudt項目Data(C_委託).mlngInitFrom
                     txt22委託From.Focus()
                     mblnERR_On = True
 
@@ -723,7 +723,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
                 '未入力時の初期表示(最小・最大値)
                 If Me.txt22委託To.Text = "" Then
-                    txt22委託To.Text = gudt項目Data(22).mlngInitTo
+                    txt22委託To.Text = gudt項目Data(C_委託).mlngInitTo
                     txt22委託To.Focus()
                     mblnERR_On = True
 

@@ -91,7 +91,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub txt03店舗From_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt03店舗From.LostFocus
 
         ' Runs when the store From field loses focus. An empty field gets the default From code
-        ' from gudt項目Data(3) and keeps focus. Any other value is looked up in gdtbTenpo to show
+        ' from gudt項目Data(C_店舗) and keeps focus. Any other value is looked up in gdtbTenpo to show
         ' the store name. A code that is not in the master only blanks the name and is not treated
         ' as an error. This is the only From handler here that also writes to globals: gintTenpo
         ' and gstrTenpoNm.
@@ -122,7 +122,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             If Me.txt03店舗From.Text = "" Then                                                      '必須チェック
                 ' mlngInitFrom is converted to text for the box. Focus() sends focus back to this
                 ' field, and mblnERR_On marks the check as failed.
-                Me.txt03店舗From.Text = gudt項目Data(3).mlngInitFrom
+                Me.txt03店舗From.Text = gudt項目Data(C_店舗).mlngInitFrom
                 Me.txt03店舗From.Focus()
                 mblnERR_On = True
             Else
@@ -190,7 +190,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             If Me.txt03店舗To.Text = "" Then
                 ' mlngInitTo is converted to text. Focus stays on the To field, yet the range
                 ' comparison below still runs against the filled-in default.
-                Me.txt03店舗To.Text = gudt項目Data(3).mlngInitTo
+                Me.txt03店舗To.Text = gudt項目Data(C_店舗).mlngInitTo
                 Me.txt03店舗To.Focus()
                 mblnERR_On = True
             Else
@@ -243,7 +243,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub txt04大分類From_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt04大分類From.LostFocus
 
         ' Runs when the sub-category... check for the From field of 大分類. It takes the same steps
-        ' as the store From check, using gdtbDbnri, the gudt項目Data(4) defaults and four-character
+        ' as the store From check, using gdtbDbnri, the gudt項目Data(C_大分類) defaults and four-character
         ' codes. No global is updated.
         Dim int04大分類From As Integer
         Dim KeyDaibunrui(0) As Object
@@ -267,7 +267,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             '1.必須チェック
             '2.存在チェック
             If Me.txt04大分類From.Text = "" Then                                                   '必須チェック
-                Me.txt04大分類From.Text = gudt項目Data(4).mlngInitFrom
+                Me.txt04大分類From.Text = gudt項目Data(C_大分類).mlngInitFrom
                 Me.txt04大分類From.Focus()
                 mblnERR_On = True
             Else
@@ -300,7 +300,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub txt04大分類To_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt04大分類To.LostFocus
 
         ' Runs when the 大分類 To field loses focus. It takes the same steps as the store To check,
-        ' using gdtbDbnri and the gudt項目Data(4) To default. The From/To comparison also runs
+        ' using gdtbDbnri and the gudt項目Data(C_大分類) To default. The From/To comparison also runs
         ' outside the cancel branch.
         Dim int04大分類To As Integer
         Dim KeyDaibunrui(0) As Object
@@ -323,7 +323,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
             'フォーカスの移動
             If Me.txt04大分類To.Text = "" Then
-                Me.txt04大分類To.Text = gudt項目Data(4).mlngInitTo
+                Me.txt04大分類To.Text = gudt項目Data(C_大分類).mlngInitTo
                 Me.txt04大分類To.Focus()
                 mblnERR_On = True
             Else
@@ -373,7 +373,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub txt05分類From_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt05分類From.LostFocus
 
         ' Runs when the 分類 From field loses focus. It takes the same steps as the store From
-        ' check, using gdtbBunri, the gudt項目Data(5) defaults and four-character codes. A code that
+        ' check, using gdtbBunri, the gudt項目Data(C_分類) defaults and four-character codes. A code that
         ' is not found only blanks the name.
         Dim int05分類From As Integer
         Dim KeyBunrui(0) As Object
@@ -398,7 +398,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             '1.必須チェック
             '2.存在チェック
             If Me.txt05分類From.Text = "" Then                                                      '必須チェック
-                Me.txt05分類From.Text = gudt項目Data(5).mlngInitFrom
+                Me.txt05分類From.Text = gudt項目Data(C_分類).mlngInitFrom
                 Me.txt05分類From.Focus()
                 mblnERR_On = True
             Else
@@ -431,7 +431,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub txt05分類To_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt05分類To.LostFocus
 
         ' Runs when the 分類 To field loses focus. It takes the same steps as the store To check,
-        ' using gdtbBunri and the gudt項目Data(5) To default. The range comparison runs even when
+        ' using gdtbBunri and the gudt項目Data(C_分類) To default. The range comparison runs even when
         ' the checks above were skipped.
         Dim int05分類To As Integer
         Dim KeyBunrui(0) As Object
@@ -454,7 +454,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
             'フォーカスの移動
             If Me.txt05分類To.Text = "" Then
-                Me.txt05分類To.Text = gudt項目Data(5).mlngInitTo
+                Me.txt05分類To.Text = gudt項目Data(C_分類).mlngInitTo
                 Me.txt05分類To.Focus()
                 mblnERR_On = True
             Else
@@ -504,7 +504,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub txt06部門From_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt06部門From.LostFocus
 
         ' Runs when the 部門 From field loses focus. It takes the same steps as the store From
-        ' check, using gdtbBumon, the gudt項目Data(6) defaults and four-character codes.
+        ' check, using gdtbBumon, the gudt項目Data(C_部門) defaults and four-character codes.
         Dim int06部門From As Integer
         Dim KeyBumon(0) As Object
 
@@ -527,7 +527,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             '1.必須チェック
             '2.存在チェック
             If Me.txt06部門From.Text = "" Then                                                      '必須チェック
-                Me.txt06部門From.Text = gudt項目Data(6).mlngInitFrom
+                Me.txt06部門From.Text = gudt項目Data(C_部門).mlngInitFrom
                 Me.txt06部門From.Focus()
                 mblnERR_On = True
             Else
@@ -560,7 +560,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub txt06部門To_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt06部門To.LostFocus
 
         ' Runs when the 部門 To field loses focus. It takes the same steps as the store To check,
-        ' using gdtbBumon and the gudt項目Data(6) To default. The range comparison runs outside the
+        ' using gdtbBumon and the gudt項目Data(C_部門) To default. The range comparison runs outside the
         ' cancel branch.
         Dim int06部門To As Integer
         Dim KeyBumon(0) As Object
@@ -583,7 +583,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
             'フォーカスの移動
             If Me.txt06部門To.Text = "" Then
-                Me.txt06部門To.Text = gudt項目Data(6).mlngInitTo
+                Me.txt06部門To.Text = gudt項目Data(C_部門).mlngInitTo
                 Me.txt06部門To.Focus()
                 mblnERR_On = True
             Else
@@ -633,7 +633,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub txt07仕入From_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt07仕入From.LostFocus
 
         ' Runs when the supplier From field loses focus. It takes the same steps as the store From
-        ' check, using gdtbSiire and the gudt項目Data(7) defaults. Codes here are read up to six
+        ' check, using gdtbSiire and the gudt項目Data(C_仕入) defaults. Codes here are read up to six
         ' characters.
         Dim int07仕入From As Integer
         Dim KeySiire(0) As Object
@@ -657,7 +657,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             '1.必須チェック
             '2.存在チェック
             If Me.txt07仕入From.Text = "" Then                                                      '必須チェック
-                Me.txt07仕入From.Text = gudt項目Data(7).mlngInitFrom
+                Me.txt07仕入From.Text = gudt項目Data(C_仕入).mlngInitFrom
                 Me.txt07仕入From.Focus()
                 mblnERR_On = True
             Else
@@ -691,7 +691,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub txt07仕入To_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt07仕入To.LostFocus
 
         ' Runs when the supplier To field loses focus. It takes the same steps as the store To
-        ' check, using gdtbSiire and the gudt項目Data(7) To default. The range comparison runs
+        ' check, using gdtbSiire and the gudt項目Data(C_仕入) To default. The range comparison runs
         ' outside the cancel branch.
         Dim int07仕入To As Integer
         Dim KeySiire(0) As Object
@@ -714,7 +714,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
             'フォーカスの移動
             If Me.txt07仕入To.Text = "" Then
-                Me.txt07仕入To.Text = gudt項目Data(7).mlngInitTo
+                Me.txt07仕入To.Text = gudt項目Data(C_仕入).mlngInitTo
                 Me.txt07仕入To.Focus()
                 mblnERR_On = True
             Else
@@ -764,7 +764,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub txt08メーカーFrom_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt08メーカーFrom.LostFocus
 
         ' Runs when the maker From field loses focus. It takes the same steps as the store From
-        ' check, using gdtbMaker and the gudt項目Data(8) defaults. Codes here are read up to nine
+        ' check, using gdtbMaker and the gudt項目Data(C_メーカー) defaults. Codes here are read up to nine
         ' characters.
         Dim int08メーカーFrom As Integer
         Dim KeyMaker(0) As Object
@@ -788,7 +788,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             '1.必須チェック
             '2.存在チェック
             If Me.txt08メーカーFrom.Text = "" Then                                                      '必須チェック
-                Me.txt08メーカーFrom.Text = gudt項目Data(8).mlngInitFrom
+                Me.txt08メーカーFrom.Text = gudt項目Data(C_メーカー).mlngInitFrom
                 Me.txt08メーカーFrom.Focus()
                 mblnERR_On = True
             Else
@@ -822,7 +822,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub txt08メーカーTo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt08メーカーTo.LostFocus
 
         ' Runs when the maker To field loses focus. It takes the same steps as the store To check,
-        ' using gdtbMaker and the gudt項目Data(8) To default. The range comparison runs outside the
+        ' using gdtbMaker and the gudt項目Data(C_メーカー) To default. The range comparison runs outside the
         ' cancel branch.
         Dim int08メーカーTo As Integer
         Dim KeyMaker(0) As Object
@@ -845,7 +845,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
             'フォーカスの移動
             If Me.txt08メーカーTo.Text = "" Then
-                Me.txt08メーカーTo.Text = gudt項目Data(8).mlngInitTo
+                Me.txt08メーカーTo.Text = gudt項目Data(C_メーカー).mlngInitTo
                 Me.txt08メーカーTo.Focus()
                 mblnERR_On = True
             Else
@@ -895,7 +895,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub txt09クラスFrom_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt09クラスFrom.LostFocus
 
         ' Runs when the class From field loses focus. It takes the same steps as the store From
-        ' check, using gdtbClass, the gudt項目Data(9) defaults and four-character codes. This form
+        ' check, using gdtbClass, the gudt項目Data(C_クラス) defaults and four-character codes. This form
         ' has no class To handler, so no range check runs for class.
         Dim int09クラスFrom As Integer
         Dim KeyClass(0) As Object
@@ -919,7 +919,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             '1.必須チェック
             '2.存在チェック
             If Me.txt09クラスFrom.Text = "" Then                                                      '必須チェック
-                Me.txt09クラスFrom.Text = gudt項目Data(9).mlngInitFrom
+                Me.txt09クラスFrom.Text = gudt項目Data(C_クラス).mlngInitFrom
                 Me.txt09クラスFrom.Focus()
                 mblnERR_On = True
             Else

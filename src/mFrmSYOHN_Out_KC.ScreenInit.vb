@@ -9,7 +9,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub sub画面初期化()
 
         '(検索 FROM)
-        txt01日付From.Text = Format(gudt項目Data(1).mlngInitFrom, "0000/00/00") '日付
+        txt01日付From.Text = Format(gudt項目Data(C_日付).mlngInitFrom, "0000/00/00") '日付
         ' The first four digits of the start time, padded to six, become hours and minutes, e.g.
         ' 93015 gives "0930", which formats as "09:30". Time From and To always start equal.
         txt02時間From.Text = Format(CInt(Mid(Format(gintSTART_Time, "000000"), 1, 4)), "00:00") '時刻
@@ -19,7 +19,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             ' Both 0 and 99999 mean no start-up store, so the From field falls back to the item's
             ' initial value and the global store code and name are reset to match.
             If gintIni処理店舗 = 99999 Or gintIni処理店舗 = 0 Then '初期処理時店舗ゼロ、MAX99999時
-                txt03店舗From.Text = gudt項目Data(3).mlngInitFrom
+                txt03店舗From.Text = gudt項目Data(C_店舗).mlngInitFrom
                 ' The global store code and name are kept in step with the From field in every
                 ' branch.
                 gintTenpo = 0
@@ -58,27 +58,27 @@ Partial Public Class mFrmSYOHN_Out_KC
             End If
         End If
 
-        txt04大分類From.Text = gudt項目Data(4).mlngInitFrom '大分類
-        txt05分類From.Text = gudt項目Data(5).mlngInitFrom '分類
-        txt06部門From.Text = gudt項目Data(6).mlngInitFrom '部門
-        txt07仕入From.Text = gudt項目Data(7).mlngInitFrom '仕入
-        txt08メーカーFrom.Text = gudt項目Data(8).mlngInitFrom 'メーカー
-        txt09クラスFrom.Text = gudt項目Data(9).mlngInitFrom 'クラス
+        txt04大分類From.Text = gudt項目Data(C_大分類).mlngInitFrom '大分類
+        txt05分類From.Text = gudt項目Data(C_分類).mlngInitFrom '分類
+        txt06部門From.Text = gudt項目Data(C_部門).mlngInitFrom '部門
+        txt07仕入From.Text = gudt項目Data(C_仕入).mlngInitFrom '仕入
+        txt08メーカーFrom.Text = gudt項目Data(C_メーカー).mlngInitFrom 'メーカー
+        txt09クラスFrom.Text = gudt項目Data(C_クラス).mlngInitFrom 'クラス
         txt10商品From.Text = gudt項目Data(C_商品).mlngInitFrom '商品
-        txt11担当From.Text = gudt項目Data(11).mlngInitFrom '担当
-        txt12顧客From.Text = gudt項目Data(12).mlngInitFrom '顧客
-        txt13客層From.Text = gudt項目Data(13).mlngInitFrom '客層
+        txt11担当From.Text = gudt項目Data(C_担当).mlngInitFrom '担当
+        txt12顧客From.Text = gudt項目Data(C_顧客).mlngInitFrom '顧客
+        txt13客層From.Text = gudt項目Data(C_客層).mlngInitFrom '客層
         txt14酒級From.Text = gudt項目Data(C_酒級).mlngInitFrom '酒級
         txt15レジ番号From.Text = gudt項目Data(C_レジ番号).mlngInitFrom 'レジ番号
-        txt16棚番号From.Text = gudt項目Data(16).mlngInitFrom '棚番号
-        txt17端末番号From.Text = gudt項目Data(17).mlngInitFrom '端末番号
+        txt16棚番号From.Text = gudt項目Data(C_棚番号).mlngInitFrom '棚番号
+        txt17端末番号From.Text = gudt項目Data(C_端末番号).mlngInitFrom '端末番号
 
         txt18区分From.Text = gudt項目Data(C_区分).mlngInitFrom '区分
         txt19振替区分From.Text = gudt項目Data(C_振替区分).mlngInitFrom '振替区分
 
         txt20伝票番号From.Text = gudt項目Data(C_伝票番号).mlngInitFrom '伝票番号
         txt21特売From.Text = gudt項目Data(C_特売).mlngInitFrom '特売
-        txt22委託From.Text = gudt項目Data(22).mlngInitFrom '委託
+        txt22委託From.Text = gudt項目Data(C_委託).mlngInitFrom '委託
         txt23移動先店舗From.Text = gudt項目Data(C_移動先店舗).mlngInitFrom '移動先店舗
         ' The first six digits of the eight-digit start date become the year-month, e.g. 12345678
         ' gives "123456", which formats as "1234/56".
@@ -93,36 +93,36 @@ Partial Public Class mFrmSYOHN_Out_KC
         txt30ダミー3From.Text = gudt項目Data(C_ダミー3).mlngInitFrom 'ダミー３
 
         '(検索 TO)
-        txt01日付To.Text = Format(gudt項目Data(1).mlngInitTo, "0000/00/00") '日付
+        txt01日付To.Text = Format(gudt項目Data(C_日付).mlngInitTo, "0000/00/00") '日付
         txt02時間To.Text = Format(CInt(Mid(Format(gintSTART_Time, "000000"), 1, 4)), "00:00") '時刻
         ' Only 99999 falls back to the item's initial To value here. Any other start-up store
         ' value, including 0, is shown as the upper bound as it stands.
         If gintIni店舗 = 99999 Then
-            txt03店舗To.Text = gudt項目Data(3).mlngInitTo
+            txt03店舗To.Text = gudt項目Data(C_店舗).mlngInitTo
         Else
             txt03店舗To.Text = gintIni店舗
         End If
 
-        txt04大分類To.Text = gudt項目Data(4).mlngInitTo '大分類
-        txt05分類To.Text = gudt項目Data(5).mlngInitTo '分類
-        txt06部門To.Text = gudt項目Data(6).mlngInitTo '部門
-        txt07仕入To.Text = gudt項目Data(7).mlngInitTo '仕入
-        txt08メーカーTo.Text = gudt項目Data(8).mlngInitTo 'メーカー
-        txt09クラスTo.Text = gudt項目Data(9).mlngInitTo 'クラス
+        txt04大分類To.Text = gudt項目Data(C_大分類).mlngInitTo '大分類
+        txt05分類To.Text = gudt項目Data(C_分類).mlngInitTo '分類
+        txt06部門To.Text = gudt項目Data(C_部門).mlngInitTo '部門
+        txt07仕入To.Text = gudt項目Data(C_仕入).mlngInitTo '仕入
+        txt08メーカーTo.Text = gudt項目Data(C_メーカー).mlngInitTo 'メーカー
+        txt09クラスTo.Text = gudt項目Data(C_クラス).mlngInitTo 'クラス
         txt10商品To.Text = gudt項目Data(C_商品).mlngInitTo '商品
-        txt11担当To.Text = gudt項目Data(11).mlngInitTo '担当
-        txt12顧客To.Text = gudt項目Data(12).mlngInitTo '顧客
-        txt13客層To.Text = gudt項目Data(13).mlngInitTo '客層
+        txt11担当To.Text = gudt項目Data(C_担当).mlngInitTo '担当
+        txt12顧客To.Text = gudt項目Data(C_顧客).mlngInitTo '顧客
+        txt13客層To.Text = gudt項目Data(C_客層).mlngInitTo '客層
         txt14酒級To.Text = gudt項目Data(C_酒級).mlngInitTo '酒級
         txt15レジ番号To.Text = gudt項目Data(C_レジ番号).mlngInitTo 'レジ番号
-        txt16棚番号To.Text = gudt項目Data(16).mlngInitTo '棚番号
-        txt17端末番号To.Text = gudt項目Data(17).mlngInitTo '端末番号
+        txt16棚番号To.Text = gudt項目Data(C_棚番号).mlngInitTo '棚番号
+        txt17端末番号To.Text = gudt項目Data(C_端末番号).mlngInitTo '端末番号
         txt18区分To.Text = gudt項目Data(C_区分).mlngInitTo '区分
         txt19振替区分To.Text = gudt項目Data(C_振替区分).mlngInitTo '振替区分
 
         txt20伝票番号To.Text = gudt項目Data(C_伝票番号).mlngInitTo '伝票番号
         txt21特売To.Text = gudt項目Data(C_特売).mlngInitTo '特売
-        txt22委託To.Text = gudt項目Data(22).mlngInitTo '委託
+        txt22委託To.Text = gudt項目Data(C_委託).mlngInitTo '委託
         txt23移動先店舗To.Text = gudt項目Data(C_移動先店舗).mlngInitTo '移動先店舗
         txt24年月To.Text = Format(CInt(Mid(gintSTART_Date, 1, 6)), "0000/00") '年月
         txt25伝票日付To.Text = Format(gintSTART_Date, "0000/00/00") '伝票日付

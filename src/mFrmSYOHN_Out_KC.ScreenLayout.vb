@@ -6,7 +6,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
         ' Element 0 of gudt項目Data carries the screen title in mstrMemo1 and is not a field, which
         ' is why the field loop starts at 1. RTrim removes only trailing spaces.
-        gHeaderTitle = RTrim(gudt項目Data(0).mstrMemo1)
+        gHeaderTitle = RTrim(gudt項目Data(C_タイトル).mstrMemo1)
 
         Dim i As Integer
         ' intStartLine collects the smallest Top and intEndLine the largest bottom edge over every

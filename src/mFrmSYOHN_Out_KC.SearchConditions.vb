@@ -9,140 +9,140 @@ Partial Public Class mFrmSYOHN_Out_KC
 
 
         '日付
-        If gudt項目Data(1).mintFlag = 1 Then
+        If gudt項目Data(C_日付).mintFlag = 1 Then
             ' Every item has the same shape. mintFlag = 1 means the item is in use, and
             ' mintToTxtFlag = 1 means both the From and To boxes count. blnWhereFlag is True only
             ' in that range case. Items whose mintFlag is not 1 are not touched here, so gPara基本
             ' keeps whatever it already held for them.
-            If gudt項目Data(1).mintToTxtFlag = 1 Then
-                gPara基本(1).blnWhereFlag = True
+            If gudt項目Data(C_日付).mintToTxtFlag = 1 Then
+                gPara基本(C_日付).blnWhereFlag = True
                 ' Slashes are removed so the text becomes one number. With fixed-width parts,
                 ' yyyy/MM/dd text becomes an eight-digit yyyyMMdd value, so numeric order matches
                 ' day order. CLng raises an error if the remaining text is empty or not numeric.
-                gPara基本(1).lngFrom = CLng(Replace(txt01日付From.Text, "/", ""))
-                gPara基本(1).lngTo = CLng(Replace(txt01日付To.Text, "/", ""))
+                gPara基本(C_日付).lngFrom = CLng(Replace(txt01日付From.Text, "/", ""))
+                gPara基本(C_日付).lngTo = CLng(Replace(txt01日付To.Text, "/", ""))
             Else
-                gPara基本(1).blnWhereFlag = False
+                gPara基本(C_日付).blnWhereFlag = False
                 ' In the single-value case the To value is also read from the From box, so the
                 ' stored range covers exactly one value. Any text in the To box is ignored.
-                gPara基本(1).lngFrom = CLng(Replace(txt01日付From.Text, "/", ""))
-                gPara基本(1).lngTo = CLng(Replace(txt01日付From.Text, "/", ""))
+                gPara基本(C_日付).lngFrom = CLng(Replace(txt01日付From.Text, "/", ""))
+                gPara基本(C_日付).lngTo = CLng(Replace(txt01日付From.Text, "/", ""))
             End If
         End If
 
         '時間
-        If gudt項目Data(2).mintFlag = 1 Then
-            If gudt項目Data(2).mintToTxtFlag = 1 Then
-                gPara基本(2).blnWhereFlag = True
+        If gudt項目Data(C_時間).mintFlag = 1 Then
+            If gudt項目Data(C_時間).mintToTxtFlag = 1 Then
+                gPara基本(C_時間).blnWhereFlag = True
                 ' Colons are removed, so "09:30" and "9:30" both give 930. The stored value is
                 ' hhmm read as a number, with no leading zero.
-                gPara基本(2).lngFrom = CLng(Replace(txt02時間From.Text, ":", ""))
-                gPara基本(2).lngTo = CLng(Replace(txt02時間To.Text, ":", ""))
+                gPara基本(C_時間).lngFrom = CLng(Replace(txt02時間From.Text, ":", ""))
+                gPara基本(C_時間).lngTo = CLng(Replace(txt02時間To.Text, ":", ""))
             Else
-                gPara基本(2).blnWhereFlag = False
-                gPara基本(2).lngFrom = CLng(Replace(txt02時間From.Text, ":", ""))
-                gPara基本(2).lngTo = CLng(Replace(txt02時間From.Text, ":", ""))
+                gPara基本(C_時間).blnWhereFlag = False
+                gPara基本(C_時間).lngFrom = CLng(Replace(txt02時間From.Text, ":", ""))
+                gPara基本(C_時間).lngTo = CLng(Replace(txt02時間From.Text, ":", ""))
             End If
         End If
 
         '店舗
-        If gudt項目Data(3).mintFlag = 1 Then
+        If gudt項目Data(C_店舗).mintFlag = 1 Then
             ' The store From box is read again below into gintTenpo with CInt, whatever mintFlag
             ' says. It must hold a number even when this item is not in use, or that later step
             ' raises an error.
-            If gudt項目Data(3).mintToTxtFlag = 1 Then
-                gPara基本(3).blnWhereFlag = True
+            If gudt項目Data(C_店舗).mintToTxtFlag = 1 Then
+                gPara基本(C_店舗).blnWhereFlag = True
                 ' Code fields are converted directly with no stripping. A blank or non-numeric box
                 ' raises an error and ends this method before the later items are set.
-                gPara基本(3).lngFrom = CLng(txt03店舗From.Text)
-                gPara基本(3).lngTo = CLng(txt03店舗To.Text)
+                gPara基本(C_店舗).lngFrom = CLng(txt03店舗From.Text)
+                gPara基本(C_店舗).lngTo = CLng(txt03店舗To.Text)
             Else
-                gPara基本(3).blnWhereFlag = False
-                gPara基本(3).lngFrom = CLng(txt03店舗From.Text)
-                gPara基本(3).lngTo = CLng(txt03店舗From.Text)
+                gPara基本(C_店舗).blnWhereFlag = False
+                gPara基本(C_店舗).lngFrom = CLng(txt03店舗From.Text)
+                gPara基本(C_店舗).lngTo = CLng(txt03店舗From.Text)
             End If
         End If
 
         '大分類
-        If gudt項目Data(4).mintFlag = 1 Then
-            If gudt項目Data(4).mintToTxtFlag = 1 Then
-                gPara基本(4).blnWhereFlag = True
-                gPara基本(4).lngFrom = CLng(txt04大分類From.Text)
-                gPara基本(4).lngTo = CLng(txt04大分類To.Text)
+        If gudt項目Data(C_大分類).mintFlag = 1 Then
+            If gudt項目Data(C_大分類).mintToTxtFlag = 1 Then
+                gPara基本(C_大分類).blnWhereFlag = True
+                gPara基本(C_大分類).lngFrom = CLng(txt04大分類From.Text)
+                gPara基本(C_大分類).lngTo = CLng(txt04大分類To.Text)
             Else
-                gPara基本(4).blnWhereFlag = False
-                gPara基本(4).lngFrom = CLng(txt04大分類From.Text)
-                gPara基本(4).lngTo = CLng(txt04大分類From.Text)
+                gPara基本(C_大分類).blnWhereFlag = False
+                gPara基本(C_大分類).lngFrom = CLng(txt04大分類From.Text)
+                gPara基本(C_大分類).lngTo = CLng(txt04大分類From.Text)
             End If
 
         End If
 
         '分類
-        If gudt項目Data(5).mintFlag = 1 Then
-            If gudt項目Data(5).mintToTxtFlag = 1 Then
-                gPara基本(5).blnWhereFlag = True
-                gPara基本(5).lngFrom = CLng(txt05分類From.Text)
-                gPara基本(5).lngTo = CLng(txt05分類To.Text)
+        If gudt項目Data(C_分類).mintFlag = 1 Then
+            If gudt項目Data(C_分類).mintToTxtFlag = 1 Then
+                gPara基本(C_分類).blnWhereFlag = True
+                gPara基本(C_分類).lngFrom = CLng(txt05分類From.Text)
+                gPara基本(C_分類).lngTo = CLng(txt05分類To.Text)
             Else
-                gPara基本(5).blnWhereFlag = False
-                gPara基本(5).lngFrom = CLng(txt05分類From.Text)
-                gPara基本(5).lngTo = CLng(txt05分類From.Text)
+                gPara基本(C_分類).blnWhereFlag = False
+                gPara基本(C_分類).lngFrom = CLng(txt05分類From.Text)
+                gPara基本(C_分類).lngTo = CLng(txt05分類From.Text)
             End If
 
         End If
 
         '部門
-        If gudt項目Data(6).mintFlag = 1 Then
-            If gudt項目Data(6).mintToTxtFlag = 1 Then
-                gPara基本(6).blnWhereFlag = True
-                gPara基本(6).lngFrom = CLng(txt06部門From.Text)
-                gPara基本(6).lngTo = CLng(txt06部門To.Text)
+        If gudt項目Data(C_部門).mintFlag = 1 Then
+            If gudt項目Data(C_部門).mintToTxtFlag = 1 Then
+                gPara基本(C_部門).blnWhereFlag = True
+                gPara基本(C_部門).lngFrom = CLng(txt06部門From.Text)
+                gPara基本(C_部門).lngTo = CLng(txt06部門To.Text)
             Else
-                gPara基本(6).blnWhereFlag = False
-                gPara基本(6).lngFrom = CLng(txt06部門From.Text)
-                gPara基本(6).lngTo = CLng(txt06部門From.Text)
+                gPara基本(C_部門).blnWhereFlag = False
+                gPara基本(C_部門).lngFrom = CLng(txt06部門From.Text)
+                gPara基本(C_部門).lngTo = CLng(txt06部門From.Text)
             End If
 
         End If
 
         '仕入先
-        If gudt項目Data(7).mintFlag = 1 Then
-            If gudt項目Data(7).mintToTxtFlag = 1 Then
-                gPara基本(7).blnWhereFlag = True
-                gPara基本(7).lngFrom = CLng(txt07仕入From.Text)
-                gPara基本(7).lngTo = CLng(txt07仕入To.Text)
+        If gudt項目Data(C_仕入).mintFlag = 1 Then
+            If gudt項目Data(C_仕入).mintToTxtFlag = 1 Then
+                gPara基本(C_仕入).blnWhereFlag = True
+                gPara基本(C_仕入).lngFrom = CLng(txt07仕入From.Text)
+                gPara基本(C_仕入).lngTo = CLng(txt07仕入To.Text)
             Else
-                gPara基本(7).blnWhereFlag = False
-                gPara基本(7).lngFrom = CLng(txt07仕入From.Text)
-                gPara基本(7).lngTo = CLng(txt07仕入From.Text)
+                gPara基本(C_仕入).blnWhereFlag = False
+                gPara基本(C_仕入).lngFrom = CLng(txt07仕入From.Text)
+                gPara基本(C_仕入).lngTo = CLng(txt07仕入From.Text)
             End If
 
         End If
 
         'メーカー
-        If gudt項目Data(8).mintFlag = 1 Then
-            If gudt項目Data(8).mintToTxtFlag = 1 Then
-                gPara基本(8).blnWhereFlag = True
-                gPara基本(8).lngFrom = CLng(txt08メーカーFrom.Text)
-                gPara基本(8).lngTo = CLng(txt08メーカーTo.Text)
+        If gudt項目Data(C_メーカー).mintFlag = 1 Then
+            If gudt項目Data(C_メーカー).mintToTxtFlag = 1 Then
+                gPara基本(C_メーカー).blnWhereFlag = True
+                gPara基本(C_メーカー).lngFrom = CLng(txt08メーカーFrom.Text)
+                gPara基本(C_メーカー).lngTo = CLng(txt08メーカーTo.Text)
             Else
-                gPara基本(8).blnWhereFlag = False
-                gPara基本(8).lngFrom = CLng(txt08メーカーFrom.Text)
-                gPara基本(8).lngTo = CLng(txt08メーカーFrom.Text)
+                gPara基本(C_メーカー).blnWhereFlag = False
+                gPara基本(C_メーカー).lngFrom = CLng(txt08メーカーFrom.Text)
+                gPara基本(C_メーカー).lngTo = CLng(txt08メーカーFrom.Text)
             End If
 
         End If
 
         'クラス
-        If gudt項目Data(9).mintFlag = 1 Then
-            If gudt項目Data(9).mintToTxtFlag = 1 Then
-                gPara基本(9).blnWhereFlag = True
-                gPara基本(9).lngFrom = CLng(txt09クラスFrom.Text)
-                gPara基本(9).lngTo = CLng(txt09クラスTo.Text)
+        If gudt項目Data(C_クラス).mintFlag = 1 Then
+            If gudt項目Data(C_クラス).mintToTxtFlag = 1 Then
+                gPara基本(C_クラス).blnWhereFlag = True
+                gPara基本(C_クラス).lngFrom = CLng(txt09クラスFrom.Text)
+                gPara基本(C_クラス).lngTo = CLng(txt09クラスTo.Text)
             Else
-                gPara基本(9).blnWhereFlag = False
-                gPara基本(9).lngFrom = CLng(txt09クラスFrom.Text)
-                gPara基本(9).lngTo = CLng(txt09クラスFrom.Text)
+                gPara基本(C_クラス).blnWhereFlag = False
+                gPara基本(C_クラス).lngFrom = CLng(txt09クラスFrom.Text)
+                gPara基本(C_クラス).lngTo = CLng(txt09クラスFrom.Text)
             End If
 
         End If
@@ -166,41 +166,41 @@ Partial Public Class mFrmSYOHN_Out_KC
 
 
         '担当
-        If gudt項目Data(11).mintFlag = 1 Then
-            If gudt項目Data(11).mintToTxtFlag = 1 Then
-                gPara基本(11).blnWhereFlag = True
-                gPara基本(11).lngFrom = CLng(txt11担当From.Text)
-                gPara基本(11).lngTo = CLng(txt11担当To.Text)
+        If gudt項目Data(C_担当).mintFlag = 1 Then
+            If gudt項目Data(C_担当).mintToTxtFlag = 1 Then
+                gPara基本(C_担当).blnWhereFlag = True
+                gPara基本(C_担当).lngFrom = CLng(txt11担当From.Text)
+                gPara基本(C_担当).lngTo = CLng(txt11担当To.Text)
             Else
-                gPara基本(11).blnWhereFlag = False
-                gPara基本(11).lngFrom = CLng(txt11担当From.Text)
-                gPara基本(11).lngTo = CLng(txt11担当From.Text)
+                gPara基本(C_担当).blnWhereFlag = False
+                gPara基本(C_担当).lngFrom = CLng(txt11担当From.Text)
+                gPara基本(C_担当).lngTo = CLng(txt11担当From.Text)
             End If
         End If
 
 
         '顧客
-        If gudt項目Data(12).mintFlag = 1 Then
-            If gudt項目Data(12).mintToTxtFlag = 1 Then
-                gPara基本(12).blnWhereFlag = True
-                gPara基本(12).lngFrom = CLng(txt12顧客From.Text)
-                gPara基本(12).lngTo = CLng(txt12顧客To.Text)
+        If gudt項目Data(C_顧客).mintFlag = 1 Then
+            If gudt項目Data(C_顧客).mintToTxtFlag = 1 Then
+                gPara基本(C_顧客).blnWhereFlag = True
+                gPara基本(C_顧客).lngFrom = CLng(txt12顧客From.Text)
+                gPara基本(C_顧客).lngTo = CLng(txt12顧客To.Text)
             Else
-                gPara基本(12).blnWhereFlag = False
-                gPara基本(12).lngFrom = CLng(txt12顧客From.Text)
-                gPara基本(12).lngTo = CLng(txt12顧客From.Text)
+                gPara基本(C_顧客).blnWhereFlag = False
+                gPara基本(C_顧客).lngFrom = CLng(txt12顧客From.Text)
+                gPara基本(C_顧客).lngTo = CLng(txt12顧客From.Text)
             End If
         End If
         '客層
-        If gudt項目Data(13).mintFlag = 1 Then
-            If gudt項目Data(13).mintToTxtFlag = 1 Then
-                gPara基本(13).blnWhereFlag = True
-                gPara基本(13).lngFrom = CLng(txt13客層From.Text)
-                gPara基本(13).lngTo = CLng(txt13客層To.Text)
+        If gudt項目Data(C_客層).mintFlag = 1 Then
+            If gudt項目Data(C_客層).mintToTxtFlag = 1 Then
+                gPara基本(C_客層).blnWhereFlag = True
+                gPara基本(C_客層).lngFrom = CLng(txt13客層From.Text)
+                gPara基本(C_客層).lngTo = CLng(txt13客層To.Text)
             Else
-                gPara基本(13).blnWhereFlag = False
-                gPara基本(13).lngFrom = CLng(txt13客層From.Text)
-                gPara基本(13).lngTo = CLng(txt13客層From.Text)
+                gPara基本(C_客層).blnWhereFlag = False
+                gPara基本(C_客層).lngFrom = CLng(txt13客層From.Text)
+                gPara基本(C_客層).lngTo = CLng(txt13客層From.Text)
             End If
         End If
 
@@ -231,28 +231,28 @@ Partial Public Class mFrmSYOHN_Out_KC
         End If
 
         '棚番号
-        If gudt項目Data(16).mintFlag = 1 Then
-            If gudt項目Data(16).mintToTxtFlag = 1 Then
-                gPara基本(16).blnWhereFlag = True
-                gPara基本(16).lngFrom = CLng(txt16棚番号From.Text)
-                gPara基本(16).lngTo = CLng(txt16棚番号To.Text)
+        If gudt項目Data(C_棚番号).mintFlag = 1 Then
+            If gudt項目Data(C_棚番号).mintToTxtFlag = 1 Then
+                gPara基本(C_棚番号).blnWhereFlag = True
+                gPara基本(C_棚番号).lngFrom = CLng(txt16棚番号From.Text)
+                gPara基本(C_棚番号).lngTo = CLng(txt16棚番号To.Text)
             Else
-                gPara基本(16).blnWhereFlag = False
-                gPara基本(16).lngFrom = CLng(txt16棚番号From.Text)
-                gPara基本(16).lngTo = CLng(txt16棚番号From.Text)
+                gPara基本(C_棚番号).blnWhereFlag = False
+                gPara基本(C_棚番号).lngFrom = CLng(txt16棚番号From.Text)
+                gPara基本(C_棚番号).lngTo = CLng(txt16棚番号From.Text)
             End If
         End If
 
         '端末番号
-        If gudt項目Data(17).mintFlag = 1 Then
-            If gudt項目Data(17).mintToTxtFlag = 1 Then
-                gPara基本(17).blnWhereFlag = True
-                gPara基本(17).lngFrom = CLng(txt17端末番号From.Text)
-                gPara基本(17).lngTo = CLng(txt17端末番号To.Text)
+        If gudt項目Data(C_端末番号).mintFlag = 1 Then
+            If gudt項目Data(C_端末番号).mintToTxtFlag = 1 Then
+                gPara基本(C_端末番号).blnWhereFlag = True
+                gPara基本(C_端末番号).lngFrom = CLng(txt17端末番号From.Text)
+                gPara基本(C_端末番号).lngTo = CLng(txt17端末番号To.Text)
             Else
-                gPara基本(17).blnWhereFlag = False
-                gPara基本(17).lngFrom = CLng(txt17端末番号From.Text)
-                gPara基本(17).lngTo = CLng(txt17端末番号From.Text)
+                gPara基本(C_端末番号).blnWhereFlag = False
+                gPara基本(C_端末番号).lngFrom = CLng(txt17端末番号From.Text)
+                gPara基本(C_端末番号).lngTo = CLng(txt17端末番号From.Text)
             End If
         End If
 
@@ -309,15 +309,15 @@ Partial Public Class mFrmSYOHN_Out_KC
         End If
 
         '委託
-        If gudt項目Data(22).mintFlag = 1 Then
-            If gudt項目Data(22).mintToTxtFlag = 1 Then
-                gPara基本(22).blnWhereFlag = True
-                gPara基本(22).lngFrom = CLng(txt22委託From.Text)
-                gPara基本(22).lngTo = CLng(txt22委託To.Text)
+        If gudt項目Data(C_委託).mintFlag = 1 Then
+            If gudt項目Data(C_委託).mintToTxtFlag = 1 Then
+                gPara基本(C_委託).blnWhereFlag = True
+                gPara基本(C_委託).lngFrom = CLng(txt22委託From.Text)
+                gPara基本(C_委託).lngTo = CLng(txt22委託To.Text)
             Else
-                gPara基本(22).blnWhereFlag = False
-                gPara基本(22).lngFrom = CLng(txt22委託From.Text)
-                gPara基本(22).lngTo = CLng(txt22委託From.Text)
+                gPara基本(C_委託).blnWhereFlag = False
+                gPara基本(C_委託).lngFrom = CLng(txt22委託From.Text)
+                gPara基本(C_委託).lngTo = CLng(txt22委託From.Text)
             End If
         End If
 

@@ -41,7 +41,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                 '会社コード追加
                 mstrSQL_Where = mstrSQL_Where & "    AND S.KAISYA = " & gintIni会社 & vbCrLf
                 '店舗
-                If gudt項目Data(3).mintToTxtFlag = 1 Then
+                If gudt項目Data(C_店舗).mintToTxtFlag = 1 Then
                     ' Val reads the leading number and gives 0 for empty or non-numeric text, so
                     ' an empty From and To both read 0 and produce TENPO = 0. For example, 5 and 5
                     ' give TENPO = 5, and 5 and 10 give BETWEEN 5 AND 10. The pair 10 and 5 gives
@@ -68,7 +68,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                     mstrSQL_Where = mstrSQL_Where & "    AND S.TENPO = " & Val(txt03店舗From.Text) & vbCrLf
                 End If
                 '部門
-                If gudt項目Data(6).mintToTxtFlag = 1 Then
+                If gudt項目Data(C_部門).mintToTxtFlag = 1 Then
                     If Val(txt06部門From.Text) = Val(txt06部門To.Text) Then
                         '同じ数値が入った場合は=
                         mstrSQL_Where = mstrSQL_Where & "    AND S.BUMON = " & Val(txt06部門From.Text) & vbCrLf
@@ -84,7 +84,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                     mstrSQL_Where = mstrSQL_Where & "    AND S.BUMON = " & Val(txt06部門From.Text) & vbCrLf
                 End If
                 'メーカー
-                If gudt項目Data(8).mintToTxtFlag = 1 Then
+                If gudt項目Data(C_メーカー).mintToTxtFlag = 1 Then
                     If Val(txt08メーカーFrom.Text) = Val(txt08メーカーTo.Text) Then
                         '同じ数値が入った場合は=
                         mstrSQL_Where = mstrSQL_Where & "    AND S.MAKER = " & Val(txt08メーカーFrom.Text) & vbCrLf
@@ -100,7 +100,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                     mstrSQL_Where = mstrSQL_Where & "    AND S.MAKER = " & Val(txt08メーカーFrom.Text) & vbCrLf
                 End If
                 'クラス
-                If gudt項目Data(9).mintToTxtFlag = 1 Then
+                If gudt項目Data(C_クラス).mintToTxtFlag = 1 Then
                     If Val(txt09クラスFrom.Text) = Val(txt09クラスTo.Text) Then
                         '同じ数値が入った場合は=
                         mstrSQL_Where = mstrSQL_Where & "    AND S.CLASS = " & Val(txt09クラスFrom.Text) & vbCrLf
@@ -117,7 +117,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                 End If
                 '日付
                 Dim 今回set日 As String
-                If gudt項目Data(1).mintToTxtFlag = 1 Then
+                If gudt項目Data(C_日付).mintToTxtFlag = 1 Then
                     ' The dates are appended as unquoted eight-digit yyyyMMdd numbers, so SETDATE
                     ' is compared as a number in that form.
                     mstrSQL_Where = mstrSQL_Where & "    AND S.SETDATE BETWEEN "
@@ -134,7 +134,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                 Else
                     mstrSQL_Where = mstrSQL_Where & 今回set日
                 End If
-                If gudt項目Data(1).mintToTxtFlag = 1 Then
+                If gudt項目Data(C_日付).mintToTxtFlag = 1 Then
                     mstrSQL_Where = mstrSQL_Where & " AND "
                     今回set日 = Nothing
                     今回set日 = Format(CDate(txt01日付To.Text.Trim), "yyyyMMdd")
@@ -151,7 +151,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                     mstrSQL_Where = mstrSQL_Where & vbCrLf
                 End If
                 '棚番号
-                If gudt項目Data(16).mintToTxtFlag = 1 Then
+                If gudt項目Data(C_棚番号).mintToTxtFlag = 1 Then
                     If Val(txt16棚番号From.Text) = Val(txt16棚番号To.Text) Then
                         '同じ数値が入った場合は=
                         mstrSQL_Where = mstrSQL_Where & "    AND S.TANABAN = " & Val(txt16棚番号From.Text) & vbCrLf
@@ -202,7 +202,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         ' or Tab. AndAlso means the key is not examined when copying is off. An empty From leaves
         ' To unchanged. The date and time handlers copy any non-empty text as it stands, while the
         ' other handlers first convert it.
-        If gudt項目Data(1).mintCopyFlag = 1 AndAlso (eventArgs.KeyCode = System.Windows.Forms.Keys.Enter Or eventArgs.KeyCode = System.Windows.Forms.Keys.Tab) Then
+        If gudt項目Data(C_日付).mintCopyFlag = 1 AndAlso (eventArgs.KeyCode = System.Windows.Forms.Keys.Enter Or eventArgs.KeyCode = System.Windows.Forms.Keys.Tab) Then
             If Not txt01日付From.Text = "" Then
                 txt01日付To.Text = txt01日付From.Text
             End If
@@ -216,7 +216,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
     Private Sub txt02時間From_KeyDown(eventSender As System.Object, eventArgs As System.Windows.Forms.KeyEventArgs) Handles txt02時間From.KeyDown
 
-        If gudt項目Data(2).mintCopyFlag = 1 AndAlso (eventArgs.KeyCode = System.Windows.Forms.Keys.Enter Or eventArgs.KeyCode = System.Windows.Forms.Keys.Tab) Then
+        If gudt項目Data(C_時間).mintCopyFlag = 1 AndAlso (eventArgs.KeyCode = System.Windows.Forms.Keys.Enter Or eventArgs.KeyCode = System.Windows.Forms.Keys.Tab) Then
             If Not txt02時間From.Text = "" Then
                 txt02時間To.Text = txt02時間From.Text
             End If
@@ -230,7 +230,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
     Private Sub txt03店舗From_KeyDown(eventSender As System.Object, eventArgs As System.Windows.Forms.KeyEventArgs) Handles txt03店舗From.KeyDown
 
-        If gudt項目Data(3).mintCopyFlag = 1 AndAlso (eventArgs.KeyCode = System.Windows.Forms.Keys.Enter Or eventArgs.KeyCode = System.Windows.Forms.Keys.Tab) Then
+        If gudt項目Data(C_店舗).mintCopyFlag = 1 AndAlso (eventArgs.KeyCode = System.Windows.Forms.Keys.Enter Or eventArgs.KeyCode = System.Windows.Forms.Keys.Tab) Then
             If Not txt03店舗From.Text = "" Then
                 ' The CInt result is tested as a Boolean, so a From value that converts to 0 is
                 ' not copied. Text CInt cannot convert raises an exception, because no error
@@ -249,7 +249,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
     Private Sub txt04大分類From_KeyDown(eventSender As System.Object, eventArgs As System.Windows.Forms.KeyEventArgs) Handles txt04大分類From.KeyDown
 
-        If gudt項目Data(4).mintCopyFlag = 1 AndAlso (eventArgs.KeyCode = System.Windows.Forms.Keys.Enter Or eventArgs.KeyCode = System.Windows.Forms.Keys.Tab) Then
+        If gudt項目Data(C_大分類).mintCopyFlag = 1 AndAlso (eventArgs.KeyCode = System.Windows.Forms.Keys.Enter Or eventArgs.KeyCode = System.Windows.Forms.Keys.Tab) Then
             If Not txt04大分類From.Text = "" Then
                 If CInt(txt04大分類From.Text) Then
                     txt04大分類To.Text = txt04大分類From.Text
@@ -265,7 +265,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
     Private Sub txt05分類From_KeyDown(eventSender As System.Object, eventArgs As System.Windows.Forms.KeyEventArgs) Handles txt05分類From.KeyDown
 
-        If gudt項目Data(5).mintCopyFlag = 1 AndAlso (eventArgs.KeyCode = System.Windows.Forms.Keys.Enter Or eventArgs.KeyCode = System.Windows.Forms.Keys.Tab) Then
+        If gudt項目Data(C_分類).mintCopyFlag = 1 AndAlso (eventArgs.KeyCode = System.Windows.Forms.Keys.Enter Or eventArgs.KeyCode = System.Windows.Forms.Keys.Tab) Then
             If Not txt05分類From.Text = "" Then
                 If CInt(txt05分類From.Text) Then
                     txt05分類To.Text = txt05分類From.Text
@@ -281,7 +281,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
     Private Sub txt06部門From_KeyDown(eventSender As System.Object, eventArgs As System.Windows.Forms.KeyEventArgs) Handles txt06部門From.KeyDown
 
-        If gudt項目Data(6).mintCopyFlag = 1 AndAlso (eventArgs.KeyCode = System.Windows.Forms.Keys.Enter Or eventArgs.KeyCode = System.Windows.Forms.Keys.Tab) Then
+        If gudt項目Data(C_部門).mintCopyFlag = 1 AndAlso (eventArgs.KeyCode = System.Windows.Forms.Keys.Enter Or eventArgs.KeyCode = System.Windows.Forms.Keys.Tab) Then
             If Not txt06部門From.Text = "" Then
                 If CInt(txt06部門From.Text) Then
                     txt06部門To.Text = txt06部門From.Text
@@ -297,7 +297,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
     Private Sub txt07仕入From_KeyDown(eventSender As System.Object, eventArgs As System.Windows.Forms.KeyEventArgs) Handles txt07仕入From.KeyDown
 
-        If gudt項目Data(7).mintCopyFlag = 1 AndAlso (eventArgs.KeyCode = System.Windows.Forms.Keys.Enter Or eventArgs.KeyCode = System.Windows.Forms.Keys.Tab) Then
+        If gudt項目Data(C_仕入).mintCopyFlag = 1 AndAlso (eventArgs.KeyCode = System.Windows.Forms.Keys.Enter Or eventArgs.KeyCode = System.Windows.Forms.Keys.Tab) Then
             If Not txt07仕入From.Text = "" Then
                 If CInt(txt07仕入From.Text) Then
                     txt07仕入To.Text = txt07仕入From.Text
@@ -313,7 +313,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
     Private Sub txt08メーカーFrom_KeyDown(eventSender As System.Object, eventArgs As System.Windows.Forms.KeyEventArgs) Handles txt08メーカーFrom.KeyDown
 
-        If gudt項目Data(8).mintCopyFlag = 1 AndAlso (eventArgs.KeyCode = System.Windows.Forms.Keys.Enter Or eventArgs.KeyCode = System.Windows.Forms.Keys.Tab) Then
+        If gudt項目Data(C_メーカー).mintCopyFlag = 1 AndAlso (eventArgs.KeyCode = System.Windows.Forms.Keys.Enter Or eventArgs.KeyCode = System.Windows.Forms.Keys.Tab) Then
             If Not txt08メーカーFrom.Text = "" Then
                 If CInt(txt08メーカーFrom.Text) Then
                     txt08メーカーTo.Text = txt08メーカーFrom.Text
@@ -329,7 +329,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
     Private Sub txt09クラスFrom_KeyDown(eventSender As System.Object, eventArgs As System.Windows.Forms.KeyEventArgs) Handles txt09クラスFrom.KeyDown
 
-        If gudt項目Data(9).mintCopyFlag = 1 AndAlso (eventArgs.KeyCode = System.Windows.Forms.Keys.Enter Or eventArgs.KeyCode = System.Windows.Forms.Keys.Tab) Then
+        If gudt項目Data(C_クラス).mintCopyFlag = 1 AndAlso (eventArgs.KeyCode = System.Windows.Forms.Keys.Enter Or eventArgs.KeyCode = System.Windows.Forms.Keys.Tab) Then
             If Not txt09クラスFrom.Text = "" Then
                 If CInt(txt09クラスFrom.Text) Then
                     txt09クラスTo.Text = txt09クラスFrom.Text
@@ -363,7 +363,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
     Private Sub txt11担当From_KeyDown(eventSender As System.Object, eventArgs As System.Windows.Forms.KeyEventArgs) Handles txt11担当From.KeyDown
 
-        If gudt項目Data(11).mintCopyFlag = 1 AndAlso (eventArgs.KeyCode = System.Windows.Forms.Keys.Enter Or eventArgs.KeyCode = System.Windows.Forms.Keys.Tab) Then
+        If gudt項目Data(C_担当).mintCopyFlag = 1 AndAlso (eventArgs.KeyCode = System.Windows.Forms.Keys.Enter Or eventArgs.KeyCode = System.Windows.Forms.Keys.Tab) Then
             If Not txt11担当From.Text = "" Then
                 If CLng(txt11担当From.Text) Then
                     txt11担当To.Text = txt11担当From.Text
@@ -379,7 +379,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
     Private Sub txt12顧客From_KeyDown(eventSender As System.Object, eventArgs As System.Windows.Forms.KeyEventArgs) Handles txt12顧客From.KeyDown
 
-        If gudt項目Data(12).mintCopyFlag = 1 AndAlso (eventArgs.KeyCode = System.Windows.Forms.Keys.Enter Or eventArgs.KeyCode = System.Windows.Forms.Keys.Tab) Then
+        If gudt項目Data(C_顧客).mintCopyFlag = 1 AndAlso (eventArgs.KeyCode = System.Windows.Forms.Keys.Enter Or eventArgs.KeyCode = System.Windows.Forms.Keys.Tab) Then
             If Not txt12顧客From.Text = "" Then
                 If CLng(txt12顧客From.Text) Then
                     txt12顧客To.Text = txt12顧客From.Text
@@ -395,7 +395,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
     Private Sub txt13客層From_KeyDown(eventSender As System.Object, eventArgs As System.Windows.Forms.KeyEventArgs) Handles txt13客層From.KeyDown
 
-        If gudt項目Data(13).mintCopyFlag = 1 AndAlso (eventArgs.KeyCode = System.Windows.Forms.Keys.Enter Or eventArgs.KeyCode = System.Windows.Forms.Keys.Tab) Then
+        If gudt項目Data(C_客層).mintCopyFlag = 1 AndAlso (eventArgs.KeyCode = System.Windows.Forms.Keys.Enter Or eventArgs.KeyCode = System.Windows.Forms.Keys.Tab) Then
             If Not txt13客層From.Text = "" Then
                 If CLng(txt13客層From.Text) Then
                     txt13客層To.Text = txt13客層From.Text
@@ -443,7 +443,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
     Private Sub txt16棚番号From_KeyDown(eventSender As System.Object, eventArgs As System.Windows.Forms.KeyEventArgs) Handles txt16棚番号From.KeyDown
 
-        If gudt項目Data(16).mintCopyFlag = 1 AndAlso (eventArgs.KeyCode = System.Windows.Forms.Keys.Enter Or eventArgs.KeyCode = System.Windows.Forms.Keys.Tab) Then
+        If gudt項目Data(C_棚番号).mintCopyFlag = 1 AndAlso (eventArgs.KeyCode = System.Windows.Forms.Keys.Enter Or eventArgs.KeyCode = System.Windows.Forms.Keys.Tab) Then
             If Not txt16棚番号From.Text = "" Then
                 If CInt(txt16棚番号From.Text) Then
                     txt16棚番号To.Text = txt16棚番号From.Text
@@ -459,7 +459,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
     Private Sub txt17端末番号From_KeyDown(eventSender As System.Object, eventArgs As System.Windows.Forms.KeyEventArgs) Handles txt17端末番号From.KeyDown
 
-        If gudt項目Data(17).mintCopyFlag = 1 AndAlso (eventArgs.KeyCode = System.Windows.Forms.Keys.Enter Or eventArgs.KeyCode = System.Windows.Forms.Keys.Tab) Then
+        If gudt項目Data(C_端末番号).mintCopyFlag = 1 AndAlso (eventArgs.KeyCode = System.Windows.Forms.Keys.Enter Or eventArgs.KeyCode = System.Windows.Forms.Keys.Tab) Then
             If Not txt17端末番号From.Text = "" Then
                 If CInt(txt17端末番号From.Text) Then
                     txt17端末番号To.Text = txt17端末番号From.Text
@@ -539,7 +539,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
     Private Sub txt22委託From_KeyDown(eventSender As System.Object, eventArgs As System.Windows.Forms.KeyEventArgs) Handles txt22委託From.KeyDown
 
-        If gudt項目Data(22).mintCopyFlag = 1 AndAlso (eventArgs.KeyCode = System.Windows.Forms.Keys.Enter Or eventArgs.KeyCode = System.Windows.Forms.Keys.Tab) Then
+        If gudt項目Data(C_委託).mintCopyFlag = 1 AndAlso (eventArgs.KeyCode = System.Windows.Forms.Keys.Enter Or eventArgs.KeyCode = System.Windows.Forms.Keys.Tab) Then
             If Not txt22委託From.Text = "" Then
                 If CInt(txt22委託From.Text) Then
                     txt22委託To.Text = txt22委託From.Text

@@ -357,7 +357,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub subXml_to_項目Data()
 
         'グローバル変数（項目Data）の初期化以下のデータはXMLデータ作成時に設定
-        gudt項目Data(0).mintHome = C_酒級
+        gudt項目Data(C_タイトル).mintHome = C_酒級
 
         '分割用変数定義
         Dim arrstrXmlData() As String
