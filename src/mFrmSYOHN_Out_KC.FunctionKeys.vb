@@ -389,18 +389,18 @@ Partial Public Class mFrmSYOHN_Out_KC
         gcntFP.cntsubFP_Disp(6)
 
         '終了〔F01〕
-        If e = 1 Then
+        If e = F終了 Then
 
             ' The connection is closed only when it was opened.
             If gblnDBOpen = True Then gobjCommDB.mcnnMate.Close()
             Me.Close()
 
             '初期化〔F03〕が押された時
-        ElseIf e = 3 Then
+        ElseIf e = F中止 Then
             Call sub画面初期化()
 
             '画面印刷〔F05〕
-        ElseIf e = 5 Then
+        ElseIf e = F印刷 Then
             ' gintPrintType tells the print form what to do: 1 screen print, 2 all pages, 3 PDF.
             gintPrintType = 1
             frmRptPrint.ShowDialog()
@@ -408,13 +408,13 @@ Partial Public Class mFrmSYOHN_Out_KC
             frmRptPrint = Nothing
 
             '全ページ印刷〔F06〕
-        ElseIf e = 6 Then
+        ElseIf e = F即印刷 Then
             gintPrintType = 2
             frmRptPrint.ShowDialog()
             frmRptPrint.Dispose()
             frmRptPrint = Nothing
             'PDF出力〔F07〕
-        ElseIf e = 7 Then
+        ElseIf e = FＰＤＦ Then
 
             Dim intRetCode As Integer
             intRetCode = subPDFFile_Out()       'PDF書出し処理
@@ -429,12 +429,12 @@ Partial Public Class mFrmSYOHN_Out_KC
             End If
 
             'CSV出力〔F08〕
-        ElseIf e = 8 Then
+        ElseIf e = FＣＳＶ Then
             Call subＣＳＶ書出処理()
             '実行処理
-        ElseIf e = 11 Then
+        ElseIf e = F検索 Then
             Call sub検索処理()
-        ElseIf e = 12 Then
+        ElseIf e = F選択 Then
             Call subOutData_Set()
             ' The F12 key sets the output data and raises this flag for the code that opened the
             ' form.

@@ -20,25 +20,25 @@ Partial Public Class mFrmSYOHN_Out_KC
         ' Mode 0 sets key 3 False, and any other value sets it True.
         If mode = 0 Then
             'Fキー設定
-            Fkey(3) = False               '挿入
+            Fkey(F中止) = False
         Else
             'Fキー設定
-            Fkey(3) = True               '挿入
+            Fkey(F中止) = True
         End If
 
         '有効Falg判定
         If gbln有効(0) = False Then
             ' Keys 5 to 8 are set True when gbln有効(0) is False and False when it is True, so they
             ' always share one state.
-            Fkey(5) = True              '前頁
-            Fkey(6) = True              '次頁
-            Fkey(7) = True              '一番上 
-            Fkey(8) = True              '一番下
+            Fkey(F印刷) = True
+            Fkey(F即印刷) = True
+            Fkey(FＰＤＦ) = True
+            Fkey(FＣＳＶ) = True
         Else
-            Fkey(5) = False              '前頁
-            Fkey(6) = False              '次頁
-            Fkey(7) = False              '一番上 
-            Fkey(8) = False              '一番下
+            Fkey(F印刷) = False
+            Fkey(F即印刷) = False
+            Fkey(FＰＤＦ) = False
+            Fkey(FＣＳＶ) = False
         End If
 
         Call subFkey_Function()
@@ -50,9 +50,9 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private mXml画面定義 As New XmlData
     Private serializer As New XmlSerializer(GetType(XmlData))
     ''' <summary>
-    ''' Holds indexes 0 to C_伝票日付 - 1. subChangeState writes indexes 3 and 5 to 8.
+    ''' Holds indexes 0 to 24. subChangeState writes indexes 3 and 5 to 8.
     ''' </summary>
-    Private Fkey(C_伝票日付 - 1) As Boolean
+    Private Fkey(24) As Boolean
     Private mconCONTROL As New System.Windows.Forms.Control
 
     Private mdecRec_Cnt As Decimal = 0          'レコードカウンター

@@ -110,62 +110,62 @@ Partial Public Class mFrmSYOHN_Out_KC
 
         CntFP.mcntFP_Init()
         CntFP.mcntFPintF_FUNC(0) = True
-        CntFP.mcntFPintF_FUNC(1) = True
-        CntFP.mcntFPstrL_NAME(1) = "F" & CStr(1)
-        CntFP.mcntFPstrB_NAME(1) = "終了"
-        CntFP.mcntFPcolBColor(1) = System.Drawing.Color.LightCoral
-        CntFP.mcntFPcolFColor(1) = System.Drawing.Color.Black
-        CntFP.mcntFPintF_FUNC(3) = False
-        CntFP.mcntFPstrL_NAME(3) = "F" & CStr(3)
-        CntFP.mcntFPstrB_NAME(3) = "中止"
-        CntFP.mcntFPcolBColor(3) = System.Drawing.Color.LightPink
-        CntFP.mcntFPcolFColor(3) = System.Drawing.Color.Red
+        CntFP.mcntFPintF_FUNC(F終了) = True
+        CntFP.mcntFPstrL_NAME(F終了) = "F1"
+        CntFP.mcntFPstrB_NAME(F終了) = "終了"
+        CntFP.mcntFPcolBColor(F終了) = System.Drawing.Color.LightCoral
+        CntFP.mcntFPcolFColor(F終了) = System.Drawing.Color.Black
+        CntFP.mcntFPintF_FUNC(F中止) = False
+        CntFP.mcntFPstrL_NAME(F中止) = "F3"
+        CntFP.mcntFPstrB_NAME(F中止) = "中止"
+        CntFP.mcntFPcolBColor(F中止) = System.Drawing.Color.LightPink
+        CntFP.mcntFPcolFColor(F中止) = System.Drawing.Color.Red
 
-        CntFP.mcntFPintF_FUNC(5) = True
-        CntFP.mcntFPstrL_NAME(5) = "F" & CStr(5)
-        CntFP.mcntFPstrB_NAME(5) = "表示"
-        CntFP.mcntFPcolBColor(5) = gcolB表示
-        CntFP.mcntFPcolFColor(5) = gcolF表示
-        CntFP.mcntFPintF_FUNC(6) = True
-        CntFP.mcntFPstrL_NAME(6) = "F" & CStr(6)
-        CntFP.mcntFPstrB_NAME(6) = "即印字"
-        CntFP.mcntFPcolBColor(6) = gcolB即印字
-        CntFP.mcntFPcolFColor(6) = gcolF即印字
-        CntFP.mcntFPintF_FUNC(7) = True
-        CntFP.mcntFPstrL_NAME(7) = "F" & CStr(7)
-        CntFP.mcntFPstrB_NAME(7) = "ＰＤＦ"
-        CntFP.mcntFPcolBColor(7) = gcolBＰＤＦ
-        CntFP.mcntFPcolFColor(7) = gcolFＰＤＦ
-        CntFP.mcntFPintF_FUNC(8) = True
-        CntFP.mcntFPstrL_NAME(8) = "F" & CStr(8)
-        CntFP.mcntFPstrB_NAME(8) = "ＣＳＶ"
-        CntFP.mcntFPcolBColor(8) = gcolBＣＳＶ
-        CntFP.mcntFPcolFColor(8) = gcolFＣＳＶ
-        CntFP.mcntFPintF_FUNC(11) = True
-        CntFP.mcntFPstrL_NAME(11) = "F" & CStr(11)
-        CntFP.mcntFPstrB_NAME(11) = "検索"
-        CntFP.mcntFPcolBColor(11) = System.Drawing.Color.LightGray
-        CntFP.mcntFPcolFColor(11) = System.Drawing.Color.Black
+        CntFP.mcntFPintF_FUNC(F印刷) = True
+        CntFP.mcntFPstrL_NAME(F印刷) = "F5"
+        CntFP.mcntFPstrB_NAME(F印刷) = "表示"
+        CntFP.mcntFPcolBColor(F印刷) = gcolB表示
+        CntFP.mcntFPcolFColor(F印刷) = gcolF表示
+        CntFP.mcntFPintF_FUNC(F即印刷) = True
+        CntFP.mcntFPstrL_NAME(F即印刷) = "F6"
+        CntFP.mcntFPstrB_NAME(F即印刷) = "即印字"
+        CntFP.mcntFPcolBColor(F即印刷) = gcolB即印字
+        CntFP.mcntFPcolFColor(F即印刷) = gcolF即印字
+        CntFP.mcntFPintF_FUNC(FＰＤＦ) = True
+        CntFP.mcntFPstrL_NAME(FＰＤＦ) = "F7"
+        CntFP.mcntFPstrB_NAME(FＰＤＦ) = "ＰＤＦ"
+        CntFP.mcntFPcolBColor(FＰＤＦ) = gcolBＰＤＦ
+        CntFP.mcntFPcolFColor(FＰＤＦ) = gcolFＰＤＦ
+        CntFP.mcntFPintF_FUNC(FＣＳＶ) = True
+        CntFP.mcntFPstrL_NAME(FＣＳＶ) = "F8"
+        CntFP.mcntFPstrB_NAME(FＣＳＶ) = "ＣＳＶ"
+        CntFP.mcntFPcolBColor(FＣＳＶ) = gcolBＣＳＶ
+        CntFP.mcntFPcolFColor(FＣＳＶ) = gcolFＣＳＶ
+        CntFP.mcntFPintF_FUNC(F検索) = True
+        CntFP.mcntFPstrL_NAME(F検索) = "F11"
+        CntFP.mcntFPstrB_NAME(F検索) = "検索"
+        CntFP.mcntFPcolBColor(F検索) = System.Drawing.Color.LightGray
+        CntFP.mcntFPcolFColor(F検索) = System.Drawing.Color.Black
 
-        CntFP.mcntFPintF_FUNC(12) = False
-        CntFP.mcntFPstrL_NAME(12) = "F" & CStr(12)
-        CntFP.mcntFPstrB_NAME(12) = "選択"
-        CntFP.mcntFPcolBColor(12) = System.Drawing.Color.WhiteSmoke
-        CntFP.mcntFPcolFColor(12) = System.Drawing.Color.DarkGreen
-        CntFP.mcntFPintF_FUNC(13) = False
-        CntFP.mcntFPstrL_NAME(13) = "F" & CStr(13)
-        CntFP.mcntFPstrB_NAME(13) = "担当者"
-        CntFP.mcntFPcolBColor(13) = System.Drawing.Color.LightGray
-        CntFP.mcntFPcolFColor(13) = System.Drawing.Color.Black
-        CntFP.mcntFPintF_FUNC(17) = False
-        CntFP.mcntFPstrL_NAME(17) = "F" & CStr(17)
-        CntFP.mcntFPstrB_NAME(17) = "設定"
-        CntFP.mcntFPcolBColor(17) = System.Drawing.Color.LightGray
-        CntFP.mcntFPcolFColor(17) = System.Drawing.Color.Black
+        CntFP.mcntFPintF_FUNC(F選択) = False
+        CntFP.mcntFPstrL_NAME(F選択) = "F12"
+        CntFP.mcntFPstrB_NAME(F選択) = "選択"
+        CntFP.mcntFPcolBColor(F選択) = System.Drawing.Color.WhiteSmoke
+        CntFP.mcntFPcolFColor(F選択) = System.Drawing.Color.DarkGreen
+        CntFP.mcntFPintF_FUNC(F担当) = False
+        CntFP.mcntFPstrL_NAME(F担当) = "F13"
+        CntFP.mcntFPstrB_NAME(F担当) = "担当者"
+        CntFP.mcntFPcolBColor(F担当) = System.Drawing.Color.LightGray
+        CntFP.mcntFPcolFColor(F担当) = System.Drawing.Color.Black
+        CntFP.mcntFPintF_FUNC(F設定) = False
+        CntFP.mcntFPstrL_NAME(F設定) = "F17"
+        CntFP.mcntFPstrB_NAME(F設定) = "設定"
+        CntFP.mcntFPcolBColor(F設定) = System.Drawing.Color.LightGray
+        CntFP.mcntFPcolFColor(F設定) = System.Drawing.Color.Black
 
-        ' This copies the panel's enable flags for keys 1 to 24 (C_年月 is 24) into Fkey, so
+        ' This copies the panel's enable flags for keys 1 to 24 into Fkey, so
         ' subFkey_Function can later put the panel back to this state.
-        For intCnt As Integer = 1 To C_年月
+        For intCnt As Integer = 1 To 24
             Fkey(intCnt) = CntFP.mcntFPintF_FUNC(intCnt)
         Next
         CntFP.cntsubFP_Disp(1)
@@ -223,7 +223,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     '----------------------------------------------
 
     Private Sub subFkey_Function()
-        For intCnt As Integer = 1 To C_年月
+        For intCnt As Integer = 1 To 24
             CntFP.mcntFPintF_FUNC(intCnt) = Fkey(intCnt)
         Next
         CntFP.cntsubFP_Disp(1)
@@ -365,13 +365,13 @@ Partial Public Class mFrmSYOHN_Out_KC
             ' Select (F12) is offered only in normal mode. An empty result turns it off again.
             ' These Fkey changes reach the panel only when subFkey_Function runs.
             If mintInMode = 0 Then
-                Fkey(12) = True
+                Fkey(F選択) = True
             End If
 
             decRowCnt = gDBTable.Rows.Count
 
             If gDBTable.Rows.Count = 0 Then
-                Fkey(12) = False
+                Fkey(F選択) = False
 
                 ' Message numbers are passed as the column-index constants. If the message can't
                 ' be read, an empty result is silent.
