@@ -41,7 +41,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     ''' <summary>
     ''' Restores the saved bounds even when the list closes without a pick.
     ''' </summary>
-    Private Sub cbo08メーカー_F_DropDownClose(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo08メーカー_F.DropDownClosed
+    Private Sub cbo08メーカー_F_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo08メーカー_F.DropDownClosed
         With cbo08メーカー_F
             Call .SetBounds(intSaveMakerLeft, .Top, intSaveMakerSize, .Height)
             ' Repaints at once so the narrowed list does not leave the wide outline behind.
@@ -57,7 +57,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     ''' table's row order: sorting or filtering its default view would fill in the wrong row. A
     ''' SelectedIndex of -1 would throw here.
     ''' </summary>
-    Private Sub cbo08メーカー_F_SelectionChangeCommited(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo08メーカー_F.SelectionChangeCommitted
+    Private Sub cbo08メーカー_F_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo08メーカー_F.SelectionChangeCommitted
         Dim foundRow As DataRow '２００５．１２．１ＡＤＤ
         foundRow = gdtbMaker.Rows(cbo08メーカー_F.SelectedIndex) '２００５．１２．１ＡＤＤ
 
@@ -95,7 +95,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         Call SelectNextControl(txt08メーカーTo, True, True, True, True)
     End Sub
 
-    Private Sub cbo08メーカー_T_SelectionChangeCommited(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo08メーカー_T.SelectionChangeCommitted
+    Private Sub cbo08メーカー_T_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo08メーカー_T.SelectionChangeCommitted
         Dim foundRow As DataRow '２００５．１２．１ＡＤＤ
         foundRow = gdtbMaker.Rows(cbo08メーカー_T.SelectedIndex) '２００５．１２．１ＡＤＤ
 
@@ -141,7 +141,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         End With
     End Sub
 
-    Private Sub cbo07仕入_F_DropDownClose(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo07仕入_F.DropDownClosed
+    Private Sub cbo07仕入_F_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo07仕入_F.DropDownClosed
         With cbo07仕入_F
             Call .SetBounds(intSaveSiireLeft, .Top, intSaveSiireSize, .Height)
             Call .Refresh()
@@ -149,7 +149,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         Call SelectNextControl(txt07仕入From, True, True, True, True)
     End Sub
 
-    Private Sub cbo07仕入_F_SelectionChangeCommited(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo07仕入_F.SelectionChangeCommitted
+    Private Sub cbo07仕入_F_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo07仕入_F.SelectionChangeCommitted
         Dim foundRow As DataRow '２００５．１２．１ＡＤＤ
         ' Relies on list order matching the table's row order, as in the maker lists.
         foundRow = gdtbSiire.Rows(cbo07仕入_F.SelectedIndex) '２００５．１２．１ＡＤＤ
@@ -185,7 +185,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
     End Sub
 
-    Private Sub cbo07仕入_T_SelectionChangeCommited(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo07仕入_T.SelectionChangeCommitted
+    Private Sub cbo07仕入_T_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo07仕入_T.SelectionChangeCommitted
         Dim foundRow As DataRow '２００５．１２．１ＡＤＤ
         foundRow = gdtbSiire.Rows(cbo07仕入_T.SelectedIndex) '２００５．１２．１ＡＤＤ
 
@@ -229,7 +229,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         End With
     End Sub
 
-    Private Sub cbo05分類_F_DropDownClose(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo05分類_F.DropDownClosed
+    Private Sub cbo05分類_F_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo05分類_F.DropDownClosed
         With cbo05分類_F
             Call .SetBounds(intSaveBunriLeft, .Top, intSaveBunriSize, .Height)
             Call .Refresh()
@@ -237,7 +237,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         Call SelectNextControl(txt05分類From, True, True, True, True)
     End Sub
 
-    Private Sub cbo05分類_F_SelectionChangeCommited(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo05分類_F.SelectionChangeCommitted
+    Private Sub cbo05分類_F_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo05分類_F.SelectionChangeCommitted
         Dim foundRow As DataRow
         ' Row lookup by index assumes the list order equals the table's row order.
         foundRow = gdtbBunri.Rows(cbo05分類_F.SelectedIndex)
@@ -270,7 +270,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         Call SelectNextControl(txt05分類To, True, True, True, True)
     End Sub
 
-    Private Sub cbo05分類_T_SelectionChangeCommited(ByVal sender As Object, ByVal e As EventArgs) Handles cbo05分類_T.SelectionChangeCommitted
+    Private Sub cbo05分類_T_SelectionChangeCommitted(ByVal sender As Object, ByVal e As EventArgs) Handles cbo05分類_T.SelectionChangeCommitted
         Dim foundRow As DataRow '２００５．１２．１ＡＤＤ
         foundRow = gdtbBunri.Rows(cbo05分類_T.SelectedIndex)
 
@@ -313,14 +313,14 @@ Partial Public Class mFrmSYOHN_Out_KC
     End Sub
 
 
-    Private Sub cbo04大分類_F_DropDownClose(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo04大分類_F.DropDownClosed
+    Private Sub cbo04大分類_F_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo04大分類_F.DropDownClosed
         With cbo04大分類_F
             Call .SetBounds(intSaveDbnriLeft, .Top, intsaveDbnriSize, .Height) 'X,Y,width,height
             Call .Refresh()
         End With
         Call SelectNextControl(txt04大分類From, True, True, True, True)
     End Sub
-    Private Sub cbo04大分類_F_SelectionChangeCommited(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo04大分類_F.SelectionChangeCommitted
+    Private Sub cbo04大分類_F_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo04大分類_F.SelectionChangeCommitted
         Dim foundRow As DataRow '２００５．１２．１ＡＤＤ
 
         ' Row lookup by index assumes the list order equals the table's row order.
@@ -353,7 +353,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         End With
         Call SelectNextControl(txt04大分類To, True, True, True, True)
     End Sub
-    Private Sub cbo04大分類_T_SelectionChangeCommited(ByVal sender As Object, ByVal e As EventArgs) Handles cbo04大分類_T.SelectionChangeCommitted
+    Private Sub cbo04大分類_T_SelectionChangeCommitted(ByVal sender As Object, ByVal e As EventArgs) Handles cbo04大分類_T.SelectionChangeCommitted
         Dim foundRow As DataRow '２００５．１２．１ＡＤＤ
 
         foundRow = gdtbDbnri.Rows(cbo04大分類_T.SelectedIndex) '２００５．１２．１ＡＤＤ
@@ -397,7 +397,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         End With
     End Sub
 
-    Private Sub cbo03店舗_F_DropDownClose(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo03店舗_F.DropDownClosed
+    Private Sub cbo03店舗_F_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo03店舗_F.DropDownClosed
         With cbo03店舗_F
             Call .SetBounds(intSaveTenpoLeft, .Top, intSaveTenpoSize, .Height)
             Call .Refresh()
@@ -405,7 +405,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         Call SelectNextControl(txt03店舗From, True, True, True, True)
     End Sub
 
-    Private Sub cbo03店舗_F_SelectionChangeCommited(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo03店舗_F.SelectionChangeCommitted
+    Private Sub cbo03店舗_F_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo03店舗_F.SelectionChangeCommitted
         Dim foundRow As DataRow '２００５．１２．１ＡＤＤ
         ' Row lookup by index assumes the list order equals the table's row order.
         foundRow = gdtbTenpo.Rows(cbo03店舗_F.SelectedIndex) '２００５．１２．１ＡＤＤ
@@ -436,7 +436,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         End With
         Call SelectNextControl(txt03店舗To, True, True, True, True)
     End Sub
-    Private Sub cbo03店舗_T_SelectionChangeCommited(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo03店舗_T.SelectionChangeCommitted
+    Private Sub cbo03店舗_T_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo03店舗_T.SelectionChangeCommitted
         Dim foundRow As DataRow '２００５．１２．１ＡＤＤ
         foundRow = gdtbTenpo.Rows(cbo03店舗_T.SelectedIndex) '２００５．１２．１ＡＤＤ
 

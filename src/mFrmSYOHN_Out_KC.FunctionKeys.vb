@@ -489,7 +489,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
 #Region "コンボボックスが閉じられたときの動作"
 
-    Private Sub cbo09クラス_F_DropDownClose(sender As Object, e As EventArgs) Handles cbo09クラス_F.DropDownClosed
+    Private Sub cbo09クラス_F_DropDownClosed(sender As Object, e As EventArgs) Handles cbo09クラス_F.DropDownClosed
         With Me.cbo09クラス_F
             ' Puts back the bounds saved when the list opened.
             .SetBounds(intSaveClassLeft, .Top, intSaveClassSize, .Height)
@@ -506,7 +506,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
 #Region "コンボボックスで項目が選択された時の処理"
 
-    Private Sub cbo09クラス_F_SelectionChangeCommited(sender As Object, e As EventArgs) Handles cbo09クラス_F.SelectionChangeCommitted
+    Private Sub cbo09クラス_F_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cbo09クラス_F.SelectionChangeCommitted
         Dim rowsSelect As DataRow
         ' SelectedIndex is used as a row number, so the combo's list order must match gdtbClass
         ' row for row.
@@ -560,7 +560,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
 #Region "コンボボックスで項目が選択されたときの処理"
 
-    Private Sub cbo09クラス_T_SelectionChangeCommited(sender As Object, e As EventArgs) Handles cbo09クラス_T.SelectionChangeCommitted
+    Private Sub cbo09クラス_T_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cbo09クラス_T.SelectionChangeCommitted
         Dim rowsSelect As DataRow
         rowsSelect = gdtbClass.Rows(Me.cbo09クラス_T.SelectedIndex)
 

@@ -49,7 +49,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     ''' Restores the bounds saved on DropDown, then moves focus to the control after the code text
     ''' box in tab order, wrapping at the end.
     ''' </summary>
-    Private Sub cbo06部門_F_DropDownClose(sender As Object, e As System.EventArgs) Handles cbo06部門_F.DropDownClosed
+    Private Sub cbo06部門_F_DropDownClosed(sender As Object, e As System.EventArgs) Handles cbo06部門_F.DropDownClosed
 
         With cbo06部門_F
             'ドロップダウンが閉じたら幅をもとに戻す
@@ -65,7 +65,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     ''' Fires only for a user choice, not when code sets the selection. Restoring the bounds here as
     ''' well as on close does no harm, because both use the same saved values.
     ''' </summary>
-    Private Sub cbo06部門_F_SelectionChangeCommited(sender As Object, e As System.EventArgs) Handles cbo06部門_F.SelectionChangeCommitted
+    Private Sub cbo06部門_F_SelectionChangeCommitted(sender As Object, e As System.EventArgs) Handles cbo06部門_F.SelectionChangeCommitted
         ' SelectedIndex is used directly as a row index into gdtbBumon.Rows, so the list order
         ' must match the table's row order. Sorting or filtering the bound view would pick the
         ' wrong row.
@@ -123,7 +123,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     ''' <summary>
     ''' Same steps as the From list, and the same row index rule applies.
     ''' </summary>
-    Private Sub cbo06部門_T_SelectionChangeCommited(sender As Object, e As System.EventArgs) Handles cbo06部門_T.SelectionChangeCommitted
+    Private Sub cbo06部門_T_SelectionChangeCommitted(sender As Object, e As System.EventArgs) Handles cbo06部門_T.SelectionChangeCommitted
         Dim r As DataRow
 
         '選択されたDataRowの処理

@@ -301,7 +301,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         End If
     End Sub
 
-    Private Sub FrmMT1210_KeyUp(sender As Object, e As KeyEventArgs) Handles MyBase.KeyUp
+    Private Sub FrmSYOHN_Out_KC_KeyUp(sender As Object, e As KeyEventArgs) Handles MyBase.KeyUp
         ' Releasing Shift redraws panel page 1. Shift presses themselves are ignored in KeyDown.
         If e.KeyCode = Keys.ShiftKey Then
             CntFP.cntsubFP_Disp(1)

@@ -141,7 +141,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         Call subHome_Key_Down(intTag)
 
     End Sub
-    Private Sub txt06部門から_Click(sender As Object, e As EventArgs) Handles lbl06部門から.Click
+    Private Sub lbl06部門から_Click(sender As Object, e As EventArgs) Handles lbl06部門から.Click
 
         '単項目用ファンクションキー表示処理（フォーカスのあるテキストボックス表示）
         intTag = 6
