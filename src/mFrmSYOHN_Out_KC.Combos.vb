@@ -33,7 +33,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             ' still ending at 350.
             Call .SetBounds(txt08メーカーFrom.Left, .Top, (intSaveMakerLeft - txt08メーカーFrom.Left) + .Size.Width, .Height)
             ' Set on every open, so a change elsewhere does not stick.
-            .MaxDropDownItems = C_商品
+            .MaxDropDownItems = 10
         End With
     End Sub
 
@@ -82,7 +82,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             intSaveMakerSize = .Width
 
             Call .SetBounds(txt08メーカーTo.Left, .Top, intSaveMakerLeft - txt08メーカーTo.Left + .Width, .Height)
-            .MaxDropDownItems = C_商品
+            .MaxDropDownItems = 10
         End With
 
     End Sub
@@ -137,7 +137,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
             ' Keeps the right edge and stretches left to the code box's Left.
             Call .SetBounds(txt07仕入From.Left, .Top, intSaveSiireLeft - txt07仕入From.Left + .Width, .Height)
-            .MaxDropDownItems = C_商品
+            .MaxDropDownItems = 10
         End With
     End Sub
 
@@ -172,7 +172,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             intSaveSiireSize = .Width
 
             Call .SetBounds(txt07仕入To.Left, .Top, intSaveSiireLeft - txt07仕入To.Left + .Width, .Height)
-            .MaxDropDownItems = C_商品
+            .MaxDropDownItems = 10
         End With
     End Sub
 
@@ -225,7 +225,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
             ' Widens leftward to the code box while keeping the right edge.
             Call .SetBounds(txt05分類From.Left, .Top, (intSaveBunriLeft - txt05分類From.Left) + .Size.Width, .Height)
-            .MaxDropDownItems = C_商品
+            .MaxDropDownItems = 10
         End With
     End Sub
 
@@ -258,7 +258,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             intSaveBunriSize = .Width
 
             Call .SetBounds(txt05分類To.Left, .Top, (intSaveBunriLeft - txt05分類To.Left) + .Size.Width, .Height)
-            .MaxDropDownItems = C_商品
+            .MaxDropDownItems = 10
         End With
     End Sub
 
@@ -308,7 +308,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             intsaveDbnriSize = .Width
 
             Call .SetBounds(txt04大分類From.Left, .Top, (intSaveDbnriLeft - txt04大分類From.Left) + .Size.Width, .Height) 'X,Y,width,height
-            .MaxDropDownItems = C_商品
+            .MaxDropDownItems = 10
         End With
     End Sub
 
@@ -342,7 +342,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             intsaveDbnriSize = .Width
 
             Call .SetBounds(txt04大分類To.Left, .Top, (intSaveDbnriLeft - txt04大分類To.Left) + .Size.Width, .Height) 'X,Y,width,height
-            .MaxDropDownItems = C_商品
+            .MaxDropDownItems = 10
         End With
     End Sub
 
@@ -393,7 +393,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             intSaveTenpoSize = .Width
             ' Right edge stays put and the left edge moves to the code box.
             Call .SetBounds(txt03店舗From.Left, .Top, intSaveTenpoLeft - txt03店舗From.Left + .Width, .Height)
-            .MaxDropDownItems = C_商品
+            .MaxDropDownItems = 10
         End With
     End Sub
 
@@ -425,7 +425,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             intSaveTenpoLeft = .Left
             intSaveTenpoSize = .Width
             Call .SetBounds(txt03店舗To.Left, .Top, intSaveTenpoLeft - txt03店舗To.Left + .Width, .Height)
-            .MaxDropDownItems = C_商品
+            .MaxDropDownItems = 10
         End With
     End Sub
 

@@ -214,39 +214,39 @@ Partial Public Class mFrmSYOHN_Out_KC
                         Case 7
                             If gbln有効(7) Then mstrSQL_Syohn = "NVL(S.KIKAKU,  ' ') AS KIKAKU "
                         Case 8
-                            If gbln有効(C_商品) Then mstrSQL_Syohn = "NVL(S.CLASS,     0) AS CLASS "
+                            If gbln有効(10) Then mstrSQL_Syohn = "NVL(S.CLASS,     0) AS CLASS "
                         Case 9
                             If gbln有効(8) Then mstrSQL_Syohn = "NVL(S.BUMON,     0) AS BUMON "
                         Case 10
                             If gbln有効(9) Then mstrSQL_Syohn = "NVL(S.MAKER,     0) AS MAKER "
                         Case 11
-                            If gbln有効(C_ダミー3) Then mstrSQL_Syohn = "NVL(S.TEIKA,   0.0) AS TEIKA "
+                            If gbln有効(30) Then mstrSQL_Syohn = "NVL(S.TEIKA,   0.0) AS TEIKA "
                         Case 12
-                            If gbln有効(C_歩積みフラグ) Then mstrSQL_Syohn = "NVL(S.IDKIN,   0.0) AS IDKIN "
+                            If gbln有効(31) Then mstrSQL_Syohn = "NVL(S.IDKIN,   0.0) AS IDKIN "
                         Case 13
-                            If gbln有効(C_レジ番号) Then mstrSQL_Syohn = "NVL(S.URITAX,    0) AS URITAX "
+                            If gbln有効(15) Then mstrSQL_Syohn = "NVL(S.URITAX,    0) AS URITAX "
                         Case 14
                             If gbln有効(16) Then mstrSQL_Syohn = "NVL(S.SIRTAX,    0) AS SIRTAX "
                         Case 15
                             If gbln有効(17) Then mstrSQL_Syohn = "NVL(S.ITAK,      0) AS ITAK "
                         Case 16
-                            If gbln有効(C_区分) Then mstrSQL_Syohn = "NVL(S.SETKUB,    0) AS SETKUB "
+                            If gbln有効(18) Then mstrSQL_Syohn = "NVL(S.SETKUB,    0) AS SETKUB "
                         Case 17
                             If gbln有効(22) Then mstrSQL_Syohn = "NVL(S.MIX,       0) AS MIX "
                         Case 18
-                            If gbln有効(C_移動先店舗) Then mstrSQL_Syohn = "NVL(S.TANABAN,   0) AS TANABAN "
+                            If gbln有効(23) Then mstrSQL_Syohn = "NVL(S.TANABAN,   0) AS TANABAN "
                         Case 19
-                            If gbln有効(C_伝票日付) Then mstrSQL_Syohn = "NVL(S.SYUKYU,    0) AS SYUKYU "
+                            If gbln有効(25) Then mstrSQL_Syohn = "NVL(S.SYUKYU,    0) AS SYUKYU "
                         Case 20
-                            If gbln有効(C_入荷日付) Then mstrSQL_Syohn = "NVL(S.DOSUU,   0.0) AS DOSUU "
+                            If gbln有効(26) Then mstrSQL_Syohn = "NVL(S.DOSUU,   0.0) AS DOSUU "
                         Case 21
-                            If gbln有効(C_発注日付) Then mstrSQL_Syohn = "NVL(S.YOURYOU, 0.0) AS YOURYOU "
+                            If gbln有効(27) Then mstrSQL_Syohn = "NVL(S.YOURYOU, 0.0) AS YOURYOU "
                         Case 22
-                            If gbln有効(C_ダミー1) Then mstrSQL_Syohn = "NVL(S.IRISUU,  0.0) AS IRISUU "
+                            If gbln有効(28) Then mstrSQL_Syohn = "NVL(S.IRISUU,  0.0) AS IRISUU "
                         Case 23
-                            If gbln有効(C_ダミー2) Then mstrSQL_Syohn = "NVL(S.TANI,      0) AS TANI "
+                            If gbln有効(29) Then mstrSQL_Syohn = "NVL(S.TANI,      0) AS TANI "
                         Case 24
-                            If gbln有効(C_年月) Then mstrSQL_Syohn = "NVL(S.TANTO,     0) AS TANTO "
+                            If gbln有効(24) Then mstrSQL_Syohn = "NVL(S.TANTO,     0) AS TANTO "
                         Case 25
                             If gbln有効(11) Then mstrSQL_Syohn = "NVL(S.REPOT,     0) AS REPOT "
                         Case 26
@@ -304,7 +304,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         Case 46
                             If gbln有効(13) Then mstrSQL_Syohn = "NVL(S.COLOR,   ' ') AS COLOR "
                         Case 47
-                            If gbln有効(C_酒級) Then mstrSQL_Syohn = "NVL(S.SSIZE,   ' ') AS SSIZE "
+                            If gbln有効(14) Then mstrSQL_Syohn = "NVL(S.SSIZE,   ' ') AS SSIZE "
                         Case 48
                             If gbln有効(57) Then mstrSQL_Syohn = "NVL(S.COLONO,    0) AS COLONO "
                         Case 49
@@ -316,11 +316,11 @@ Partial Public Class mFrmSYOHN_Out_KC
                         Case 52
                             If gbln有効(61) Then mstrSQL_Syohn = "NVL(S.PRES,      0) AS PRES "
                         Case 53
-                            If gbln有効(C_振替区分) Then mstrSQL_Syohn = "NVL(S.NKUBN1,    0) AS NKUBN1 "
+                            If gbln有効(19) Then mstrSQL_Syohn = "NVL(S.NKUBN1,    0) AS NKUBN1 "
                         Case 54
-                            If gbln有効(C_伝票番号) Then mstrSQL_Syohn = "NVL(S.NKUBN2,    0) AS NKUBN2 "
+                            If gbln有効(20) Then mstrSQL_Syohn = "NVL(S.NKUBN2,    0) AS NKUBN2 "
                         Case 55
-                            If gbln有効(C_特売) Then mstrSQL_Syohn = "NVL(S.PBAISU,    0) AS PBAISU "
+                            If gbln有効(21) Then mstrSQL_Syohn = "NVL(S.PBAISU,    0) AS PBAISU "
                         Case 56
                             If gbln有効(62) Then mstrSQL_Syohn = "NVL(S.KIKAKCD1,  0) AS KIKAKCD1 "
                         Case 57
@@ -423,8 +423,8 @@ Partial Public Class mFrmSYOHN_Out_KC
                     If Not mstrSQL_Syohn = Nothing Then
                         ' 15 is the length of the "SELECT" + vbNewLine + Space(7) prefix (6 + 2 +
                         ' 7). A longer string means a column is already present, so the next one
-                        ' needs a leading comma. C_レジ番号 serves here only as that number.
-                        If mstrSQL_Main.Length > C_レジ番号 Then
+                        ' needs a leading comma.
+                        If mstrSQL_Main.Length > 15 Then
                             mstrSQL_Main = mstrSQL_Main & "   , " & mstrSQL_Syohn & vbNewLine
                         Else
                             mstrSQL_Main = mstrSQL_Main & mstrSQL_Syohn & vbNewLine
@@ -434,7 +434,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
                 'DBのカラム追加後、画面から選択可能にしました
                 mblnSyohn_H = False
-                If mstrSQL_Main.Length > C_レジ番号 Then mstrSQL_Main = mstrSQL_Main & " ,"
+                If mstrSQL_Main.Length > 15 Then mstrSQL_Main = mstrSQL_Main & " ,"
                 ' Each SYOHN_H column ends with "," and sets mblnSyohn_H, which adds SH to FROM
                 ' and its join.
                 If gbln有効_Syohn_H(4) Then mstrSQL_Main = mstrSQL_Main & vbNewLine & " NVL(SH.HKUBN,   0) AS HKUBN ," : mblnSyohn_H = True

@@ -337,15 +337,14 @@ Partial Public Class mFrmSYOHN_Out_KC
             If intFlg = 0 Then
                 '正常終了
                 With gobjCommDB
-                    ' The constants are used here only for their numbers, as message IDs.
-                    If (.FncGET_MSG(C_ダミー2, C_ダミー2)) Then Me.CntFP.mcntFPstrMsg = .mstrMsg_1
+                    If (.FncGET_MSG(29, 29)) Then Me.CntFP.mcntFPstrMsg = .mstrMsg_1
                 End With
                 Me.CntFP.cntsubFP_Disp(5)
 
             ElseIf intFlg = 9 Then
                 '印刷中にエラーが発生
                 With gobjCommDB
-                    If (.FncGET_MSG(C_特売, C_特売)) Then Me.CntFP.mcntFPstrMsg = .mstrMsg_1
+                    If (.FncGET_MSG(21, 21)) Then Me.CntFP.mcntFPstrMsg = .mstrMsg_1
                     Me.CntFP.cntsubFP_Disp(5)
                 End With
 
@@ -359,7 +358,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             Else
                 '印刷出来るデータがない
                 With gobjCommDB
-                    If (.FncGET_MSG(C_伝票番号, C_伝票番号)) Then Me.CntFP.mcntFPstrMsg = .mstrMsg_1
+                    If (.FncGET_MSG(20, 20)) Then Me.CntFP.mcntFPstrMsg = .mstrMsg_1
                     Me.CntFP.cntsubFP_Disp(5)
                 End With
 
@@ -479,8 +478,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             ' from 100 with width 200.
             .SetBounds(Me.txt09クラスFrom.Left, .Top _
             , (intSaveClassLeft - Me.txt09クラスFrom.Left) + .Size.Width, .Height)
-            ' C_商品 is used here only for its value, 10, as the number of visible rows.
-            .MaxDropDownItems = C_商品
+            .MaxDropDownItems = 10
         End With
 
     End Sub
@@ -537,7 +535,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             intSaveClassSize = .Width
             .SetBounds(Me.txt09クラスTo.Left, .Top _
             , (intSaveClassLeft - Me.txt09クラスTo.Left) + .Size.Width, .Height)
-            .MaxDropDownItems = C_商品
+            .MaxDropDownItems = 10
         End With
 
     End Sub

@@ -210,9 +210,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                     End If
 
                 Case "CLASS"
-                    ' The switch is a named constant here, not a number. The header uses plain
-                    ' index 6.
-                    If gbln有効(C_商品) = True Then
+                    If gbln有効(10) = True Then
                         ''grid列作成
                         txt = New DataGridViewTextBoxColumn
                         '幅
@@ -269,9 +267,8 @@ Partial Public Class mFrmSYOHN_Out_KC
                     End If
 
                 Case "TEIKA"
-                    ' The switch is a named constant, while the header uses plain index 9. The
-                    ' two are not related.
-                    If gbln有効(C_ダミー3) = True Then
+                    ' The header uses index 9. The switch and the header are not related.
+                    If gbln有効(30) = True Then
                         ''grid列作成
                         txt = New DataGridViewTextBoxColumn
                         '幅
@@ -294,10 +291,10 @@ Partial Public Class mFrmSYOHN_Out_KC
                     End If
 
                 Case "IDKIN"
-                    ' The header index here is the named constant that CLASS uses as its
+                    ' The header index here is the number that CLASS uses as its
                     ' switch. Switch and heading values are drawn from one pool of numbers and
                     ' do not pair up by field.
-                    If gbln有効(C_歩積みフラグ) = True Then
+                    If gbln有効(31) = True Then
                         ''grid列作成
                         txt = New DataGridViewTextBoxColumn
                         '幅
@@ -309,7 +306,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         ' TEIKA. For example, 50 shows as \50.00.
                         txt.DefaultCellStyle.Format = "\\#,##0.00"
                         '表示項目名
-                        txt.HeaderText = gstr帳票ヘッダ項目Data(C_商品)
+                        txt.HeaderText = gstr帳票ヘッダ項目Data(10)
                         'ヘッダー位置
                         txt.HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
                         'データ位置
@@ -317,7 +314,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                     End If
 
                 Case "URITAX"
-                    If gbln有効(C_レジ番号) = True Then
+                    If gbln有効(15) = True Then
                         ''grid列作成
                         txt = New DataGridViewTextBoxColumn
                         '幅
@@ -375,7 +372,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                     End If
 
                 Case "SETKUB"
-                    If gbln有効(C_区分) = True Then
+                    If gbln有効(18) = True Then
                         ''grid列作成
                         txt = New DataGridViewTextBoxColumn
                         '幅
@@ -383,10 +380,9 @@ Partial Public Class mFrmSYOHN_Out_KC
                         txt.DataPropertyName = "SETKUB"     'データバインディング用名称(dsのテーブルフィールドと一致)
                         txt.SortMode = DataGridViewColumnSortMode.NotSortable
                         txt.Width = 50
-                        ' The switch and the header come from different named constants.
                         txt.DefaultCellStyle.Format = "0"
                         '表示項目名
-                        txt.HeaderText = gstr帳票ヘッダ項目Data(C_酒級)
+                        txt.HeaderText = gstr帳票ヘッダ項目Data(14)
                         'ヘッダー位置
                         txt.HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
                         'データ位置
@@ -406,7 +402,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         ' 1234 shows in full.
                         txt.DefaultCellStyle.Format = "000"
                         '表示項目名
-                        txt.HeaderText = gstr帳票ヘッダ項目Data(C_レジ番号)
+                        txt.HeaderText = gstr帳票ヘッダ項目Data(15)
                         'ヘッダー位置
                         txt.HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
                         'データ位置
@@ -414,7 +410,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                     End If
 
                 Case "TANABAN"
-                    If gbln有効(C_移動先店舗) = True Then
+                    If gbln有効(23) = True Then
                         ''grid列作成
                         txt = New DataGridViewTextBoxColumn
                         '幅
@@ -434,7 +430,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                     End If
 
                 Case "SYUKYU"
-                    If gbln有効(C_伝票日付) = True Then
+                    If gbln有効(25) = True Then
                         ''grid列作成
                         txt = New DataGridViewTextBoxColumn
                         '幅
@@ -453,7 +449,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                     End If
 
                 Case "DOSUU"
-                    If gbln有効(C_入荷日付) = True Then
+                    If gbln有効(26) = True Then
                         ''grid列作成
                         txt = New DataGridViewTextBoxColumn
                         '幅
@@ -465,7 +461,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         ' and 0 as 0.00. It is right-aligned in a 40-wide column.
                         txt.DefaultCellStyle.Format = "#0.00"
                         '表示項目名
-                        txt.HeaderText = gstr帳票ヘッダ項目Data(C_区分)
+                        txt.HeaderText = gstr帳票ヘッダ項目Data(18)
                         'ヘッダー位置
                         txt.HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
                         'データ位置
@@ -473,7 +469,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                     End If
 
                 Case "YOURYOU"
-                    If gbln有効(C_発注日付) = True Then
+                    If gbln有効(27) = True Then
                         ''grid列作成
                         txt = New DataGridViewTextBoxColumn
                         '幅
@@ -486,7 +482,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         ' 1,234.50.
                         txt.DefaultCellStyle.Format = "#,##0.00"
                         '表示項目名
-                        txt.HeaderText = gstr帳票ヘッダ項目Data(C_振替区分)
+                        txt.HeaderText = gstr帳票ヘッダ項目Data(19)
                         'ヘッダー位置
                         txt.HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
                         'データ位置
@@ -494,7 +490,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                     End If
 
                 Case "IRISUU"
-                    If gbln有効(C_ダミー1) = True Then
+                    If gbln有効(28) = True Then
                         ''grid列作成
                         txt = New DataGridViewTextBoxColumn
                         '幅
@@ -505,7 +501,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         ' This uses the same grouped two-decimal format as YOURYOU.
                         txt.DefaultCellStyle.Format = "#,##0.00"
                         '表示項目名
-                        txt.HeaderText = gstr帳票ヘッダ項目Data(C_伝票番号)
+                        txt.HeaderText = gstr帳票ヘッダ項目Data(20)
                         'ヘッダー位置
                         txt.HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
                         'データ位置
@@ -513,7 +509,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                     End If
 
                 Case "TANI"
-                    If gbln有効(C_ダミー2) = True Then
+                    If gbln有効(29) = True Then
                         ''grid列作成
                         txt = New DataGridViewTextBoxColumn
                         '幅
@@ -524,7 +520,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         ' This is a right-aligned whole number.
                         txt.DefaultCellStyle.Format = "#0"
                         '表示項目名
-                        txt.HeaderText = gstr帳票ヘッダ項目Data(C_特売)
+                        txt.HeaderText = gstr帳票ヘッダ項目Data(21)
                         'ヘッダー位置
                         txt.HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
                         'データ位置
@@ -532,7 +528,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                     End If
 
                 Case "TANTO"
-                    If gbln有効(C_年月) = True Then
+                    If gbln有効(24) = True Then
                         ''grid列作成
                         txt = New DataGridViewTextBoxColumn
                         '幅
@@ -562,7 +558,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         ' "0000" pads to four digits. For example, 12 shows as 0012.
                         txt.DefaultCellStyle.Format = "0000"
                         '表示項目名
-                        txt.HeaderText = gstr帳票ヘッダ項目Data(C_移動先店舗)
+                        txt.HeaderText = gstr帳票ヘッダ項目Data(23)
                         'ヘッダー位置
                         txt.HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
                         'データ位置
@@ -585,7 +581,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         ' 000042. SIIRE2 and SIIRE3 use the same format.
                         txt.DefaultCellStyle.Format = "000000"
                         '表示項目名
-                        txt.HeaderText = gstr帳票ヘッダ項目Data(C_年月)
+                        txt.HeaderText = gstr帳票ヘッダ項目Data(24)
                         'ヘッダー位置
                         txt.HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
                         'データ位置
@@ -606,7 +602,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         ' three supplier groups.
                         txt.Width = 120
                         '表示項目名
-                        txt.HeaderText = gstr帳票ヘッダ項目Data(C_伝票日付)
+                        txt.HeaderText = gstr帳票ヘッダ項目Data(25)
                         'ヘッダー位置
                         txt.HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
                         'データ位置
@@ -614,8 +610,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                     End If
 
                 Case "EOSCD1"
-                    ' This is the third field on switch 32. Its header comes from a named
-                    ' constant instead of a number, unlike its two partners.
+                    ' This is the third field on switch 32.
                     If gbln有効(32) = True Then
                         ''grid列作成
                         txt = New DataGridViewTextBoxColumn
@@ -629,7 +624,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         ' shown in full.
                         txt.DefaultCellStyle.Format = "00000000000000"
                         '表示項目名
-                        txt.HeaderText = gstr帳票ヘッダ項目Data(C_入荷日付)
+                        txt.HeaderText = gstr帳票ヘッダ項目Data(26)
                         'ヘッダー位置
                         txt.HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
                         'データ位置
@@ -649,7 +644,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         ' constant while the switch uses another.
                         txt.DefaultCellStyle.Format = "\\#,##0.00"
                         '表示項目名
-                        txt.HeaderText = gstr帳票ヘッダ項目Data(C_発注日付)
+                        txt.HeaderText = gstr帳票ヘッダ項目Data(27)
                         'ヘッダー位置
                         txt.HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
                         'データ位置
@@ -668,7 +663,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         ' This uses the same price format as UKINS1.
                         txt.DefaultCellStyle.Format = "\\#,##0.00"
                         '表示項目名
-                        txt.HeaderText = gstr帳票ヘッダ項目Data(C_ダミー1)
+                        txt.HeaderText = gstr帳票ヘッダ項目Data(28)
                         'ヘッダー位置
                         txt.HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
                         'データ位置
@@ -687,7 +682,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         ' The switch is plain 35 and the header a named constant.
                         txt.DefaultCellStyle.Format = "\\#,##0.00"
                         '表示項目名
-                        txt.HeaderText = gstr帳票ヘッダ項目Data(C_ダミー2)
+                        txt.HeaderText = gstr帳票ヘッダ項目Data(29)
                         'ヘッダー位置
                         txt.HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
                         'データ位置
@@ -707,7 +702,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         ' named constants, but different ones.
                         txt.DefaultCellStyle.Format = "\\#,##0.00"
                         '表示項目名
-                        txt.HeaderText = gstr帳票ヘッダ項目Data(C_ダミー3)
+                        txt.HeaderText = gstr帳票ヘッダ項目Data(30)
                         'ヘッダー位置
                         txt.HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
                         'データ位置
@@ -726,7 +721,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         ' This uses the same backslash-led two-decimal format.
                         txt.DefaultCellStyle.Format = "\\#,##0.00"
                         '表示項目名
-                        txt.HeaderText = gstr帳票ヘッダ項目Data(C_歩積みフラグ)
+                        txt.HeaderText = gstr帳票ヘッダ項目Data(31)
                         'ヘッダー位置
                         txt.HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
                         'データ位置
@@ -1099,7 +1094,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                     End If
 
                 Case "SSIZE"
-                    If gbln有効(C_酒級) = True Then
+                    If gbln有効(14) = True Then
                         ''grid列作成
                         txt = New DataGridViewTextBoxColumn
                         '幅
@@ -1213,7 +1208,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                     End If
 
                 Case "NKUBN1"
-                    If gbln有効(C_振替区分) = True Then
+                    If gbln有効(19) = True Then
                         ''grid列作成
                         txt = New DataGridViewTextBoxColumn
                         '幅
@@ -1233,7 +1228,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                     End If
 
                 Case "NKUBN2"
-                    If gbln有効(C_伝票番号) = True Then
+                    If gbln有効(20) = True Then
                         ''grid列作成
                         txt = New DataGridViewTextBoxColumn
                         '幅
@@ -1251,7 +1246,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                     End If
 
                 Case "PBAISU"
-                    If gbln有効(C_特売) = True Then
+                    If gbln有効(21) = True Then
                         ''grid列作成
                         txt = New DataGridViewTextBoxColumn
                         '幅
@@ -2451,11 +2446,10 @@ Partial Public Class mFrmSYOHN_Out_KC
                         txt.DataPropertyName = "KC_HATYU_TYPE"     'データバインディング用名称(dsのテーブルフィールドと一致)
                         txt.SortMode = DataGridViewColumnSortMode.NotSortable
                         txt.Width = 70
-                        ' This is a centred "0" flag on switch 162. Its header comes from a
-                        ' named constant.
+                        ' This is a centred "0" flag on switch 162. Its header is slot 121.
                         txt.DefaultCellStyle.Format = "0"
                         '表示項目名
-                        txt.HeaderText = gstr帳票ヘッダ項目Data(C_Left_FrTx)
+                        txt.HeaderText = gstr帳票ヘッダ項目Data(121)
                         'ヘッダー位置
                         txt.HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
                         'データ位置

@@ -74,7 +74,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             mintInMaster = C_商品 ' 商品マスター
 
             '商品新規有効範囲
-            For i = 1 To C_伝票番号 '参照先を取得できないため 9→C_伝票番号
+            For i = 1 To 20 '参照先を取得できないため 9→20
                 mblnIn有効_Syohn_H(i) = False ' Ⅳ:Insert(0), Ⅴ:Ins,修正(1) 
             Next
 

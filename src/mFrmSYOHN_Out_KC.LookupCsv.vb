@@ -9,7 +9,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
 #Region "変数領域"
     '共通領域の移送
-    Private mblnIn有効_Syohn_H(C_特売 - 1) As Boolean
+    Private mblnIn有効_Syohn_H(20) As Boolean
 
     ''' <summary>
     ''' Sets the function-key states from the mode and the first output flag. The values take effect
@@ -566,7 +566,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                 End If
             Case 6  '6:"商品名　　　　"
                 'EXCEL出力有効FLAG
-                If gbln有効(C_商品) = True Then
+                If gbln有効(10) = True Then
                     fnc有効Flag判定 = True
                     Exit Function
                 End If
@@ -584,20 +584,20 @@ Partial Public Class mFrmSYOHN_Out_KC
                 End If
             Case 9  '9:"作　業　区　分"
                 'EXCEL出力有効FLAG
-                If gbln有効(C_ダミー3) = True Then
+                If gbln有効(30) = True Then
                     fnc有効Flag判定 = True
                     Exit Function
                 End If
             Case 10  '10:"歩　積　フ　ラ　グ"
                 'EXCEL出力有効FLAG
-                If gbln有効(C_歩積みフラグ) = True Then
+                If gbln有効(31) = True Then
                     fnc有効Flag判定 = True
                     Exit Function
                 End If
 
             Case 11  '11:"レ　　　　　ジ"
                 'EXCEL出力有効FLAG
-                If gbln有効(C_レジ番号) = True Then
+                If gbln有効(15) = True Then
                     fnc有効Flag判定 = True
                     Exit Function
                 End If
@@ -617,7 +617,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                 End If
             Case 14  '14:"集　　　　　計"
                 'EXCEL出力有効FLAG
-                If gbln有効(C_区分) = True Then
+                If gbln有効(18) = True Then
 
                     fnc有効Flag判定 = True
                     Exit Function
@@ -631,46 +631,46 @@ Partial Public Class mFrmSYOHN_Out_KC
                 End If
             Case 16  '16:"年　　　　　月"
                 'EXCEL出力有効FLAG
-                If gbln有効(C_移動先店舗) = True Then
+                If gbln有効(23) = True Then
 
                     fnc有効Flag判定 = True
                     Exit Function
                 End If
             Case 17  '17:"伝　　票　　日　付"
                 'EXCEL出力有効FLAG
-                If gbln有効(C_伝票日付) = True Then
+                If gbln有効(25) = True Then
 
                     fnc有効Flag判定 = True
                     Exit Function
                 End If
             Case 18  '18:"仮　　　　　店"
                 'EXCEL出力有効FLAG
-                If gbln有効(C_入荷日付) = True Then
+                If gbln有効(26) = True Then
 
                     fnc有効Flag判定 = True
                     Exit Function
                 End If
             Case 19  '19:"予　備　　フ　ラ　グ"
                 'EXCEL出力有効FLAG
-                If gbln有効(C_発注日付) = True Then
+                If gbln有効(27) = True Then
 
                     fnc有効Flag判定 = True
                     Exit Function
                 End If
             Case 20  '20:"コピー　対象　店　一　覧"
                 'EXCEL出力有効FLAG
-                If gbln有効(C_ダミー1) = True Then
+                If gbln有効(28) = True Then
                     fnc有効Flag判定 = True
                     Exit Function
                 End If
             Case 21  '21:"確　　定　　フ　ラ　グ"
                 'EXCEL出力有効FLAG
-                If gbln有効(C_ダミー2) = True Then
+                If gbln有効(29) = True Then
                     fnc有効Flag判定 = True
                     Exit Function
                 End If
             Case 22  '22:"入　　力　　英　数　字"
-                If gbln有効(C_年月) = True Then
+                If gbln有効(24) = True Then
                     fnc有効Flag判定 = True
                     Exit Function
                 End If
@@ -870,7 +870,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                 End If
             Case 51     '51:"分類　酒級"
                 'EXCEL出力有効FLAG
-                If gbln有効(C_酒級) = True Then
+                If gbln有効(14) = True Then
 
                     fnc有効Flag判定 = True
                     Exit Function
@@ -913,21 +913,21 @@ Partial Public Class mFrmSYOHN_Out_KC
                 End If
             Case 57
                 'EXCEL出力有効FLAG
-                If gbln有効(C_振替区分) = True Then
+                If gbln有効(19) = True Then
 
                     fnc有効Flag判定 = True
                     Exit Function
                 End If
             Case 58
                 'EXCEL出力有効FLAG
-                If gbln有効(C_伝票番号) = True Then
+                If gbln有効(20) = True Then
 
                     fnc有効Flag判定 = True
                     Exit Function
                 End If
             Case 59
                 'EXCEL出力有効FLAG
-                If gbln有効(C_特売) = True Then
+                If gbln有効(21) = True Then
 
                     fnc有効Flag判定 = True
                     Exit Function

@@ -39,7 +39,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             .SetBounds(txt06部門From.Left, .Top, intSaveBumonLeft - txt06部門From.Left + .Size.Width, .Height)
 
             '表示明細数の設定
-            .MaxDropDownItems = C_商品
+            .MaxDropDownItems = 10
 
         End With
 
@@ -103,7 +103,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             .SetBounds(txt06部門To.Left, .Top, intSaveBumonLeft - txt06部門To.Left + .Size.Width, .Height)
 
             '表示明細数の設定
-            .MaxDropDownItems = C_商品
+            .MaxDropDownItems = 10
 
         End With
     End Sub

@@ -373,9 +373,8 @@ Partial Public Class mFrmSYOHN_Out_KC
             If gDBTable.Rows.Count = 0 Then
                 Fkey(F選択) = False
 
-                ' Message numbers are passed as the column-index constants. If the message can't
-                ' be read, an empty result is silent.
-                If gobjCommDB.FncGET_MSG(C_レジ番号, C_レジ番号) = True Then
+                ' If the message can't be read, an empty result is silent.
+                If gobjCommDB.FncGET_MSG(15, 15) = True Then
                     MsgBox(gobjCommDB.mstrMsg_1)
                 End If
 
@@ -404,7 +403,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             ' Results of 1000 rows or more need confirmation. The warning appears only if all
             ' three message lookups succeed; if any fails, the data is shown without asking.
             If (gDBTable.Rows.Count >= 1000) Then
-                If (gobjCommDB.FncGET_MSG(C_区分, C_振替区分) = True) Then
+                If (gobjCommDB.FncGET_MSG(18, 19) = True) Then
                     strMsg_1 = gobjCommDB.mstrMsg_1
                     strMsg_2 = gobjCommDB.mstrMsg_2
 

@@ -357,7 +357,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub subXml_to_項目Data()
 
         'グローバル変数（項目Data）の初期化以下のデータはXMLデータ作成時に設定
-        gudt項目Data(C_タイトル).mintHome = C_酒級
+        gudt項目Data(C_タイトル).mintHome = 14
 
         '分割用変数定義
         Dim arrstrXmlData() As String
@@ -366,7 +366,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         'タイトル・ラベル
         arrstrXmlData = Split(mXml画面定義.Xmlタイトル, ",")
         ' When the title entry has data, its element 8 overwrites the mintHome preset just above.
-        ' The preset to C_酒級 survives only when the title field is empty.
+        ' The preset 14 survives only when the title field is empty.
         Call sub各項目定義変換処理(arrstrXmlData, 0)
 
         '日付
@@ -568,9 +568,8 @@ Partial Public Class mFrmSYOHN_Out_KC
         If Trim(gstr帳票ヘッダ項目Data(120)) = "" Then
             gstr帳票ヘッダ項目Data(120) = "対象フラグ"
         End If
-        ' C_Left_FrTx must fall within 0 to 121, or this access throws after the resize above.
-        If Trim(gstr帳票ヘッダ項目Data(C_Left_FrTx)) = "" Then
-            gstr帳票ヘッダ項目Data(C_Left_FrTx) = "発注タイプ" 'ADD 2013/05/17
+        If Trim(gstr帳票ヘッダ項目Data(121)) = "" Then
+            gstr帳票ヘッダ項目Data(121) = "発注タイプ" 'ADD 2013/05/17
         End If
 
     End Sub
