@@ -666,7 +666,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     ''' range's tag, which opens its code lookup.
     ''' </summary>
     Private Sub txt03店舗From_DoubleClick(sender As Object, e As EventArgs) Handles txt03店舗From.DoubleClick
-        intTag = 3
+        intTag = C_店舗
         subHome_Key_Down(intTag)
     End Sub
 
@@ -675,7 +675,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     ''' end of it was clicked.
     ''' </summary>
     Private Sub txt03店舗To_DoubleClick(sender As Object, e As EventArgs) Handles txt03店舗To.DoubleClick
-        intTag = 3
+        intTag = C_店舗
         subHome_Key_Down(intTag)
     End Sub
 
@@ -684,63 +684,63 @@ Partial Public Class mFrmSYOHN_Out_KC
     ''' 9, 商品 10.
     ''' </summary>
     Private Sub txt04大分類From_DoubleClick(sender As Object, e As EventArgs) Handles txt04大分類From.DoubleClick
-        intTag = 4
+        intTag = C_大分類
         subHome_Key_Down(intTag)
 
     End Sub
 
     Private Sub txt04大分類To_DoubleClick(sender As Object, e As EventArgs) Handles txt04大分類To.DoubleClick
-        intTag = 4
+        intTag = C_大分類
         subHome_Key_Down(intTag)
     End Sub
 
     Private Sub txt05分類From_DoubleClick(sender As Object, e As EventArgs) Handles txt05分類From.DoubleClick
-        intTag = 5
+        intTag = C_分類
         subHome_Key_Down(intTag)
     End Sub
 
     Private Sub txt05分類To_DoubleClick(sender As Object, e As EventArgs) Handles txt05分類To.DoubleClick
-        intTag = 5
+        intTag = C_分類
         subHome_Key_Down(intTag)
     End Sub
 
     Private Sub txt06部門From_DoubleClick(sender As Object, e As EventArgs) Handles txt06部門From.DoubleClick
-        intTag = 6
+        intTag = C_部門
         subHome_Key_Down(intTag)
     End Sub
 
     Private Sub txt06部門To_DoubleClick(sender As Object, e As EventArgs) Handles txt06部門To.DoubleClick
-        intTag = 6
+        intTag = C_部門
         subHome_Key_Down(intTag)
     End Sub
 
     Private Sub txt07仕入From_DoubleClick(sender As Object, e As EventArgs) Handles txt07仕入From.DoubleClick
-        intTag = 7
+        intTag = C_仕入
         subHome_Key_Down(intTag)
     End Sub
 
     Private Sub txt07仕入To_DoubleClick(sender As Object, e As EventArgs) Handles txt07仕入To.DoubleClick
-        intTag = 7
+        intTag = C_仕入
         subHome_Key_Down(intTag)
     End Sub
 
     Private Sub txt08メーカーFrom_DoubleClick(sender As Object, e As EventArgs) Handles txt08メーカーFrom.DoubleClick
-        intTag = 8
+        intTag = C_メーカー
         subHome_Key_Down(intTag)
     End Sub
 
     Private Sub txt08メーカーTo_DoubleClick(sender As Object, e As EventArgs) Handles txt08メーカーTo.DoubleClick
-        intTag = 8
+        intTag = C_メーカー
         subHome_Key_Down(intTag)
     End Sub
 
     Private Sub txt09クラスFrom_DoubleClick(sender As Object, e As EventArgs) Handles txt09クラスFrom.DoubleClick
-        intTag = 9
+        intTag = C_クラス
         subHome_Key_Down(intTag)
     End Sub
 
     Private Sub txt09クラスTo_DoubleClick(sender As Object, e As EventArgs) Handles txt09クラスTo.DoubleClick
-        intTag = 9
+        intTag = C_クラス
         subHome_Key_Down(intTag)
     End Sub
 
@@ -748,12 +748,12 @@ Partial Public Class mFrmSYOHN_Out_KC
     ''' Tag 10 equals C_商品.
     ''' </summary>
     Private Sub txt10商品From_DoubleClick(sender As Object, e As EventArgs) Handles txt10商品From.DoubleClick
-        intTag = 10
+        intTag = C_商品
         subHome_Key_Down(intTag)
     End Sub
 
     Private Sub txt10商品To_DoubleClick(sender As Object, e As EventArgs) Handles txt10商品To.DoubleClick
-        intTag = 10
+        intTag = C_商品
         subHome_Key_Down(intTag)
     End Sub
 

@@ -26,19 +26,19 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub txt11担当From_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles txt11担当From.DoubleClick
         ' intTag is set before the call so subHome_Key_Down knows which field to look up. From and
         ' To share one tag, so both boxes open the same lookup.
-        intTag = 11
+        intTag = C_担当
         Call subHome_Key_Down(intTag)
     End Sub
     Private Sub txt11担当To_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles txt11担当To.DoubleClick
-        intTag = 11
+        intTag = C_担当
         Call subHome_Key_Down(intTag)
     End Sub
     Private Sub txt12顧客From_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles txt12顧客From.DoubleClick
-        intTag = 12
+        intTag = C_顧客
         Call subHome_Key_Down(intTag)
     End Sub
     Private Sub txt12顧客To_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles txt12顧客To.DoubleClick
-        intTag = 12
+        intTag = C_顧客
         Call subHome_Key_Down(intTag)
     End Sub
     Private Sub txt15レジ番号From_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles txt15レジ番号From.DoubleClick

@@ -199,15 +199,15 @@ Partial Public Class mFrmSYOHN_Out_KC
         ' Fkey is indexed by function-key number, so the array must already be sized to at least
         ' 18 elements before this runs, or these assignments throw. Keys 2, 4 and 9 to 12 keep
         ' whatever value they held before.
-        Fkey(1) = True
+        Fkey(F終了) = True
 
-        Fkey(3) = True
-        Fkey(5) = False
-        Fkey(6) = False
-        Fkey(7) = False
-        Fkey(8) = False
-        Fkey(13) = True
-        Fkey(17) = True
+        Fkey(F中止) = True
+        Fkey(F印刷) = False
+        Fkey(F即印刷) = False
+        Fkey(FＰＤＦ) = False
+        Fkey(FＣＳＶ) = False
+        Fkey(F担当) = True
+        Fkey(F設定) = True
 
         ' Runs after the flags above are set, so it sees these values.
         Call subFkey_Function()

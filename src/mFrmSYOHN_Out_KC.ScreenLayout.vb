@@ -16,14 +16,14 @@ Partial Public Class mFrmSYOHN_Out_KC
         intStartLine = 780 'Int画面の一番下の位置
         intEndLine = 0
 
-        ' Each pass reads the element of gudt項目Data whose index equals the Case number. An index
+        ' Each pass reads the element of gudt項目Data whose index equals the Case value. An index
         ' with no matching Case does nothing.
         For i = 1 To C_ダミー3
             With gudt項目Data(i)
                 Select Case i
                     ' Row 1 is the date range. It has text boxes and name labels and no combo
                     ' boxes.
-                    Case 1
+                    Case C_日付
                         ' Only mintFlag = 1 shows a row. No branch hides controls for other
                         ' values, so a row that is switched off keeps the state it had before this
                         ' method ran.
@@ -50,7 +50,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                             lbl01日付NmTo.Top = .mintPosY
                             ' The note sits 22 pixels below the row's Top, as a second line under
                             ' the From box.
-                            lbl01日付Note.Top = .mintPosY + 22
+                            lbl01日付Note.Top = .mintPosY + C_Top_Note
 
                             ''''チェックマーク
                             If .mintIndex = 1 Then
@@ -130,8 +130,8 @@ Partial Public Class mFrmSYOHN_Out_KC
                             ' Both boxes of the row carry the same Tag, here the row's Case
                             ' number. No default text is written into the date boxes, so they keep
                             ' whatever text they already hold.
-                            txt01日付From.Tag = 1
-                            txt01日付To.Tag = 1
+                            txt01日付From.Tag = C_日付
+                            txt01日付To.Tag = C_日付
 
                             ' Only the From box is measured, its Top for the upper limit and Top +
                             ' Height for the lower one. The other parts share its Top. The note
@@ -150,7 +150,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
                     ' The time row uses the date row's layout. Its caption is taken as stored,
                     ' without trimming, and no default text is written into its boxes.
-                    Case 2
+                    Case C_時間
                         If .mintFlag = 1 Then
                             'パネルへのオブジェクト設置
                             lbl02時間.Left = .mintPosX
@@ -167,7 +167,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                             lbl02時間から.Top = .mintPosY
                             txt02時間To.Top = .mintPosY
                             lbl02時間NmTo.Top = .mintPosY
-                            lbl02時間Note.Top = .mintPosY + 22
+                            lbl02時間Note.Top = .mintPosY + C_Top_Note
 
                             If .mintIndex = 1 Then
                                 mTxtBox = txt02時間From
@@ -219,8 +219,8 @@ Partial Public Class mFrmSYOHN_Out_KC
                             txt02時間To.NnsMaxByte = .mintNnsMaxByte 'CertNumberについて最大バイト数を設定'2013/02/07
                             txt02時間From.MaxLength = .mintNnsMaxByte
                             txt02時間To.MaxLength = .mintNnsMaxByte
-                            txt02時間From.Tag = 2
-                            txt02時間To.Tag = 2
+                            txt02時間From.Tag = C_時間
+                            txt02時間To.Tag = C_時間
 
                             If intStartLine > txt02時間From.Top Then
                                 intStartLine = txt02時間From.Top
@@ -235,7 +235,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                     ' The store row adds the combos cbo03店舗_F and cbo03店舗_T at C_Left_FrCm and
                     ' C_Left_ToCm. It is the only row whose enabled state and default depend on
                     ' gintIni店舗 and gintIni処理店舗.
-                    Case 3
+                    Case C_店舗
                         If .mintFlag = 1 Then
                             'パネルへのオブジェクト設置
                             lbl03店舗.Left = .mintPosX
@@ -256,7 +256,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                             cbo03店舗_T.Top = .mintPosY
                             txt03店舗To.Top = .mintPosY
                             lbl03店舗NmTo.Top = .mintPosY
-                            lbl03店舗Note.Top = .mintPosY + 22
+                            lbl03店舗Note.Top = .mintPosY + C_Top_Note
 
                             ' For the store row the rule is turned around. mintIndex 1 claims
                             ' mTxtBox only when gintIni店舗 is 0 or 99999, and index 3 never claims
@@ -351,8 +351,8 @@ Partial Public Class mFrmSYOHN_Out_KC
                             cbo03店舗_T.MaxLength = .mintNnsMaxByte
 
                             ' Both store boxes carry Tag 3.
-                            txt03店舗From.Tag = 3
-                            txt03店舗To.Tag = 3
+                            txt03店舗From.Tag = C_店舗
+                            txt03店舗To.Tag = C_店舗
 
                             If intStartLine > txt03店舗From.Top Then
                                 intStartLine = txt03店舗From.Top
@@ -366,7 +366,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
                     ' Like the store row, this row pairs each text box with a combo placed at the
                     ' combo offsets.
-                    Case 4
+                    Case C_大分類
                         If .mintFlag = 1 Then
                             'パネルへのオブジェクト設置
                             lbl04大分類.Left = .mintPosX
@@ -387,7 +387,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                             txt04大分類To.Top = .mintPosY
                             cbo04大分類_T.Top = .mintPosY
                             lbl04大分類NmTo.Top = .mintPosY
-                            lbl04大分類Note.Top = .mintPosY + 22
+                            lbl04大分類Note.Top = .mintPosY + C_Top_Note
 
 
                             If .mintIndex = 1 Then
@@ -467,8 +467,8 @@ Partial Public Class mFrmSYOHN_Out_KC
                             cbo04大分類_F.MaxLength = .mintNnsMaxByte
                             txt04大分類To.MaxLength = .mintNnsMaxByte
                             cbo04大分類_T.MaxLength = .mintNnsMaxByte
-                            txt04大分類From.Tag = 4
-                            txt04大分類To.Tag = 4
+                            txt04大分類From.Tag = C_大分類
+                            txt04大分類To.Tag = C_大分類
 
                             If intStartLine > txt04大分類From.Top Then
                                 intStartLine = txt04大分類From.Top
@@ -482,7 +482,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
                     ' This row uses the same box-and-combo layout as the preceding one, with Tag
                     ' 5.
-                    Case 5
+                    Case C_分類
                         If .mintFlag = 1 Then
                             'パネルへのオブジェクト設置
                             lbl05分類.Left = .mintPosX
@@ -503,7 +503,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                             txt05分類To.Top = .mintPosY
                             cbo05分類_T.Top = .mintPosY
                             lbl05分類NmTo.Top = .mintPosY
-                            lbl05分類Note.Top = .mintPosY + 22
+                            lbl05分類Note.Top = .mintPosY + C_Top_Note
 
 
                             If .mintIndex = 1 Then
@@ -578,8 +578,8 @@ Partial Public Class mFrmSYOHN_Out_KC
                             cbo05分類_F.MaxLength = .mintNnsMaxByte
                             txt05分類To.MaxLength = .mintNnsMaxByte
                             cbo05分類_T.MaxLength = .mintNnsMaxByte
-                            txt05分類From.Tag = 5
-                            txt05分類To.Tag = 5
+                            txt05分類From.Tag = C_分類
+                            txt05分類To.Tag = C_分類
 
                             If intStartLine > txt05分類From.Top Then
                                 intStartLine = txt05分類From.Top
@@ -592,7 +592,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         End If
 
                     ' This row uses the box-and-combo layout again, with Tag 6.
-                    Case 6
+                    Case C_部門
                         If .mintFlag = 1 Then
                             'パネルへのオブジェクト設置
                             lbl06部門.Left = .mintPosX
@@ -613,7 +613,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                             txt06部門To.Top = .mintPosY
                             cbo06部門_T.Top = .mintPosY
                             lbl06部門NmTo.Top = .mintPosY
-                            lbl06部門Note.Top = .mintPosY + 22
+                            lbl06部門Note.Top = .mintPosY + C_Top_Note
 
                             If .mintIndex = 1 Then
                                 mTxtBox = txt06部門From
@@ -685,8 +685,8 @@ Partial Public Class mFrmSYOHN_Out_KC
                             cbo06部門_F.MaxLength = .mintNnsMaxByte
                             txt06部門To.MaxLength = .mintNnsMaxByte
                             cbo06部門_T.MaxLength = .mintNnsMaxByte
-                            txt06部門From.Tag = 6
-                            txt06部門To.Tag = 6
+                            txt06部門From.Tag = C_部門
+                            txt06部門To.Tag = C_部門
 
                             If intStartLine > txt06部門From.Top Then
                                 intStartLine = txt06部門From.Top
@@ -700,7 +700,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
                     ' The combos on this row are placed and length-limited, but only the text
                     ' boxes receive default text.
-                    Case 7
+                    Case C_仕入
                         If .mintFlag = 1 Then
                             'パネルへのオブジェクト設置
                             lbl07仕入.Left = .mintPosX
@@ -721,7 +721,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                             txt07仕入To.Top = .mintPosY
                             cbo07仕入_T.Top = .mintPosY
                             lbl07仕入NmTo.Top = .mintPosY
-                            lbl07仕入Note.Top = .mintPosY + 22
+                            lbl07仕入Note.Top = .mintPosY + C_Top_Note
 
 
                             If .mintIndex = 1 Then
@@ -790,8 +790,8 @@ Partial Public Class mFrmSYOHN_Out_KC
                             cbo07仕入_F.MaxLength = .mintNnsMaxByte
                             txt07仕入To.MaxLength = .mintNnsMaxByte
                             cbo07仕入_T.MaxLength = .mintNnsMaxByte
-                            txt07仕入From.Tag = 7
-                            txt07仕入To.Tag = 7
+                            txt07仕入From.Tag = C_仕入
+                            txt07仕入To.Tag = C_仕入
 
                             If intStartLine > txt07仕入From.Top Then
                                 intStartLine = txt07仕入From.Top
@@ -804,7 +804,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         End If
 
                     ' This row uses the box-and-combo layout, with Tag 8.
-                    Case 8
+                    Case C_メーカー
                         If .mintFlag = 1 Then
                             'パネルへのオブジェクト設置
                             lbl08メーカー.Left = .mintPosX
@@ -825,7 +825,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                             txt08メーカーTo.Top = .mintPosY
                             cbo08メーカー_T.Top = .mintPosY
                             lbl08メーカーNmTo.Top = .mintPosY
-                            lbl08メーカーNote.Top = .mintPosY + 22
+                            lbl08メーカーNote.Top = .mintPosY + C_Top_Note
 
                             If .mintIndex = 1 Then
                                 mTxtBox = txt08メーカーFrom
@@ -897,8 +897,8 @@ Partial Public Class mFrmSYOHN_Out_KC
                             cbo08メーカー_F.MaxLength = .mintNnsMaxByte
                             txt08メーカーTo.MaxLength = .mintNnsMaxByte
                             cbo08メーカー_T.MaxLength = .mintNnsMaxByte
-                            txt08メーカーFrom.Tag = 8
-                            txt08メーカーTo.Tag = 8
+                            txt08メーカーFrom.Tag = C_メーカー
+                            txt08メーカーTo.Tag = C_メーカー
 
                             If intStartLine > txt08メーカーFrom.Top Then
                                 intStartLine = txt08メーカーFrom.Top
@@ -911,7 +911,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         End If
 
                     ' This row uses the box-and-combo layout, with Tag 9.
-                    Case 9
+                    Case C_クラス
                         If .mintFlag = 1 Then
                             'パネルへのオブジェクト設置
                             lbl09クラス.Left = .mintPosX
@@ -932,7 +932,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                             txt09クラスTo.Top = .mintPosY
                             cbo09クラス_T.Top = .mintPosY
                             lbl09クラスNmTo.Top = .mintPosY
-                            lbl09クラスNote.Top = .mintPosY + 22
+                            lbl09クラスNote.Top = .mintPosY + C_Top_Note
 
                             If .mintIndex = 1 Then
                                 mTxtBox = txt09クラスFrom
@@ -1004,8 +1004,8 @@ Partial Public Class mFrmSYOHN_Out_KC
                             cbo09クラス_F.MaxLength = .mintNnsMaxByte
                             txt09クラスTo.MaxLength = .mintNnsMaxByte
                             cbo09クラス_T.MaxLength = .mintNnsMaxByte
-                            txt09クラスFrom.Tag = 9
-                            txt09クラスTo.Tag = 9
+                            txt09クラスFrom.Tag = C_クラス
+                            txt09クラスTo.Tag = C_クラス
 
                             If intStartLine > txt09クラスFrom.Top Then
                                 intStartLine = txt09クラスFrom.Top
@@ -1019,7 +1019,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
                     ' The product row has text boxes only. Its Tag is the constant C_商品 rather
                     ' than a literal number.
-                    Case 10
+                    Case C_商品
                         If .mintFlag = 1 Then
                             'パネルへのオブジェクト設置
                             lbl10商品.Left = .mintPosX
@@ -1036,7 +1036,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                             lbl10商品から.Top = .mintPosY
                             txt10商品To.Top = .mintPosY
                             lbl10商品NmTo.Top = .mintPosY
-                            lbl10商品Note.Top = .mintPosY + 22
+                            lbl10商品Note.Top = .mintPosY + C_Top_Note
 
                             If .mintIndex = 1 Then
                                 mTxtBox = txt10商品From
@@ -1105,7 +1105,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
                     ' From this row on, the name and note labels are positioned after the boxes.
                     ' The order has no effect, because each property is set once.
-                    Case 11
+                    Case C_担当
                         If .mintFlag = 1 Then
                             'パネルへのオブジェクト設置
                             lbl11担当.Left = .mintPosX
@@ -1122,7 +1122,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                             lbl11担当Note.Left = .mintPosX + C_Left_FrTx
                             lbl11担当NmFrom.Top = .mintPosY
                             lbl11担当NmTo.Top = .mintPosY
-                            lbl11担当Note.Top = .mintPosY + 22
+                            lbl11担当Note.Top = .mintPosY + C_Top_Note
 
                             If .mintIndex = 1 Then
                                 mTxtBox = txt11担当From
@@ -1176,8 +1176,8 @@ Partial Public Class mFrmSYOHN_Out_KC
                             txt11担当To.NnsMaxByte = .mintNnsMaxByte 'CertNumberについて最大バイト数を設定'2013/02/07
                             txt11担当From.MaxLength = .mintNnsMaxByte
                             txt11担当To.MaxLength = .mintNnsMaxByte
-                            txt11担当From.Tag = 11
-                            txt11担当To.Tag = 11
+                            txt11担当From.Tag = C_担当
+                            txt11担当To.Tag = C_担当
 
                             If intStartLine > txt11担当From.Top Then
                                 intStartLine = txt11担当From.Top
@@ -1190,7 +1190,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         End If
 
                     ' This row follows the text-box-only layout with Tag 12.
-                    Case 12
+                    Case C_顧客
                         If .mintFlag = 1 Then
                             'パネルへのオブジェクト設置
                             lbl12顧客.Left = .mintPosX
@@ -1207,7 +1207,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                             lbl12顧客Note.Left = .mintPosX + C_Left_FrTx
                             lbl12顧客NmFrom.Top = .mintPosY
                             lbl12顧客NmTo.Top = .mintPosY
-                            lbl12顧客Note.Top = .mintPosY + 22
+                            lbl12顧客Note.Top = .mintPosY + C_Top_Note
 
                             If .mintIndex = 1 Then
                                 mTxtBox = txt12顧客From
@@ -1261,8 +1261,8 @@ Partial Public Class mFrmSYOHN_Out_KC
                             txt12顧客To.NnsMaxByte = .mintNnsMaxByte 'CertNumberについて最大バイト数を設定'2013/02/07
                             txt12顧客From.MaxLength = .mintNnsMaxByte
                             txt12顧客To.MaxLength = .mintNnsMaxByte
-                            txt12顧客From.Tag = 12
-                            txt12顧客To.Tag = 12
+                            txt12顧客From.Tag = C_顧客
+                            txt12顧客To.Tag = C_顧客
 
                             If intStartLine > txt12顧客From.Top Then
                                 intStartLine = txt12顧客From.Top
@@ -1275,7 +1275,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         End If
 
                     ' This row follows the text-box-only layout with Tag 13.
-                    Case 13
+                    Case C_客層
                         If .mintFlag = 1 Then
                             'パネルへのオブジェクト設置
                             lbl13客層.Left = .mintPosX
@@ -1292,7 +1292,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                             lbl13客層Note.Left = .mintPosX + C_Left_FrTx
                             lbl13客層NmFrom.Top = .mintPosY
                             lbl13客層NmTo.Top = .mintPosY
-                            lbl13客層Note.Top = .mintPosY + 22
+                            lbl13客層Note.Top = .mintPosY + C_Top_Note
                             If .mintIndex = 1 Then
                                 mTxtBox = txt13客層From
                             ElseIf .mintIndex = 3 Then
@@ -1345,8 +1345,8 @@ Partial Public Class mFrmSYOHN_Out_KC
                             txt13客層To.NnsMaxByte = .mintNnsMaxByte 'CertNumberについて最大バイト数を設定'2013/02/07
                             txt13客層From.MaxLength = .mintNnsMaxByte
                             txt13客層To.MaxLength = .mintNnsMaxByte
-                            txt13客層From.Tag = 13
-                            txt13客層To.Tag = 13
+                            txt13客層From.Tag = C_客層
+                            txt13客層To.Tag = C_客層
 
                             If intStartLine > txt13客層From.Top Then
                                 intStartLine = txt13客層From.Top
@@ -1359,7 +1359,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         End If
 
                     ' This row follows the text-box-only layout. Its Tag is the constant C_酒級.
-                    Case 14
+                    Case C_酒級
                         If .mintFlag = 1 Then
                             'パネルへのオブジェクト設置
                             lbl14酒級.Left = .mintPosX
@@ -1376,7 +1376,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                             lbl14酒級Note.Left = .mintPosX + C_Left_FrTx
                             lbl14酒級NmFrom.Top = .mintPosY
                             lbl14酒級NmTo.Top = .mintPosY
-                            lbl14酒級Note.Top = .mintPosY + 22
+                            lbl14酒級Note.Top = .mintPosY + C_Top_Note
                             If .mintIndex = 1 Then
                                 mTxtBox = txt14酒級From
                             ElseIf .mintIndex = 3 Then
@@ -1443,7 +1443,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         End If
 
                     ' This row follows the text-box-only layout. Its Tag is the constant C_レジ番号.
-                    Case 15
+                    Case C_レジ番号
                         If .mintFlag = 1 Then
                             'パネルへのオブジェクト設置
                             lbl15レジ番号.Left = .mintPosX
@@ -1460,7 +1460,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                             lbl15レジ番号Note.Left = .mintPosX + C_Left_FrTx
                             lbl15レジ番号NmFrom.Top = .mintPosY
                             lbl15レジ番号NmTo.Top = .mintPosY
-                            lbl15レジ番号Note.Top = .mintPosY + 22
+                            lbl15レジ番号Note.Top = .mintPosY + C_Top_Note
                             If .mintIndex = 1 Then
                                 mTxtBox = txt15レジ番号From
                             ElseIf .mintIndex = 3 Then
@@ -1528,7 +1528,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
                     ' This row positions its name and note labels together with the boxes, like
                     ' the date row. Its Tag is 16.
-                    Case 16
+                    Case C_棚番号
                         If .mintFlag = 1 Then
                             'パネルへのオブジェクト設置
                             lbl16棚番号.Left = .mintPosX
@@ -1545,7 +1545,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                             lbl16棚番号から.Top = .mintPosY
                             txt16棚番号To.Top = .mintPosY
                             lbl16棚番号NmTo.Top = .mintPosY
-                            lbl16棚番号Note.Top = .mintPosY + 22
+                            lbl16棚番号Note.Top = .mintPosY + C_Top_Note
                             If .mintIndex = 1 Then
                                 mTxtBox = txt16棚番号From
                             ElseIf .mintIndex = 3 Then
@@ -1598,8 +1598,8 @@ Partial Public Class mFrmSYOHN_Out_KC
                             txt16棚番号To.NnsMaxByte = .mintNnsMaxByte 'CertNumberについて最大バイト数を設定'2013/02/07
                             txt16棚番号From.MaxLength = .mintNnsMaxByte
                             txt16棚番号To.MaxLength = .mintNnsMaxByte
-                            txt16棚番号From.Tag = 16
-                            txt16棚番号To.Tag = 16
+                            txt16棚番号From.Tag = C_棚番号
+                            txt16棚番号To.Tag = C_棚番号
 
                             If intStartLine > txt16棚番号From.Top Then
                                 intStartLine = txt16棚番号From.Top
@@ -1612,7 +1612,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         End If
 
                     ' This row follows the text-box-only layout with Tag 17.
-                    Case 17
+                    Case C_端末番号
                         If .mintFlag = 1 Then
                             'パネルへのオブジェクト設置
                             lbl17端末番号.Left = .mintPosX
@@ -1629,7 +1629,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                             lbl17端末番号Note.Left = .mintPosX + C_Left_FrTx
                             lbl17端末番号NmFrom.Top = .mintPosY
                             lbl17端末番号NmTo.Top = .mintPosY
-                            lbl17端末番号Note.Top = .mintPosY + 22
+                            lbl17端末番号Note.Top = .mintPosY + C_Top_Note
                             If .mintIndex = 1 Then
                                 mTxtBox = txt17端末番号From
                             ElseIf .mintIndex = 3 Then
@@ -1682,8 +1682,8 @@ Partial Public Class mFrmSYOHN_Out_KC
                             txt17端末番号To.NnsMaxByte = .mintNnsMaxByte 'CertNumberについて最大バイト数を設定'2013/02/07
                             txt17端末番号From.MaxLength = .mintNnsMaxByte
                             txt17端末番号To.MaxLength = .mintNnsMaxByte
-                            txt17端末番号From.Tag = 17
-                            txt17端末番号To.Tag = 17
+                            txt17端末番号From.Tag = C_端末番号
+                            txt17端末番号To.Tag = C_端末番号
 
                             If intStartLine > txt17端末番号From.Top Then
                                 intStartLine = txt17端末番号From.Top
@@ -1696,7 +1696,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         End If
 
                     ' This row follows the text-box-only layout. Its Tag is the constant C_区分.
-                    Case 18
+                    Case C_区分
                         If .mintFlag = 1 Then
                             'パネルへのオブジェクト設置
                             lbl18区分.Left = .mintPosX
@@ -1713,7 +1713,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                             lbl18区分Note.Left = .mintPosX + C_Left_FrTx
                             lbl18区分NmFrom.Top = .mintPosY
                             lbl18区分NmTo.Top = .mintPosY
-                            lbl18区分Note.Top = .mintPosY + 22
+                            lbl18区分Note.Top = .mintPosY + C_Top_Note
                             If .mintIndex = 1 Then
                                 mTxtBox = txt18区分From
                             ElseIf .mintIndex = 3 Then
@@ -1778,7 +1778,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                             End If
                         End If
                     ' This row follows the text-box-only layout. Its Tag is the constant C_振替区分.
-                    Case 19
+                    Case C_振替区分
                         If .mintFlag = 1 Then
                             'パネルへのオブジェクト設置
                             lbl19振替区分.Left = .mintPosX
@@ -1795,7 +1795,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                             lbl19振替区分Note.Left = .mintPosX + C_Left_FrTx
                             lbl19振替区分NmFrom.Top = .mintPosY
                             lbl19振替区分NmTo.Top = .mintPosY
-                            lbl19振替区分Note.Top = .mintPosY + 22
+                            lbl19振替区分Note.Top = .mintPosY + C_Top_Note
                             If .mintIndex = 1 Then
                                 mTxtBox = txt19振替区分From
                             ElseIf .mintIndex = 3 Then
@@ -1861,7 +1861,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         End If
 
                     ' This row follows the text-box-only layout. Its Tag is the constant C_伝票番号.
-                    Case 20
+                    Case C_伝票番号
                         If .mintFlag = 1 Then
                             'パネルへのオブジェクト設置
                             lbl20伝票番号.Left = .mintPosX
@@ -1878,7 +1878,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                             lbl20伝票番号Note.Left = .mintPosX + C_Left_FrTx
                             lbl20伝票番号NmFrom.Top = .mintPosY
                             lbl20伝票番号NmTo.Top = .mintPosY
-                            lbl20伝票番号Note.Top = .mintPosY + 22
+                            lbl20伝票番号Note.Top = .mintPosY + C_Top_Note
                             If .mintIndex = 1 Then
                                 mTxtBox = txt20伝票番号From
                             ElseIf .mintIndex = 3 Then
@@ -1944,7 +1944,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         End If
 
                     ' This row follows the text-box-only layout. Its Tag is the constant C_特売.
-                    Case 21
+                    Case C_特売
                         If .mintFlag = 1 Then
                             'パネルへのオブジェクト設置
                             lbl21特売.Left = .mintPosX
@@ -1961,7 +1961,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                             lbl21特売Note.Left = .mintPosX + C_Left_FrTx
                             lbl21特売NmFrom.Top = .mintPosY
                             lbl21特売NmTo.Top = .mintPosY
-                            lbl21特売Note.Top = .mintPosY + 22
+                            lbl21特売Note.Top = .mintPosY + C_Top_Note
                             If .mintIndex = 1 Then
                                 mTxtBox = txt21特売From
                             ElseIf .mintIndex = 3 Then
@@ -2027,7 +2027,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         End If
 
                     ' This row follows the text-box-only layout with Tag 22.
-                    Case 22
+                    Case C_委託
                         If .mintFlag = 1 Then
                             'パネルへのオブジェクト設置
                             lbl22委託.Left = .mintPosX
@@ -2044,7 +2044,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                             lbl22委託Note.Left = .mintPosX + C_Left_FrTx
                             lbl22委託NmFrom.Top = .mintPosY
                             lbl22委託NmTo.Top = .mintPosY
-                            lbl22委託Note.Top = .mintPosY + 22
+                            lbl22委託Note.Top = .mintPosY + C_Top_Note
                             If .mintIndex = 1 Then
                                 mTxtBox = txt22委託From
                             ElseIf .mintIndex = 3 Then
@@ -2097,8 +2097,8 @@ Partial Public Class mFrmSYOHN_Out_KC
                             txt22委託To.NnsMaxByte = .mintNnsMaxByte 'CertNumberについて最大バイト数を設定'2013/02/07
                             txt22委託From.MaxLength = .mintNnsMaxByte
                             txt22委託To.MaxLength = .mintNnsMaxByte
-                            txt22委託From.Tag = 22
-                            txt22委託To.Tag = 22
+                            txt22委託From.Tag = C_委託
+                            txt22委託To.Tag = C_委託
 
                             If intStartLine > txt22委託From.Top Then
                                 intStartLine = txt22委託From.Top
@@ -2111,7 +2111,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         End If
 
                     ' This row follows the text-box-only layout. Its Tag is the constant C_移動先店舗.
-                    Case 23
+                    Case C_移動先店舗
                         If .mintFlag = 1 Then
                             'パネルへのオブジェクト設置
                             lbl23移動先店舗.Left = .mintPosX
@@ -2128,7 +2128,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                             lbl23移動先店舗Note.Left = .mintPosX + C_Left_FrTx
                             lbl23移動先店舗NmFrom.Top = .mintPosY
                             lbl23移動先店舗NmTo.Top = .mintPosY
-                            lbl23移動先店舗Note.Top = .mintPosY + 22
+                            lbl23移動先店舗Note.Top = .mintPosY + C_Top_Note
                             If .mintIndex = 1 Then
                                 mTxtBox = txt23移動先店舗From
                             ElseIf .mintIndex = 3 Then
@@ -2195,7 +2195,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         End If
 
                     ' This row follows the text-box-only layout. Its Tag is the constant C_年月.
-                    Case 24
+                    Case C_年月
                         If .mintFlag = 1 Then
                             'パネルへのオブジェクト設置
                             lbl24年月.Left = .mintPosX
@@ -2212,7 +2212,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                             lbl24年月Note.Left = .mintPosX + C_Left_FrTx
                             lbl24年月NmFrom.Top = .mintPosY
                             lbl24年月NmTo.Top = .mintPosY
-                            lbl24年月Note.Top = .mintPosY + 22
+                            lbl24年月Note.Top = .mintPosY + C_Top_Note
                             If .mintIndex = 1 Then
                                 mTxtBox = txt24年月From
                             ElseIf .mintIndex = 3 Then
@@ -2279,7 +2279,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         End If
 
                     ' This row follows the text-box-only layout. Its Tag is the constant C_伝票日付.
-                    Case 25
+                    Case C_伝票日付
                         If .mintFlag = 1 Then
                             'パネルへのオブジェクト設置
                             lbl25伝票日付.Left = .mintPosX
@@ -2296,7 +2296,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                             lbl25伝票日付Note.Left = .mintPosX + C_Left_FrTx
                             lbl25伝票日付NmFrom.Top = .mintPosY
                             lbl25伝票日付NmTo.Top = .mintPosY
-                            lbl25伝票日付Note.Top = .mintPosY + 22
+                            lbl25伝票日付Note.Top = .mintPosY + C_Top_Note
                             If .mintIndex = 1 Then
                                 mTxtBox = txt25伝票日付From
                             ElseIf .mintIndex = 3 Then
@@ -2364,7 +2364,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
                     ' No default text is written into this row's boxes, so they keep any text set
                     ' before.
-                    Case 26
+                    Case C_入荷日付
                         If .mintFlag = 1 Then
                             'パネルへのオブジェクト設置
                             lbl26入荷日付.Left = .mintPosX
@@ -2381,7 +2381,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                             lbl26入荷日付Note.Left = .mintPosX + C_Left_FrTx
                             lbl26入荷日付NmFrom.Top = .mintPosY
                             lbl26入荷日付NmTo.Top = .mintPosY
-                            lbl26入荷日付Note.Top = .mintPosY + 22
+                            lbl26入荷日付Note.Top = .mintPosY + C_Top_Note
                             If .mintIndex = 1 Then
                                 mTxtBox = txt26入荷日付From
                             ElseIf .mintIndex = 3 Then
@@ -2446,7 +2446,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
                     ' As with the row above, no default text is written here. Its Tag is the
                     ' constant C_発注日付.
-                    Case 27
+                    Case C_発注日付
                         If .mintFlag = 1 Then
                             'パネルへのオブジェクト設置
                             lbl27発注日付.Left = .mintPosX
@@ -2463,7 +2463,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                             lbl27発注日付Note.Left = .mintPosX + C_Left_FrTx
                             lbl27発注日付NmFrom.Top = .mintPosY
                             lbl27発注日付NmTo.Top = .mintPosY
-                            lbl27発注日付Note.Top = .mintPosY + 22
+                            lbl27発注日付Note.Top = .mintPosY + C_Top_Note
                             If .mintIndex = 1 Then
                                 mTxtBox = txt27発注日付From
                             ElseIf .mintIndex = 3 Then
@@ -2527,7 +2527,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         End If
 
                     ' This row also widens its From box, which no other row does.
-                    Case 28
+                    Case C_ダミー1
                         If .mintFlag = 1 Then
                             'パネルへのオブジェクト設置
                             lbl28ダミー1.Left = .mintPosX
@@ -2548,7 +2548,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                             lbl28ダミー1から.Top = .mintPosY
                             txt28ダミー1To.Top = .mintPosY
                             lbl28ダミー1NmTo.Top = .mintPosY
-                            lbl28ダミー1Note.Top = .mintPosY + 22
+                            lbl28ダミー1Note.Top = .mintPosY + C_Top_Note
                             If .mintIndex = 1 Then
                                 mTxtBox = txt28ダミー1From
                             ElseIf .mintIndex = 3 Then
@@ -2603,7 +2603,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         End If
 
                     ' This row follows the text-box-only layout. Its Tag is the constant C_ダミー2.
-                    Case 29
+                    Case C_ダミー2
                         If .mintFlag = 1 Then
                             'パネルへのオブジェクト設置
                             lbl29ダミー2.Left = .mintPosX
@@ -2620,7 +2620,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                             lbl29ダミー2Note.Left = .mintPosX + C_Left_FrTx
                             lbl29ダミー2NmFrom.Top = .mintPosY
                             lbl29ダミー2NmTo.Top = .mintPosY
-                            lbl29ダミー2Note.Top = .mintPosY + 22
+                            lbl29ダミー2Note.Top = .mintPosY + C_Top_Note
                             If .mintIndex = 1 Then
                                 mTxtBox = txt29ダミー2From
                             ElseIf .mintIndex = 3 Then
@@ -2684,7 +2684,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         End If
 
                     ' This row follows the text-box-only layout.
-                    Case 30
+                    Case C_ダミー3
                         If .mintFlag = 1 Then
                             'パネルへのオブジェクト設置
                             lbl30ダミー3.Left = .mintPosX
@@ -2701,7 +2701,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                             lbl30ダミー3Note.Left = .mintPosX + C_Left_FrTx
                             lbl30ダミー3NmFrom.Top = .mintPosY
                             lbl30ダミー3NmTo.Top = .mintPosY
-                            lbl30ダミー3Note.Top = .mintPosY + 22
+                            lbl30ダミー3Note.Top = .mintPosY + C_Top_Note
                             If .mintIndex = 1 Then
                                 mTxtBox = txt30ダミー3From
                             ElseIf .mintIndex = 3 Then

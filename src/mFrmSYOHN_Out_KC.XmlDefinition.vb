@@ -79,7 +79,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         '店舗固定（入力不可）のときは検索しない
         If txt03店舗From.Enabled = False Then Exit Sub
         '単項目用ファンクションキー表示処理（フォーカスのあるテキストボックス表示）
-        intTag = 3
+        intTag = C_店舗
         ' Assigning ActiveControl moves focus into the box, which first raises LostFocus on the
         ' box being left. That handler may set mblnERR_On or pull focus back before
         ' subHome_Key_Down runs with the intTag set just above.
@@ -91,9 +91,9 @@ Partial Public Class mFrmSYOHN_Out_KC
 
         If txt03店舗To.Enabled = False Then Exit Sub
         '単項目用ファンクションキー表示処理（フォーカスのあるテキストボックス表示）
-        intTag = 3
+        intTag = C_店舗
         ' The From and To labels of one item share the same intTag, and only the target box
-        ' differs. The literal tags 3 to 12 match the gudt項目Data slots filled in subXml_to_項目Data.
+        ' differs. The tags match the gudt項目Data slots filled in subXml_to_項目Data.
         ActiveControl = txt03店舗To
         Call subHome_Key_Down(intTag)
 
@@ -102,7 +102,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub lbl04大分類_Click(sender As Object, e As EventArgs) Handles lbl04大分類.Click
 
         '単項目用ファンクションキー表示処理（フォーカスのあるテキストボックス表示）
-        intTag = 4
+        intTag = C_大分類
         ActiveControl = txt04大分類From
         Call subHome_Key_Down(intTag)
 
@@ -110,7 +110,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub lbl04大分類から_Click(sender As Object, e As EventArgs) Handles lbl04大分類から.Click
 
         '単項目用ファンクションキー表示処理（フォーカスのあるテキストボックス表示）
-        intTag = 4
+        intTag = C_大分類
         ActiveControl = txt04大分類To
         Call subHome_Key_Down(intTag)
 
@@ -119,7 +119,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub lbl05分類_Click(sender As Object, e As EventArgs) Handles lbl05分類.Click
 
         '単項目用ファンクションキー表示処理（フォーカスのあるテキストボックス表示）
-        intTag = 5
+        intTag = C_分類
         ActiveControl = txt05分類From
         Call subHome_Key_Down(intTag)
 
@@ -127,7 +127,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub lbl05分類から_Click(sender As Object, e As EventArgs) Handles lbl05分類から.Click
 
         '単項目用ファンクションキー表示処理（フォーカスのあるテキストボックス表示）
-        intTag = 5
+        intTag = C_分類
         ActiveControl = txt05分類To
         Call subHome_Key_Down(intTag)
 
@@ -136,7 +136,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub lbl06部門_Click(sender As Object, e As EventArgs) Handles lbl06部門.Click
 
         '単項目用ファンクションキー表示処理（フォーカスのあるテキストボックス表示）
-        intTag = 6
+        intTag = C_部門
         ActiveControl = txt06部門From
         Call subHome_Key_Down(intTag)
 
@@ -144,7 +144,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub lbl06部門から_Click(sender As Object, e As EventArgs) Handles lbl06部門から.Click
 
         '単項目用ファンクションキー表示処理（フォーカスのあるテキストボックス表示）
-        intTag = 6
+        intTag = C_部門
         ActiveControl = txt06部門To
         Call subHome_Key_Down(intTag)
 
@@ -153,7 +153,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub lbl07仕入_Click(sender As Object, e As EventArgs) Handles lbl07仕入.Click
 
         '単項目用ファンクションキー表示処理（フォーカスのあるテキストボックス表示）
-        intTag = 7
+        intTag = C_仕入
         ActiveControl = txt07仕入From
         Call subHome_Key_Down(intTag)
 
@@ -161,7 +161,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub lbl07仕入から_Click(sender As Object, e As EventArgs) Handles lbl07仕入から.Click
 
         '単項目用ファンクションキー表示処理（フォーカスのあるテキストボックス表示）
-        intTag = 7
+        intTag = C_仕入
         ActiveControl = txt07仕入To
         Call subHome_Key_Down(intTag)
 
@@ -173,7 +173,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub lbl08メーカー_Click(sender As Object, e As EventArgs) Handles lbl08メーカー.Click
 
         '単項目用ファンクションキー表示処理（フォーカスのあるテキストボックス表示）
-        intTag = 8
+        intTag = C_メーカー
         ActiveControl = txt08メーカーFrom
         Call subHome_Key_Down(intTag)
 
@@ -181,7 +181,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub lbl08メーカーから_Click(sender As Object, e As EventArgs) Handles lbl08メーカーから.Click
 
         '単項目用ファンクションキー表示処理（フォーカスのあるテキストボックス表示）
-        intTag = 8
+        intTag = C_メーカー
         ActiveControl = txt08メーカーTo
         Call subHome_Key_Down(intTag)
 
@@ -193,7 +193,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub lbl09クラス_Click(sender As Object, e As EventArgs) Handles lbl09クラス.Click
 
         '単項目用ファンクションキー表示処理（フォーカスのあるテキストボックス表示）
-        intTag = 9
+        intTag = C_クラス
         ActiveControl = txt09クラスFrom
         Call subHome_Key_Down(intTag)
 
@@ -201,7 +201,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub lbl09クラスから_Click(sender As Object, e As EventArgs) Handles lbl09クラスから.Click
 
         '単項目用ファンクションキー表示処理（フォーカスのあるテキストボックス表示）
-        intTag = 9
+        intTag = C_クラス
         ActiveControl = txt09クラスTo
         Call subHome_Key_Down(intTag)
 
@@ -210,7 +210,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub lbl10商品_Click(sender As Object, e As EventArgs) Handles lbl10商品.Click
 
         '単項目用ファンクションキー表示処理（フォーカスのあるテキストボックス表示）
-        intTag = 10
+        intTag = C_商品
         ActiveControl = txt10商品From
         Call subHome_Key_Down(intTag)
 
@@ -218,7 +218,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub lbl10商品から_Click(sender As Object, e As EventArgs) Handles lbl10商品から.Click
 
         '単項目用ファンクションキー表示処理（フォーカスのあるテキストボックス表示）
-        intTag = 10
+        intTag = C_商品
         ActiveControl = txt10商品To
         Call subHome_Key_Down(intTag)
 
@@ -227,7 +227,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub lbl11担当_Click(sender As Object, e As EventArgs) Handles lbl11担当.Click
 
         '単項目用ファンクションキー表示処理（フォーカスのあるテキストボックス表示）
-        intTag = 11
+        intTag = C_担当
         ActiveControl = txt11担当From
         Call subHome_Key_Down(intTag)
 
@@ -235,7 +235,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub lbl11担当から_Click(sender As Object, e As EventArgs) Handles lbl11担当から.Click
 
         '単項目用ファンクションキー表示処理（フォーカスのあるテキストボックス表示）
-        intTag = 11
+        intTag = C_担当
         ActiveControl = txt11担当To
         Call subHome_Key_Down(intTag)
 
@@ -244,7 +244,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub lbl12顧客_Click(sender As Object, e As EventArgs) Handles lbl12顧客.Click
 
         '単項目用ファンクションキー表示処理（フォーカスのあるテキストボックス表示）
-        intTag = 12
+        intTag = C_顧客
         ActiveControl = txt12顧客From
         Call subHome_Key_Down(intTag)
 
@@ -252,7 +252,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub lbl12顧客から_Click(sender As Object, e As EventArgs) Handles lbl12顧客から.Click
 
         '単項目用ファンクションキー表示処理（フォーカスのあるテキストボックス表示）
-        intTag = 12
+        intTag = C_顧客
         ActiveControl = txt12顧客To
         Call subHome_Key_Down(intTag)
 
@@ -261,7 +261,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub lbl15レジ番号_Click(sender As Object, e As EventArgs) Handles lbl15レジ番号.Click
 
         '単項目用ファンクションキー表示処理（フォーカスのあるテキストボックス表示）
-        intTag = 15
+        intTag = C_レジ番号
         ActiveControl = txt15レジ番号From
         Call subHome_Key_Down(intTag)
 
@@ -269,7 +269,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub lbl15レジ番号から_Click(sender As Object, e As EventArgs) Handles lbl15レジ番号から.Click
 
         '単項目用ファンクションキー表示処理（フォーカスのあるテキストボックス表示）
-        intTag = 15
+        intTag = C_レジ番号
         ActiveControl = txt15レジ番号To
         Call subHome_Key_Down(intTag)
 
@@ -278,7 +278,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub lbl23移動先店舗_Click(sender As Object, e As EventArgs) Handles lbl23移動先店舗.Click
 
         '単項目用ファンクションキー表示処理（フォーカスのあるテキストボックス表示）
-        intTag = 23
+        intTag = C_移動先店舗
         ActiveControl = txt23移動先店舗From
         Call subHome_Key_Down(intTag)
 
@@ -286,7 +286,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub lbl23移動先店舗から_Click(sender As Object, e As EventArgs) Handles lbl23移動先店舗から.Click
 
         '単項目用ファンクションキー表示処理（フォーカスのあるテキストボックス表示）
-        intTag = 23
+        intTag = C_移動先店舗
         ActiveControl = txt23移動先店舗To
         Call subHome_Key_Down(intTag)
 
@@ -367,61 +367,61 @@ Partial Public Class mFrmSYOHN_Out_KC
         arrstrXmlData = Split(mXml画面定義.Xmlタイトル, ",")
         ' When the title entry has data, its element 8 overwrites the mintHome preset just above.
         ' The preset 14 survives only when the title field is empty.
-        Call sub各項目定義変換処理(arrstrXmlData, 0)
+        Call sub各項目定義変換処理(arrstrXmlData, C_タイトル)
 
         '日付
         arrstrXmlData = Split(mXml画面定義.Xml日付, ",")
-        Call sub各項目定義変換処理(arrstrXmlData, 1)
+        Call sub各項目定義変換処理(arrstrXmlData, C_日付)
 
         '時間
         arrstrXmlData = Split(mXml画面定義.Xml時間, ",")
-        Call sub各項目定義変換処理(arrstrXmlData, 2)
+        Call sub各項目定義変換処理(arrstrXmlData, C_時間)
 
         '店舗
         arrstrXmlData = Split(mXml画面定義.Xml店舗, ",")
-        Call sub各項目定義変換処理(arrstrXmlData, 3)
+        Call sub各項目定義変換処理(arrstrXmlData, C_店舗)
 
         '大分類
         arrstrXmlData = Split(mXml画面定義.Xml大分類, ",")
-        Call sub各項目定義変換処理(arrstrXmlData, 4)
+        Call sub各項目定義変換処理(arrstrXmlData, C_大分類)
 
         '分類
         arrstrXmlData = Split(mXml画面定義.Xml分類, ",")
-        Call sub各項目定義変換処理(arrstrXmlData, 5)
+        Call sub各項目定義変換処理(arrstrXmlData, C_分類)
 
         '部門
         arrstrXmlData = Split(mXml画面定義.Xml部門, ",")
-        Call sub各項目定義変換処理(arrstrXmlData, 6)
+        Call sub各項目定義変換処理(arrstrXmlData, C_部門)
 
         '仕入
         arrstrXmlData = Split(mXml画面定義.Xml仕入, ",")
-        Call sub各項目定義変換処理(arrstrXmlData, 7)
+        Call sub各項目定義変換処理(arrstrXmlData, C_仕入)
 
         'メーカー
         arrstrXmlData = Split(mXml画面定義.Xmlメーカー, ",")
-        Call sub各項目定義変換処理(arrstrXmlData, 8)
+        Call sub各項目定義変換処理(arrstrXmlData, C_メーカー)
 
         'クラス
         arrstrXmlData = Split(mXml画面定義.Xmlクラス, ",")
-        Call sub各項目定義変換処理(arrstrXmlData, 9)
+        Call sub各項目定義変換処理(arrstrXmlData, C_クラス)
 
         '商品
         arrstrXmlData = Split(mXml画面定義.Xml商品, ",")
-        ' Slots are chosen by a mix of literal numbers and C_ constants. Each slot must be used
+        ' Each slot must be used
         ' once in this list, or a later call overwrites the earlier item.
         Call sub各項目定義変換処理(arrstrXmlData, C_商品)
 
         '担当者
         arrstrXmlData = Split(mXml画面定義.Xml担当, ",")
-        Call sub各項目定義変換処理(arrstrXmlData, 11)
+        Call sub各項目定義変換処理(arrstrXmlData, C_担当)
 
         '顧客
         arrstrXmlData = Split(mXml画面定義.Xml顧客, ",")
-        Call sub各項目定義変換処理(arrstrXmlData, 12)
+        Call sub各項目定義変換処理(arrstrXmlData, C_顧客)
 
         '客層
         arrstrXmlData = Split(mXml画面定義.Xml客層, ",")
-        Call sub各項目定義変換処理(arrstrXmlData, 13)
+        Call sub各項目定義変換処理(arrstrXmlData, C_客層)
 
         '酒級
         arrstrXmlData = Split(mXml画面定義.Xml酒級, ",")
@@ -433,11 +433,11 @@ Partial Public Class mFrmSYOHN_Out_KC
 
         '棚番号
         arrstrXmlData = Split(mXml画面定義.Xml棚番号, ",")
-        Call sub各項目定義変換処理(arrstrXmlData, 16)
+        Call sub各項目定義変換処理(arrstrXmlData, C_棚番号)
 
         '端末番号
         arrstrXmlData = Split(mXml画面定義.Xml端末番号, ",")
-        Call sub各項目定義変換処理(arrstrXmlData, 17)
+        Call sub各項目定義変換処理(arrstrXmlData, C_端末番号)
 
         '区分
         arrstrXmlData = Split(mXml画面定義.Xml区分, ",")
@@ -457,7 +457,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
         '委託
         arrstrXmlData = Split(mXml画面定義.Xml委託, ",")
-        Call sub各項目定義変換処理(arrstrXmlData, 22)
+        Call sub各項目定義変換処理(arrstrXmlData, C_委託)
 
         '移動先店舗
         arrstrXmlData = Split(mXml画面定義.Xml移動先店舗, ",")
