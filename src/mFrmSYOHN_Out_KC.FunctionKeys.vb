@@ -329,7 +329,6 @@ Partial Public Class mFrmSYOHN_Out_KC
             'ＣＳＶ書き出し時の、一時保存ファイル名を取得する
             .pfcCSV_Write_Main()
 
-            Dim strFullPath As String = .mstrCSV_Write_File_Name
             Dim intFlg As Integer = .mintCSV_Write_Status
 
             ' Status 0 saved, 1 cancelled by the user, 9 an error, as subＣＳＶ書出処理 reads them;
@@ -415,12 +414,10 @@ Partial Public Class mFrmSYOHN_Out_KC
             'PDF出力〔F07〕
         ElseIf e = FＰＤＦ Then
 
-            Dim intRetCode As Integer
-            intRetCode = subPDFFile_Out()       'PDF書出し処理
 
             ' The PDF is only made after the save dialog returned status 0. On cancel, error or no
             ' data, the message is already shown.
-            If intRetCode = 0 Then
+            If subPDFFile_Out() = 0 Then       'PDF書出し処理
                 gintPrintType = 3
                 frmRptPrint.ShowDialog()
                 frmRptPrint.Dispose()

@@ -30,9 +30,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
         Dim intspc As Integer '列ID
         Dim intClm As Integer
-        Dim intFixClm As Integer
-        Dim txt As DataGridViewTextBoxColumn = New DataGridViewTextBoxColumn
-        Dim editbtn As DataGridViewButtonColumn = New DataGridViewButtonColumn '行編集ボタン
+        Dim txt As DataGridViewTextBoxColumn
         '******************************
         '列の削除
         '******************************
@@ -42,17 +40,12 @@ Partial Public Class mFrmSYOHN_Out_KC
             ' would keep its old column.
             dgvBody.Columns.RemoveAt(intClm)
         Next
-        ' The column created in the declaration is dropped here, so txt starts each layout as
-        ' Nothing. The null check at the end of the loop then adds nothing until a Case builds
-        ' a column.
-        txt = Nothing
         '*********************************************************************************************************************
         '実際の各行データに対し、データグリッドに登録
         'データグリッドは、対象としているデータのフィールド数という前提
         'intClmはデータのフィールドID
         '*********************************************************************************************************************
         intspc = 0
-        Dim idx%                    '表示順
 
         ' There is one pass per table field, in table order. A table with no fields skips the
         ' loop and leaves the grid with no columns, yet the layout is still marked as set
@@ -118,7 +111,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                         ' it. For example, with CD on, intspc is 1 when SCD arrives. SCD goes
                         ' in at 1 and intspc becomes 2. The shared step then puts EOSCD in at
                         ' 2 and intspc becomes 3.
-                        dgvBody.Columns.Insert((intspc), txt)
+                        dgvBody.Columns.Insert(intspc, txt)
                         ' Clearing txt hands the variable over to the EOSCD column, so the SCD
                         ' column is not inserted a second time by the shared step.
                         txt = Nothing
@@ -2464,7 +2457,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                 ' The grid order therefore follows the field order of gDBTable, not the order
                 ' of the Case labels. If the table holds NM before CD and both are on, NM goes
                 ' to index 0 and CD to index 1.
-                dgvBody.Columns.Insert((intspc), txt)
+                dgvBody.Columns.Insert(intspc, txt)
                 ' A column that already belongs to the grid cannot be added again. Clearing
                 ' txt stops the next field that adds no column from reinserting this one.
                 txt = Nothing

@@ -49,8 +49,7 @@ Partial Public Class mFrmSYOHN_Out_KC
             End If
 
             'オラクル接続
-            Dim w_Ret As Boolean = gobjCommDB.pfcDBOpen
-            If w_Ret = False Then
+            If gobjCommDB.pfcDBOpen = False Then
                 Call MsgBox("データベースに接続できませんでした。強制終了いたします。", vbOKOnly)
                 gbln強制終了 = True
                 Me.Close()

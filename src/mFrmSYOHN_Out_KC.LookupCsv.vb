@@ -343,14 +343,9 @@ Partial Public Class mFrmSYOHN_Out_KC
         gobjCommDB.mstrCSV_Write_Filter_Chk = ".CSV"
         Call gobjCommDB.pfcCSV_Write_Main()
 
-        Dim strCSV_Write_File_Name As String    'ファイル名
-        Dim intCSV_Write_Status As Integer      '結果
-        'ファイル名
-        strCSV_Write_File_Name = gobjCommDB.mstrCSV_Write_File_Name
         ' Status 0 goes ahead, 1 means cancelled, 2 means the name is not a CSV file, and any
         ' other value is treated as an error.
-        intCSV_Write_Status = gobjCommDB.mintCSV_Write_Status
-        Select Case intCSV_Write_Status
+        Select Case gobjCommDB.mintCSV_Write_Status
             Case 0
                 CntFP.mcntFPstrMsg = "ＣＳＶ書出し中です。"
                 Call CntFP.cntsubFP_Disp(5)
@@ -383,13 +378,9 @@ Partial Public Class mFrmSYOHN_Out_KC
 
         ' Writes the program title line and then the header line. It returns True only when both
         ' writes succeed.
-        Dim strWork As String
-
-        '"商品マスター(SYOHN)"
-        strWork = "商品マスター(SYOHN)"
         ' The title line is written with the second argument False, and every later line passes
         ' True. Keep this call first.
-        If gobjCommDB.pfcCSV_Write_Item(gstrPGMID, False, strWork) = True Then
+        If gobjCommDB.pfcCSV_Write_Item(gstrPGMID, False, "商品マスター(SYOHN)") = True Then
 
             If fncCSV_Write_Title() = True Then
                 fncCSV_Write_Head = True

@@ -152,9 +152,6 @@ Partial Public Class mFrmSYOHN_Out_KC
     ''' </summary>
     Public Sub subGetTenpoNM()
         Dim key(0) As DataColumn
-        Dim wh As String = ""
-
-        key = New DataColumn(0) {}
 
         ' A table that already has columns counts as loaded. If its rows are cleared while its
         ' columns stay, it remains empty for good.
@@ -172,9 +169,6 @@ Partial Public Class mFrmSYOHN_Out_KC
 
     Private Sub subGetDbnriNM()
         Dim key(0) As DataColumn
-        Dim wh As String = ""
-
-        key = New DataColumn(0) {}
 
         If gdtbDbnri.Columns.Count <> 0 Then Exit Sub
         key(0) = gdtbDbnri.Columns.Add("CD", System.Type.GetType("System.Int32"))
@@ -188,9 +182,6 @@ Partial Public Class mFrmSYOHN_Out_KC
 
     Private Sub subGetBunriNM()
         Dim key(0) As DataColumn
-        Dim wh As String = ""
-
-        key = New DataColumn(0) {}
 
         If gdtbBunri.Columns.Count <> 0 Then Exit Sub
         key(0) = gdtbBunri.Columns.Add("CD", System.Type.GetType("System.Int32"))
@@ -204,9 +195,6 @@ Partial Public Class mFrmSYOHN_Out_KC
 
     Private Sub subGetBumonNM()
         Dim key(0) As DataColumn
-        Dim wh As String = ""
-
-        key = New DataColumn(0) {}
 
         If gdtbBumon.Columns.Count <> 0 Then Exit Sub
         key(0) = gdtbBumon.Columns.Add("CD", System.Type.GetType("System.Int32"))
@@ -220,9 +208,6 @@ Partial Public Class mFrmSYOHN_Out_KC
 
     Private Sub subGetSiireNM()
         Dim key(0) As DataColumn
-        Dim wh As String = ""
-
-        key = New DataColumn(0) {}
 
         If gdtbSiire.Columns.Count <> 0 Then Exit Sub
         key(0) = gdtbSiire.Columns.Add("CD", System.Type.GetType("System.Int32"))
@@ -236,9 +221,6 @@ Partial Public Class mFrmSYOHN_Out_KC
 
     Private Sub subGetMakerNM()
         Dim key(0) As DataColumn
-        Dim wh As String = ""
-
-        key = New DataColumn(0) {}
 
         If gdtbMaker.Columns.Count <> 0 Then Exit Sub
         key(0) = gdtbMaker.Columns.Add("CD", System.Type.GetType("System.Int32"))
@@ -252,9 +234,6 @@ Partial Public Class mFrmSYOHN_Out_KC
 
     Private Sub subGetClassNM()
         Dim key(0) As DataColumn
-        Dim wh As String = ""
-
-        key = New DataColumn(0) {}
 
         If gdtbClass.Columns.Count <> 0 Then Exit Sub
         key(0) = gdtbClass.Columns.Add("CD", System.Type.GetType("System.Int32"))
@@ -268,9 +247,6 @@ Partial Public Class mFrmSYOHN_Out_KC
 
     Private Sub subGetTantoNM()
         Dim key(0) As DataColumn
-        Dim wh As String = ""
-
-        key = New DataColumn(0) {}
 
         If gdtbTanto.Columns.Count <> 0 Then Exit Sub
         ' CD is Int64 here, unlike the Int32 codes of the other tables.
@@ -285,9 +261,6 @@ Partial Public Class mFrmSYOHN_Out_KC
 
     Private Sub subGetRegmfNM()
         Dim key(1) As DataColumn
-        Dim wh As String = ""
-
-        key = New DataColumn(1) {}
 
         If gdtbRegmf.Columns.Count <> 0 Then Exit Sub
         ' Composite key: the same CD can appear under different TENPO values, and Find needs both
@@ -304,9 +277,6 @@ Partial Public Class mFrmSYOHN_Out_KC
 
     Private Sub subGetSnameNM()
         Dim key(1) As DataColumn
-        Dim wh As String = ""
-
-        key = New DataColumn(1) {}
 
         If gdtbSname.Columns.Count <> 0 Then Exit Sub
         key(0) = gdtbSname.Columns.Add("MAIN", System.Type.GetType("System.Int32"))

@@ -249,9 +249,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     End Sub
     'メモ設定
     Private Sub subメモ設定(intTag As Integer)
-        Dim intLoopcnt As Integer = 0
-        intLoopcnt = intTag
-        lblMemo1.Text = gudt項目Data(intLoopcnt).mstrMemo1
+        lblMemo1.Text = gudt項目Data(intTag).mstrMemo1
     End Sub
 
 

@@ -298,7 +298,6 @@ Partial Public Class mFrmSYOHN_Out_KC
         '*      XMLデータの読み込み   *
         '******************************
         Dim objFsRead As System.IO.StreamReader
-        Dim strMSG As String
 
         '共有クラス”gobjCommDB”登録オブジェクト呼び出し
         With gobjCommDB    'カレントディレクトリ（実行プログラムと同一フォルダ）を取得
@@ -340,8 +339,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         Catch ex As Exception
             With gobjCommDB
                 If .FncGET_MSG(90, 90) = True Then
-                    strMSG = .mstrMsg_1
-                    MsgBox(strMSG)
+                    MsgBox(.mstrMsg_1)
                 End If
             End With
 
@@ -744,7 +742,6 @@ Partial Public Class mFrmSYOHN_Out_KC
     ''' stays, and the cancel flag is reset at the end.
     ''' </summary>
     Private Sub txt02時間From_LostFocus(pobjSender As Object, pEventArgs As System.EventArgs) Handles txt02時間From.LostFocus
-        Dim lngI As Long
 
         'ｴﾗｰﾌﾗｸﾞ初期化
         mblnERR_On = False
@@ -760,10 +757,8 @@ Partial Public Class mFrmSYOHN_Out_KC
             If txt02時間From.Text = "" Then
 
                 ' The start time is padded to six digits and its first four are read as hhmm. For
-                ' example, 93000 gives 0930, which is shown below as "09:30".
-                lngI = CInt(Mid(Format(gintSTART_Time, "000000"), 1, 4))
-
-                txt02時間From.Text = Format(lngI, "00:00")
+                ' example, 93000 gives 0930, which is shown as "09:30".
+                txt02時間From.Text = Format(CInt(Mid(Format(gintSTART_Time, "000000"), 1, 4)), "00:00")
 
                 txt02時間From.Focus()
                 'ｴﾗｰﾌﾗｸﾞON
