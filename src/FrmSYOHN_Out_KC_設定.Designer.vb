@@ -37,7 +37,7 @@ Partial Class FrmSYOHN_Out_KC_設定
         Me.Controls.Add(Me.CntFP)
         Me.Enabled = False
         Me.KeyPreview = True
-        Me.Name = "FrmMT0707_設定"
+        Me.Name = "FrmSYOHN_Out_KC_設定"
         Me.SizeGripStyle = System.Windows.Forms.SizeGripStyle.Hide
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "FrmMT1225_設定"

@@ -34,10 +34,10 @@ Public Class FrmSYOHN_Out_KC_設定
     'キー入力のイベント　キーダウン
     Private Sub FrmSYOHN_Out_KC_設定_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles MyBase.KeyDown
         'ファンクションキー別の処理
-        If e.KeyCode >= 112 And e.KeyCode <= 123 Then
-            ' F1 to F12 have key codes 112 to 123, so subtracting 111 gives the key number: F12,
-            ' code 123, becomes 12. F13 and above are not passed on.
-            CntFP.cntFkey_Down_Chk(e.KeyCode - 111)
+        If e.KeyCode >= Keys.F1 And e.KeyCode <= Keys.F12 Then
+            ' Keys.F1 to Keys.F12 are consecutive, so this gives the key number: F12 becomes 12.
+            ' F13 and above are not passed on.
+            CntFP.cntFkey_Down_Chk(e.KeyCode - Keys.F1 + 1)
         End If
     End Sub
 #End Region

@@ -251,14 +251,14 @@ Partial Public Class mFrmSYOHN_Out_KC
 
         ' Runs after the staff lookup. While mblnChk_Cancel is True, as set before the dialog
         ' opens, the checks are skipped.
-        Dim blnCancel As Boolean
+        Dim blnFound As Boolean
         Dim lngOutCD As Long
 
         mblnERR_On = True
 
         If mblnChk_Cancel = False Then
 
-            If blnCancel = True Then
+            If blnFound = True Then
                 If blnCheck = False Then
                     '処理を続行
                     Call subTANTO_OK(lngOutCD)
@@ -457,7 +457,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         ' first failed write and True otherwise.
         Dim i As Integer
         Dim intColMax As Integer
-        Dim lngRowPos As Integer
+        Dim intRowPos As Integer
 
         ' The column count is taken once, and every row is walked over the same 0 to intColMax - 1
         ' range.
@@ -471,16 +471,16 @@ Partial Public Class mFrmSYOHN_Out_KC
 
 
         'プログレス・バーの初期値を設定
-        CntFP.mcntFPintPbar(1) = lngRowPos
+        CntFP.mcntFPintPbar(1) = intRowPos
         fncCSV_Write_Item = True
         ' With an empty table the loop does not run and the function returns True, leaving a file
         ' with only the title and header lines.
         For Each dtrow As DataRow In gDBTable.Rows
             'プログレス・バー表示
             'カウンターのインクリメント
-            lngRowPos = lngRowPos + 1
+            intRowPos = intRowPos + 1
 
-            gcntFP.mcntFPintPbar(1) = lngRowPos
+            gcntFP.mcntFPintPbar(1) = intRowPos
             gcntFP.cntsubFP_Disp(6)
 
             'フォーマット

@@ -11,7 +11,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 #End Region
 
     Private Sub txt09クラスTo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt09クラスTo.LostFocus
-        Dim bytWk_KCls As Integer
+        Dim intWk_KCls As Integer
         Dim objWhere(0) As Object
         mblnERR_On = False
         mconCONTROL = Me.ActiveControl
@@ -39,8 +39,8 @@ Partial Public Class mFrmSYOHN_Out_KC
                 mblnERR_On = True
             Else
                 ' Only the first 4 characters form the key, so "12345" looks up class 1234.
-                bytWk_KCls = CInt(Mid(Me.txt09クラスTo.Text, 1, 4))
-                objWhere(0) = bytWk_KCls
+                intWk_KCls = CInt(Mid(Me.txt09クラスTo.Text, 1, 4))
+                objWhere(0) = intWk_KCls
                 ' Rows.Find needs gdtbClass to have a one-column primary key. A missing code shows
                 ' an empty name and is not treated as an error.
                 Dim dtrow As DataRow = gdtbClass.Rows.Find(objWhere)
@@ -275,7 +275,7 @@ LposEnd:
     End Sub
 
     Private Sub txt11担当From_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt11担当From.LostFocus
-        Dim intWk_KCls As Integer
+        Dim intTantoCD As Integer
         Dim objWhere(0) As Object
         mblnERR_On = False
         mconCONTROL = Me.ActiveControl
@@ -300,8 +300,8 @@ LposEnd:
             Else
                 ' Only the first 5 characters are used as the staff key, for example "123456"
                 ' looks up 12345.
-                intWk_KCls = CInt(Mid(Me.txt11担当From.Text, 1, 5))
-                objWhere(0) = intWk_KCls
+                intTantoCD = CInt(Mid(Me.txt11担当From.Text, 1, 5))
+                objWhere(0) = intTantoCD
                 Dim dtrow As DataRow = gdtbTanto.Rows.Find(objWhere)
                 If dtrow Is Nothing Then
                     lbl11担当NmFrom.Text = ""
@@ -318,7 +318,7 @@ LposEnd:
     End Sub
 
     Private Sub txt11担当To_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt11担当To.LostFocus
-        Dim intWk_KCls As Integer
+        Dim intTantoCD As Integer
         Dim objWhere(0) As Object
         mblnERR_On = False
         mconCONTROL = Me.ActiveControl
@@ -341,8 +341,8 @@ LposEnd:
                 Me.txt11担当To.Focus()
                 mblnERR_On = True
             Else
-                intWk_KCls = CInt(Mid(Me.txt11担当To.Text, 1, 5))
-                objWhere(0) = intWk_KCls
+                intTantoCD = CInt(Mid(Me.txt11担当To.Text, 1, 5))
+                objWhere(0) = intTantoCD
                 Dim dtrow As DataRow = gdtbTanto.Rows.Find(objWhere)
                 If dtrow Is Nothing Then
                     lbl11担当NmTo.Text = ""
@@ -611,7 +611,7 @@ LposEnd:
     End Sub
 
     Private Sub txt15レジ番号From_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt15レジ番号From.LostFocus
-        Dim intWk_KCls As Integer
+        Dim intRegCD As Integer
         Dim intTenpoCD As Integer
         Dim objWhere(1) As Object
         mblnERR_On = False
@@ -645,11 +645,11 @@ LposEnd:
                             intTenpoCD = CInt(Mid(Me.txt03店舗From.Text, 1, 5))
                             ' Only the first 4 characters of the register text are used, so
                             ' "12345" looks up register 1234.
-                            intWk_KCls = CInt(Mid(Me.txt15レジ番号From.Text, 1, 4))
+                            intRegCD = CInt(Mid(Me.txt15レジ番号From.Text, 1, 4))
                             ' The key values must match the count and order of gdtbRegmf's primary
                             ' key columns: store code first, then register number.
                             objWhere(0) = intTenpoCD
-                            objWhere(1) = intWk_KCls
+                            objWhere(1) = intRegCD
                             Dim dtrow As DataRow = gdtbRegmf.Rows.Find(objWhere)
                             If dtrow Is Nothing Then
                                 lbl15レジ番号NmFrom.Text = ""
@@ -667,9 +667,9 @@ LposEnd:
                         End If
                     Else
                         intTenpoCD = CInt(Mid(Me.txt03店舗From.Text, 1, 5))
-                        intWk_KCls = CInt(Mid(Me.txt15レジ番号From.Text, 1, 4))
+                        intRegCD = CInt(Mid(Me.txt15レジ番号From.Text, 1, 4))
                         objWhere(0) = intTenpoCD
-                        objWhere(1) = intWk_KCls
+                        objWhere(1) = intRegCD
                         Dim dtrow2 As DataRow = gdtbRegmf.Rows.Find(objWhere)
                         If dtrow2 Is Nothing Then
                             lbl15レジ番号NmFrom.Text = ""

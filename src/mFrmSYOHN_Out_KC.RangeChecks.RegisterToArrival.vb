@@ -18,8 +18,8 @@ Partial Public Class mFrmSYOHN_Out_KC
 
         Dim row As DataRow
         Dim Key(1) As Object
-        Dim intCODE1 As Integer
-        Dim intCODE2 As Integer
+        Dim intTenpoCD As Integer
+        Dim intRegCD As Integer
 
         ' Cleared first. Each branch that keeps focus on a field sets it again, so the flag
         ' reflects this pass only.
@@ -60,10 +60,10 @@ Partial Public Class mFrmSYOHN_Out_KC
                                 ' code and four of the register number. CInt then converts
                                 ' them, so "00123" becomes 123. Text that is not numeric, such
                                 ' as "12A", raises an InvalidCastException before the search.
-                                intCODE1 = CInt(Mid(txt03店舗From.Text, 1, 5))
-                                intCODE2 = CInt(Mid(txt15レジ番号To.Text, 1, 4))
-                                Key(0) = intCODE1
-                                Key(1) = intCODE2
+                                intTenpoCD = CInt(Mid(txt03店舗From.Text, 1, 5))
+                                intRegCD = CInt(Mid(txt15レジ番号To.Text, 1, 4))
+                                Key(0) = intTenpoCD
+                                Key(1) = intRegCD
                                 ' DataRowCollection.Find with an object array needs gdtbRegmf
                                 ' to have a two-column primary key in the same order as Key:
                                 ' store first, register second. Find throws when the table has
@@ -86,10 +86,10 @@ Partial Public Class mFrmSYOHN_Out_KC
                             End If
                         Else
                             'レジマスタ取得用データとList出力
-                            intCODE1 = CInt(Mid(txt03店舗From.Text, 1, 5))
-                            intCODE2 = CInt(Mid(txt15レジ番号To.Text, 1, 4))
-                            Key(0) = intCODE1
-                            Key(1) = intCODE2
+                            intTenpoCD = CInt(Mid(txt03店舗From.Text, 1, 5))
+                            intRegCD = CInt(Mid(txt15レジ番号To.Text, 1, 4))
+                            Key(0) = intTenpoCD
+                            Key(1) = intRegCD
                             row = gdtbRegmf.Rows.Find(Key)
                             If row Is Nothing = True Then
                                 lbl15レジ番号NmTo.Text = ""
