@@ -167,7 +167,6 @@ Partial Public Class mFrmSYOHN_Out_KC
         ' using the To default. It then compares From with To. That comparison sits outside the
         ' cancel branch. It therefore also runs after a return from help and when the cancel flag
         ' or NnsErrValue is set.
-        Dim int03店舗To As Integer
         Dim KeyTenpo(0) As Object
 
         mblnERR_On = False
@@ -195,8 +194,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                 mblnERR_On = True
             Else
                 '
-                int03店舗To = CInt(Mid(Me.txt03店舗To.Text, 1, 5))
-                KeyTenpo(0) = int03店舗To
+                KeyTenpo(0) = CInt(Mid(Me.txt03店舗To.Text, 1, 5))
                 Dim drTenpo As DataRow = gdtbTenpo.Rows.Find(KeyTenpo)
                 If drTenpo Is Nothing Then
                     Me.lbl03店舗NmTo.Text = ""
@@ -245,7 +243,6 @@ Partial Public Class mFrmSYOHN_Out_KC
         ' Runs when the sub-category... check for the From field of 大分類. It takes the same steps
         ' as the store From check, using gdtbDbnri, the gudt項目Data(C_大分類) defaults and four-character
         ' codes. No global is updated.
-        Dim int04大分類From As Integer
         Dim KeyDaibunrui(0) As Object
 
         mblnERR_On = False
@@ -272,8 +269,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                 mblnERR_On = True
             Else
                 '
-                int04大分類From = CInt(Mid(Me.txt04大分類From.Text, 1, 4))
-                KeyDaibunrui(0) = int04大分類From                                                   '存在チェック
+                KeyDaibunrui(0) = CInt(Mid(Me.txt04大分類From.Text, 1, 4)) '存在チェック
                 Dim drDbnri As DataRow = gdtbDbnri.Rows.Find(KeyDaibunrui)
                 If drDbnri Is Nothing Then
                     Me.lbl04大分類NmFrom.Text = ""
@@ -302,7 +298,6 @@ Partial Public Class mFrmSYOHN_Out_KC
         ' Runs when the 大分類 To field loses focus. It takes the same steps as the store To check,
         ' using gdtbDbnri and the gudt項目Data(C_大分類) To default. The From/To comparison also runs
         ' outside the cancel branch.
-        Dim int04大分類To As Integer
         Dim KeyDaibunrui(0) As Object
 
         mblnERR_On = False
@@ -328,8 +323,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                 mblnERR_On = True
             Else
                 '
-                int04大分類To = CInt(Mid(Me.txt04大分類To.Text, 1, 4))
-                KeyDaibunrui(0) = int04大分類To
+                KeyDaibunrui(0) = CInt(Mid(Me.txt04大分類To.Text, 1, 4))
                 Dim drDbnri As DataRow = gdtbDbnri.Rows.Find(KeyDaibunrui)
                 If drDbnri Is Nothing Then
                     Me.lbl04大分類NmTo.Text = ""
@@ -375,7 +369,6 @@ Partial Public Class mFrmSYOHN_Out_KC
         ' Runs when the 分類 From field loses focus. It takes the same steps as the store From
         ' check, using gdtbBunri, the gudt項目Data(C_分類) defaults and four-character codes. A code that
         ' is not found only blanks the name.
-        Dim int05分類From As Integer
         Dim KeyBunrui(0) As Object
 
         mblnERR_On = False
@@ -403,8 +396,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                 mblnERR_On = True
             Else
                 '
-                int05分類From = CInt(Mid(Me.txt05分類From.Text, 1, 4))
-                KeyBunrui(0) = int05分類From
+                KeyBunrui(0) = CInt(Mid(Me.txt05分類From.Text, 1, 4))
                 Dim drBunri As DataRow = gdtbBunri.Rows.Find(KeyBunrui)
                 If drBunri Is Nothing Then
                     Me.lbl05分類NmFrom.Text = ""
@@ -433,7 +425,6 @@ Partial Public Class mFrmSYOHN_Out_KC
         ' Runs when the 分類 To field loses focus. It takes the same steps as the store To check,
         ' using gdtbBunri and the gudt項目Data(C_分類) To default. The range comparison runs even when
         ' the checks above were skipped.
-        Dim int05分類To As Integer
         Dim KeyBunrui(0) As Object
 
         mblnERR_On = False
@@ -459,8 +450,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                 mblnERR_On = True
             Else
                 '
-                int05分類To = CInt(Mid(Me.txt05分類To.Text, 1, 4))
-                KeyBunrui(0) = int05分類To
+                KeyBunrui(0) = CInt(Mid(Me.txt05分類To.Text, 1, 4))
                 Dim drBunri As DataRow = gdtbBunri.Rows.Find(KeyBunrui)
                 If drBunri Is Nothing Then
                     Me.lbl05分類NmTo.Text = ""
@@ -505,7 +495,6 @@ Partial Public Class mFrmSYOHN_Out_KC
 
         ' Runs when the 部門 From field loses focus. It takes the same steps as the store From
         ' check, using gdtbBumon, the gudt項目Data(C_部門) defaults and four-character codes.
-        Dim int06部門From As Integer
         Dim KeyBumon(0) As Object
 
         mblnERR_On = False
@@ -532,8 +521,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                 mblnERR_On = True
             Else
                 '
-                int06部門From = CInt(Mid(Me.txt06部門From.Text, 1, 4))
-                KeyBumon(0) = int06部門From
+                KeyBumon(0) = CInt(Mid(Me.txt06部門From.Text, 1, 4))
                 Dim drBumon As DataRow = gdtbBumon.Rows.Find(KeyBumon)
                 If drBumon Is Nothing Then
                     Me.lbl06部門NmFrom.Text = ""
@@ -562,7 +550,6 @@ Partial Public Class mFrmSYOHN_Out_KC
         ' Runs when the 部門 To field loses focus. It takes the same steps as the store To check,
         ' using gdtbBumon and the gudt項目Data(C_部門) To default. The range comparison runs outside the
         ' cancel branch.
-        Dim int06部門To As Integer
         Dim KeyBumon(0) As Object
 
         mblnERR_On = False
@@ -588,8 +575,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                 mblnERR_On = True
             Else
                 '
-                int06部門To = CInt(Mid(Me.txt06部門To.Text, 1, 4))
-                KeyBumon(0) = int06部門To
+                KeyBumon(0) = CInt(Mid(Me.txt06部門To.Text, 1, 4))
                 Dim drBumon As DataRow = gdtbBumon.Rows.Find(KeyBumon)
                 If drBumon Is Nothing Then
                     Me.lbl06部門NmTo.Text = ""
@@ -635,7 +621,6 @@ Partial Public Class mFrmSYOHN_Out_KC
         ' Runs when the supplier From field loses focus. It takes the same steps as the store From
         ' check, using gdtbSiire and the gudt項目Data(C_仕入) defaults. Codes here are read up to six
         ' characters.
-        Dim int07仕入From As Integer
         Dim KeySiire(0) As Object
 
         mblnERR_On = False
@@ -662,8 +647,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                 mblnERR_On = True
             Else
                 '
-                int07仕入From = CInt(Mid(Me.txt07仕入From.Text, 1, 6))
-                KeySiire(0) = int07仕入From
+                KeySiire(0) = CInt(Mid(Me.txt07仕入From.Text, 1, 6))
                 Dim drSiire As DataRow = gdtbSiire.Rows.Find(KeySiire)
                 If drSiire Is Nothing Then
                     Me.lbl07仕入NmFrom.Text = ""
@@ -693,7 +677,6 @@ Partial Public Class mFrmSYOHN_Out_KC
         ' Runs when the supplier To field loses focus. It takes the same steps as the store To
         ' check, using gdtbSiire and the gudt項目Data(C_仕入) To default. The range comparison runs
         ' outside the cancel branch.
-        Dim int07仕入To As Integer
         Dim KeySiire(0) As Object
 
         mblnERR_On = False
@@ -719,8 +702,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                 mblnERR_On = True
             Else
                 '
-                int07仕入To = CInt(Mid(Me.txt07仕入To.Text, 1, 6))
-                KeySiire(0) = int07仕入To
+                KeySiire(0) = CInt(Mid(Me.txt07仕入To.Text, 1, 6))
                 Dim drSiire As DataRow = gdtbSiire.Rows.Find(KeySiire)
                 If drSiire Is Nothing Then
                     Me.lbl07仕入NmTo.Text = ""
@@ -766,7 +748,6 @@ Partial Public Class mFrmSYOHN_Out_KC
         ' Runs when the maker From field loses focus. It takes the same steps as the store From
         ' check, using gdtbMaker and the gudt項目Data(C_メーカー) defaults. Codes here are read up to nine
         ' characters.
-        Dim int08メーカーFrom As Integer
         Dim KeyMaker(0) As Object
 
         mblnERR_On = False
@@ -793,8 +774,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                 mblnERR_On = True
             Else
                 '
-                int08メーカーFrom = CInt(Mid(Me.txt08メーカーFrom.Text, 1, 9))
-                KeyMaker(0) = int08メーカーFrom
+                KeyMaker(0) = CInt(Mid(Me.txt08メーカーFrom.Text, 1, 9))
                 Dim drMaker As DataRow = gdtbMaker.Rows.Find(KeyMaker)
                 If drMaker Is Nothing Then
                     Me.lbl08メーカーNmFrom.Text = ""
@@ -824,7 +804,6 @@ Partial Public Class mFrmSYOHN_Out_KC
         ' Runs when the maker To field loses focus. It takes the same steps as the store To check,
         ' using gdtbMaker and the gudt項目Data(C_メーカー) To default. The range comparison runs outside the
         ' cancel branch.
-        Dim int08メーカーTo As Integer
         Dim KeyMaker(0) As Object
 
         mblnERR_On = False
@@ -850,8 +829,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                 mblnERR_On = True
             Else
                 '
-                int08メーカーTo = CInt(Mid(Me.txt08メーカーTo.Text, 1, 9))
-                KeyMaker(0) = int08メーカーTo
+                KeyMaker(0) = CInt(Mid(Me.txt08メーカーTo.Text, 1, 9))
                 Dim drMaker As DataRow = gdtbMaker.Rows.Find(KeyMaker)
                 If drMaker Is Nothing Then
                     Me.lbl08メーカーNmTo.Text = ""
@@ -897,7 +875,6 @@ Partial Public Class mFrmSYOHN_Out_KC
         ' Runs when the class From field loses focus. It takes the same steps as the store From
         ' check, using gdtbClass, the gudt項目Data(C_クラス) defaults and four-character codes. This form
         ' has no class To handler, so no range check runs for class.
-        Dim int09クラスFrom As Integer
         Dim KeyClass(0) As Object
 
         mblnERR_On = False
@@ -924,8 +901,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                 mblnERR_On = True
             Else
                 '
-                int09クラスFrom = CInt(Mid(Me.txt09クラスFrom.Text, 1, 4))
-                KeyClass(0) = int09クラスFrom
+                KeyClass(0) = CInt(Mid(Me.txt09クラスFrom.Text, 1, 4))
                 Dim drClass As DataRow = gdtbClass.Rows.Find(KeyClass)
                 If drClass Is Nothing Then
                     Me.lbl09クラスNmFrom.Text = ""
