@@ -288,8 +288,8 @@ Partial Public Class mFrmSYOHN_Out_KC
     End Sub
 
     ''' <summary>
-    ''' Only product lookups produce a result, and a current grid row is required. CInt raises an
-    ''' exception when the code cell is empty or outside the Integer range, and the name cell must
+    ''' Only product lookups produce a result, and a current grid row is required. CLng raises an
+    ''' exception when the code cell is empty or outside the Long range, and the name cell must
     ''' not be Nothing. The form closes only in mode 0; other modes leave it open with the result
     ''' set.
     ''' </summary>

@@ -105,7 +105,7 @@ LposEnd:
             'フォーカスココまで-------------------
             If Me.txt10商品From.Text = "" Then
                 ' The empty-field default for the product From field comes from gudt項目Data at
-                ' index C_商品. Other fields use literal indexes.
+                ' index C_商品.
                 Me.txt10商品From.Text = gudt項目Data(C_商品).mlngInitFrom
                 Me.txt10商品From.Focus()
                 mblnERR_On = True

@@ -240,7 +240,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     '-----------------------------------------------------------------------------
     Private Sub txt04大分類From_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt04大分類From.LostFocus
 
-        ' Runs when the sub-category... check for the From field of 大分類. It takes the same steps
+        ' Runs when the 大分類 From field loses focus. It takes the same steps
         ' as the store From check, using gdtbDbnri, the gudt項目Data(C_大分類) defaults and four-character
         ' codes. No global is updated.
         Dim KeyDaibunrui(0) As Object
@@ -873,8 +873,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub txt09クラスFrom_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt09クラスFrom.LostFocus
 
         ' Runs when the class From field loses focus. It takes the same steps as the store From
-        ' check, using gdtbClass, the gudt項目Data(C_クラス) defaults and four-character codes. This form
-        ' has no class To handler, so no range check runs for class.
+        ' check, using gdtbClass, the gudt項目Data(C_クラス) defaults and four-character codes.
         Dim KeyClass(0) As Object
 
         mblnERR_On = False

@@ -150,7 +150,6 @@ Partial Public Class mFrmSYOHN_Out_KC
 
         '商品
         If gudt項目Data(C_商品).mintFlag = 1 Then
-            ' From here some items are indexed by named constants instead of literal numbers.
             ' gudt項目Data, gPara基本 and the text boxes must all use the same index so the flags and
             ' the stored range stay paired.
             If gudt項目Data(C_商品).mintToTxtFlag = 1 Then
