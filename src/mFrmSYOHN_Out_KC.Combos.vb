@@ -305,7 +305,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub cbo04大分類_F_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo04大分類_F.DropDown
         With cbo04大分類_F
             intSaveDbnriLeft = .Left
-            intsaveDbnriSize = .Width
+            intSaveDbnriSize = .Width
 
             Call .SetBounds(txt04大分類From.Left, .Top, (intSaveDbnriLeft - txt04大分類From.Left) + .Size.Width, .Height) 'X,Y,width,height
             .MaxDropDownItems = 10
@@ -315,7 +315,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
     Private Sub cbo04大分類_F_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo04大分類_F.DropDownClosed
         With cbo04大分類_F
-            Call .SetBounds(intSaveDbnriLeft, .Top, intsaveDbnriSize, .Height) 'X,Y,width,height
+            Call .SetBounds(intSaveDbnriLeft, .Top, intSaveDbnriSize, .Height) 'X,Y,width,height
             Call .Refresh()
         End With
         Call SelectNextControl(txt04大分類From, True, True, True, True)
@@ -327,7 +327,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         foundRow = gdtbDbnri.Rows(cbo04大分類_F.SelectedIndex) '２００５．１２．１ＡＤＤ
 
         With cbo04大分類_F
-            Call .SetBounds(intSaveDbnriLeft, .Top, intsaveDbnriSize, .Height)
+            Call .SetBounds(intSaveDbnriLeft, .Top, intSaveDbnriSize, .Height)
             Call .Refresh()
         End With
 
@@ -339,7 +339,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private Sub cbo04大分類_T_DropDown(ByVal sender As Object, ByVal e As EventArgs) Handles cbo04大分類_T.DropDown
         With cbo04大分類_T
             intSaveDbnriLeft = .Left
-            intsaveDbnriSize = .Width
+            intSaveDbnriSize = .Width
 
             Call .SetBounds(txt04大分類To.Left, .Top, (intSaveDbnriLeft - txt04大分類To.Left) + .Size.Width, .Height) 'X,Y,width,height
             .MaxDropDownItems = 10
@@ -348,7 +348,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
     Private Sub cbo04大分類_T_DropDownClosed(ByVal sender As Object, ByVal e As EventArgs) Handles cbo04大分類_T.DropDownClosed
         With cbo04大分類_T
-            Call .SetBounds(intSaveDbnriLeft, .Top, intsaveDbnriSize, .Height) 'X,Y,width,height
+            Call .SetBounds(intSaveDbnriLeft, .Top, intSaveDbnriSize, .Height) 'X,Y,width,height
             Call .Refresh()
         End With
         Call SelectNextControl(txt04大分類To, True, True, True, True)
@@ -359,7 +359,7 @@ Partial Public Class mFrmSYOHN_Out_KC
         foundRow = gdtbDbnri.Rows(cbo04大分類_T.SelectedIndex) '２００５．１２．１ＡＤＤ
 
         With cbo04大分類_T
-            Call .SetBounds(intSaveDbnriLeft, .Top, intsaveDbnriSize, .Height)
+            Call .SetBounds(intSaveDbnriLeft, .Top, intSaveDbnriSize, .Height)
             Call .Refresh()
         End With
 

@@ -155,11 +155,7 @@ Partial Public Class mFrmSYOHN_Out_KC
     Private intSaveBunriSize As Integer
 
     Private intSaveDbnriLeft As Integer
-    ''' <summary>
-    ''' Visual Basic identifiers are case-insensitive, so intSaveDbnriSize and intsaveDbnriSize name
-    ''' this same field.
-    ''' </summary>
-    Private intsaveDbnriSize As Integer
+    Private intSaveDbnriSize As Integer
 
     Private intSaveTenpoLeft As Integer
     Private intSaveTenpoSize As Integer
