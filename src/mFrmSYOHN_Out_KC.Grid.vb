@@ -30,7 +30,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
         Dim intspc As Integer '列ID
         Dim intClm As Integer
-        Dim txt As DataGridViewTextBoxColumn
+        Dim txt As DataGridViewTextBoxColumn = Nothing
         '******************************
         '列の削除
         '******************************
