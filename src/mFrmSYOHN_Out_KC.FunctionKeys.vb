@@ -414,7 +414,6 @@ Partial Public Class mFrmSYOHN_Out_KC
             'PDF出力〔F07〕
         ElseIf e = FＰＤＦ Then
 
-
             ' The PDF is only made after the save dialog returned status 0. On cancel, error or no
             ' data, the message is already shown.
             If subPDFFile_Out() = 0 Then       'PDF書出し処理

@@ -11,7 +11,6 @@ Partial Public Class mFrmSYOHN_Out_KC
 #End Region
 
     Private Sub txt09クラスTo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt09クラスTo.LostFocus
-        Dim intWk_KCls As Integer
         Dim objWhere(0) As Object
         mblnERR_On = False
         mconCONTROL = Me.ActiveControl
@@ -39,8 +38,7 @@ Partial Public Class mFrmSYOHN_Out_KC
                 mblnERR_On = True
             Else
                 ' Only the first 4 characters form the key, so "12345" looks up class 1234.
-                intWk_KCls = CInt(Mid(Me.txt09クラスTo.Text, 1, 4))
-                objWhere(0) = intWk_KCls
+                objWhere(0) = CInt(Mid(Me.txt09クラスTo.Text, 1, 4))
                 ' Rows.Find needs gdtbClass to have a one-column primary key. A missing code shows
                 ' an empty name and is not treated as an error.
                 Dim dtrow As DataRow = gdtbClass.Rows.Find(objWhere)
@@ -275,7 +273,6 @@ LposEnd:
     End Sub
 
     Private Sub txt11担当From_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt11担当From.LostFocus
-        Dim intTantoCD As Integer
         Dim objWhere(0) As Object
         mblnERR_On = False
         mconCONTROL = Me.ActiveControl
@@ -300,8 +297,7 @@ LposEnd:
             Else
                 ' Only the first 5 characters are used as the staff key, for example "123456"
                 ' looks up 12345.
-                intTantoCD = CInt(Mid(Me.txt11担当From.Text, 1, 5))
-                objWhere(0) = intTantoCD
+                objWhere(0) = CInt(Mid(Me.txt11担当From.Text, 1, 5))
                 Dim dtrow As DataRow = gdtbTanto.Rows.Find(objWhere)
                 If dtrow Is Nothing Then
                     lbl11担当NmFrom.Text = ""
@@ -318,7 +314,6 @@ LposEnd:
     End Sub
 
     Private Sub txt11担当To_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt11担当To.LostFocus
-        Dim intTantoCD As Integer
         Dim objWhere(0) As Object
         mblnERR_On = False
         mconCONTROL = Me.ActiveControl
@@ -341,8 +336,7 @@ LposEnd:
                 Me.txt11担当To.Focus()
                 mblnERR_On = True
             Else
-                intTantoCD = CInt(Mid(Me.txt11担当To.Text, 1, 5))
-                objWhere(0) = intTantoCD
+                objWhere(0) = CInt(Mid(Me.txt11担当To.Text, 1, 5))
                 Dim dtrow As DataRow = gdtbTanto.Rows.Find(objWhere)
                 If dtrow Is Nothing Then
                     lbl11担当NmTo.Text = ""

@@ -405,8 +405,7 @@ Partial Public Class mFrmSYOHN_Out_KC
 
         '商品
         arrstrXmlData = Split(mXml画面定義.Xml商品, ",")
-        ' Each slot must be used
-        ' once in this list, or a later call overwrites the earlier item.
+        ' Each slot must be used once in this list, or a later call overwrites the earlier item.
         Call sub各項目定義変換処理(arrstrXmlData, C_商品)
 
         '担当者
